@@ -1,0 +1,4 @@
+''' <summary>
+''' Callback signature for formatting a single data grid cell.
+''' </summary>
+Public Delegate Sub FormatCellEventHandler(ByVal sender As Object, ByVal e As DataGridFormatCellEventArgs)
