@@ -182,7 +182,7 @@ Partial Module General
     Public Sub compruebaNuevasTablas()
         Dim fichero As String = ruta.Replace("\", IO.Path.DirectorySeparatorChar)
         If IO.File.Exists(fichero) Then Exit Sub
-        Dim sql As String = IO.File.ReadAllText(Application.StartupPath & esquema)
+        Dim sql As String = IO.File.ReadAllText((Application.StartupPath & esquema).Replace("\", IO.Path.DirectorySeparatorChar))
         Using con As SqliteConnection = abreConexion(fichero)
             Using cmd As SqliteCommand = con.CreateCommand()
                 cmd.CommandText = sql
