@@ -1,0 +1,90 @@
+Option Strict Off
+Option Explicit On
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program as its start command does, on a new installation beside the tests, and
+''' answers the modal boxes and dialogs that it opens while a test runs.
+''' </summary>
+Public Module Programa
+    ''' <summary>Texts of the message boxes shown, in order.</summary>
+    Public Mensajes As New List(Of String)
+    ''' <summary>Answers for the next question boxes; with none left a box gets its first button.</summary>
+    Public Respuestas As New Queue(Of DialogResult)
+    Private dialogos As New Queue(Of Action(Of Form))
+    Private vistos As New List(Of Form)
+    Private WithEvents reloj As Timer
+
+    ''' <summary>
+    ''' A new installation: no database and no settings file; then Form1 as the program opens it.
+    ''' </summary>
+    Public Function Arranca() As Form1
+        Borra("\elriRo.mdb")
+        Borra(cfgFile)
+        lanDs = New DataSet
+        idioma = "ES"
+        Mensajes.Clear() : Respuestas.Clear() : dialogos.Clear() : vistos.Clear()
+        If reloj Is Nothing Then reloj = New Timer With {.Interval = 50}
+        reloj.Start()
+        Dim frm As New Form1
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Public Sub Borra(ByVal fichero As String)
+        IO.File.Delete((Application.StartupPath & fichero).Replace("\", IO.Path.DirectorySeparatorChar))
+    End Sub
+
+    ''' <summary>
+    ''' The next dialog (a modal form that is not a message box) is handed to accion once it
+    ''' is open; accion works it as a user would and closes it.
+    ''' </summary>
+    Public Sub AlAbrir(ByVal accion As Action(Of Form))
+        dialogos.Enqueue(accion)
+    End Sub
+
+    ''' <summary>Opens a form modally as its callers do, working it with accion.</summary>
+    Public Sub Abre(ByVal frm As Form, ByVal accion As Action(Of Form))
+        AlAbrir(accion)
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles reloj.Tick
+        Dim abiertos As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            abiertos.Add(f)
+        Next
+        For Each f As Form In abiertos
+            If Not f.Modal OrElse vistos.Contains(f) OrElse Not f.IsHandleCreated Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                vistos.Add(f)
+                Mensajes.Add(CStr(campo(f, "msgbox_text")))
+                If Respuestas.Count > 0 Then
+                    f.DialogResult = Respuestas.Dequeue()
+                Else
+                    f.DialogResult = primerBoton(campo(f, "msgbox_buttons"))
+                End If
+            ElseIf dialogos.Count > 0 Then
+                vistos.Add(f)
+                Dim accion As Action(Of Form) = dialogos.Dequeue()
+                ' Run from the dialog's own loop, so that boxes it opens are answered too.
+                f.BeginInvoke(New MethodInvoker(Sub() accion(f)))
+            End If
+        Next
+    End Sub
+
+    Private Function campo(ByVal f As Form, ByVal nombre As String) As Object
+        Return f.GetType().GetField(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+    End Function
+
+    Private Function primerBoton(ByVal botones As MessageBoxButtons) As DialogResult
+        Select Case botones
+            Case MessageBoxButtons.YesNo, MessageBoxButtons.YesNoCancel : Return DialogResult.Yes
+            Case MessageBoxButtons.AbortRetryIgnore : Return DialogResult.Abort
+            Case MessageBoxButtons.RetryCancel : Return DialogResult.Retry
+        End Select
+        Return DialogResult.OK
+    End Function
+End Module
