@@ -413,7 +413,7 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
-        Dim frm As New frmRegistro
+        Dim frm As New frmAcerca
         frm.ShowDialog()
     End Sub
 
