@@ -150,8 +150,8 @@ Public Class frmAgrupa
     End Sub
     ''' <summary>
     ''' Adds the extra-charge lines of one reservation to the invoice already stamped on it. It adds
-    ''' to importe, ImpIVA and NumTotalFilas, and writes the invoice header only if none exists yet
-    ''' for that number and series.
+    ''' to importe, ImpIVA and NumTotalFilas, and writes the invoice header, or adds this stay to its
+    ''' totals when an earlier stay of the group has written it.
     ''' </summary>
     Function GeneraFacturaAgrupada(ByVal reserva As String)
         Dim dsTotReserva, dsTmp1 As DataSet
@@ -261,7 +261,7 @@ Public Class frmAgrupa
         criterio = "SELECT * FROM cabFras WHERE Numero='" & numfra & "' and textoserie='" & Replace(TextoSerieR, "'", "''") & "'"
         actualiza(criterio)
         ' Once the first reservation of a group has written the header, later ones find it and
-        ' skip the insert, so incNumFra runs once per invoice.
+        ' add this stay to its totals, so incNumFra runs once per invoice.
         If dbDataSet.Tables(0).Rows.Count = 0 Then
             myrow = dbDataSet.Tables(0).NewRow
             myrow.Item("Numero") = numfra
@@ -289,7 +289,8 @@ Public Class frmAgrupa
             End If
             guardar_datos(myrow, ruta, "SELECT * FROM CABFRAS", "NUEVO")
             incNumFra()
-
+        Else
+            Ejecomand("UPDATE CabFras SET Importe=Importe+?, IVA=?, ImporteIVAincl=Importe+?+? WHERE Numero=? AND TextoSerie=?", importe, ImpIVA, importe, ImpIVA, numfra, TextoSerieR)
         End If
     End Function
 

@@ -763,6 +763,8 @@ Public Class frmReserva
                 rsv.Item("facturada") = True
                 rsv.Item("factura") = codContrato
                 rsv.Item("albaran") = Me.numAlbaran
+                rsv.Item("textoserie") = btnFra
+                rsv.Item("NumSerie") = tipoSerie
 
                 'guardo el resto de campos sin modificar y la factura y que está facturada
                 guardar_datos(rsv, ruta, "SELECT * FROM Reservas where id=" & Me.lblReserva.Text, "MODIFICA")

@@ -1,0 +1,134 @@
+Option Strict Off
+Option Explicit On
+Partial Public Class frmTemporada
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Guards cfgLista so the table style is added only once, because actualizaLista runs again
+    ''' after every save and delete.
+    ''' </summary>
+    Dim listaConfigurada As Boolean = False
+    Private Sub frmTemporada_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If compruebaPermisos(1) = False Then
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+            Me.Close()
+            Me.Hide()
+        Else
+            borraFicha(Me)
+            RellenaIdioma()
+            actualizaLista()
+        End If
+    End Sub
+    Public Sub RellenaIdioma()
+        Me.Text = lanDs.Tables(0).Rows(15).Item(idioma)
+        lblNumero.Text = lanDs.Tables(0).Rows(41).Item(idioma)
+        lblDes.Text = lanDs.Tables(0).Rows(34).Item(idioma)
+    End Sub
+
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.Hide()
+        Me.Close()
+    End Sub
+    ''' <summary>
+    ''' frmAddLinea lists the seasons after a blank item and contract lines store the position,
+    ''' so the first season is 1; the list shows the rows in that order.
+    ''' </summary>
+    Public Sub actualizaLista()
+        actualiza("SELECT id, Descripcion FROM Temporadas")
+        ListaHab.DataSource = dbDataSet.Tables(0)
+        If listaConfigurada = False Then
+            cfgLista(dbDataSet.Tables(0).ToString)
+            listaConfigurada = True
+        End If
+        ' Mono's DataGrid fails when an empty list takes the focus.
+        ListaHab.Enabled = dbDataSet.Tables(0).Rows.Count > 0
+        If dbDataSet.Tables(0).Rows.Count > 0 Then
+            RellenaTipo(ListaHab.Item(0, 0))
+        Else
+            borraFicha(Me)
+        End If
+    End Sub
+    Public Sub cfgLista(ByVal tabla As String)
+        Dim cfgFecha As DataGridTextBoxColumn
+        Dim mStyle As New DataGridTableStyle
+        mStyle.MappingName = tabla
+        mStyle.ColumnHeadersVisible = False
+        cfgFecha = New DataGridTextBoxColumn
+        With cfgFecha
+            .MappingName = "id"
+            .HeaderText = lanDs.Tables(0).Rows(41).Item(idioma)
+            .Alignment = HorizontalAlignment.Left
+            .Width = 30
+            .ReadOnly = True
+        End With
+        mStyle.GridColumnStyles.Add(cfgFecha)
+        cfgFecha = New DataGridTextBoxColumn
+        With cfgFecha
+            .MappingName = "Descripcion"
+            .HeaderText = lanDs.Tables(0).Rows(34).Item(idioma)
+            .Alignment = HorizontalAlignment.Left
+            .Width = 140
+            .ReadOnly = True
+        End With
+        mStyle.GridColumnStyles.Add(cfgFecha)
+        ListaHab.TableStyles.Add(mStyle)
+    End Sub
+    Public Sub RellenaTipo(ByVal IdTipo As String)
+        actualiza("SELECT * FROM Temporadas WHERE id=?", Val(IdTipo))
+        txtNumero.Text = dbDataSet.Tables(0).Rows(0).Item("id")
+        txtDes.Text = dbDataSet.Tables(0).Rows(0).Item("Descripcion")
+    End Sub
+    Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+        Dim mRow As DataRow
+
+        If compruebaCampos(Me) = False Then
+            MessageBox.Show(lanDs.Tables(0).Rows(102).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        ' Loads the row of this id, if any, so NewRow gets the table's columns and the count
+        ' tells an update from a new type.
+        actualiza("SELECT * FROM Temporadas WHERE id=?", Val(txtNumero.Text))
+        mRow = dbDataSet.Tables(0).NewRow
+        mRow.Item("id") = Val(txtNumero.Text)
+        mRow.Item("Descripcion") = txtDes.Text
+        If dbDataSet.Tables(0).Rows.Count > 0 Then
+            guardar_datos(mRow, ruta, "SELECT * FROM Temporadas WHERE id=" & Val(txtNumero.Text), "MODIFICA")
+        Else
+            guardar_datos(mRow, ruta, "SELECT * FROM Temporadas", "NUEVO")
+        End If
+        If todoOk = True Then
+            actualizaLista()
+        End If
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If demo = 1 Then
+            MessageBox.Show("Demo Soft")
+            Exit Sub
+        End If
+        borraFicha(Me)
+        ' txtNumero is disabled: a new season takes the next id, the position it gets in the list.
+        txtNumero.Text = CStr(buscaUltimo("Temporadas", "id"))
+        txtDes.Focus()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If demo = 1 Then
+            MessageBox.Show("Demo Soft")
+            Exit Sub
+        End If
+        If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
+            Ejecomand("DELETE FROM Temporadas WHERE id=?", Val(txtNumero.Text))
+            actualizaLista()
+        End If
+    End Sub
+
+    Private Sub ListaHab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaHab.Click
+        ' Column 0 is the id.
+        RellenaTipo(ListaHab.Item(ListaHab.CurrentCell.RowNumber, 0))
+    End Sub
+End Class
