@@ -14,6 +14,7 @@ Public Module Programa
     Public Respuestas As New Queue(Of DialogResult)
     Private dialogos As New Queue(Of Action(Of Form))
     Private vistos As New List(Of Form)
+    Private conocidos As New List(Of Form)
     Private WithEvents reloj As Timer
 
     ''' <summary>
@@ -22,15 +23,54 @@ Public Module Programa
     Public Function Arranca() As Form1
         Borra("\elriRo.mdb")
         Borra(cfgFile)
+        Mensajes.Clear() : Respuestas.Clear() : dialogos.Clear() : vistos.Clear()
+        Return Rearranca()
+    End Function
+
+    ''' <summary>
+    ''' The program started again on the installation as it stands; dialogs and answers queued
+    ''' before the call serve the start.
+    ''' </summary>
+    Public Function Rearranca() As Form1
         lanDs = New DataSet
         idioma = "ES"
-        Mensajes.Clear() : Respuestas.Clear() : dialogos.Clear() : vistos.Clear()
         If reloj Is Nothing Then reloj = New Timer With {.Interval = 50}
         reloj.Start()
         Dim frm As New Form1
+        ' Closing the main window only hides it: the dialogs it owned are finalized later, and
+        ' Mono lays out their owner then, which must not be disposed by that time.
+        AddHandler frm.Closing, Sub(s, e)
+                                    e.Cancel = True
+                                    frm.Hide()
+                                End Sub
         frm.Show()
         Application.DoEvents()
         Return frm
+    End Function
+
+    Private aparte As Boolean
+
+    ''' <summary>
+    ''' Entry point of the tests' executable: the program started on the installation beside the
+    ''' tests in a process of its own, for the starts that end it. Every box is answered and its
+    ''' text written out, every dialog closed; exit code 0 when the program ended itself.
+    ''' </summary>
+    Public Sub Main()
+        aparte = True
+        Rearranca()
+        Environment.Exit(2)
+    End Sub
+
+    ''' <summary>Runs Main in a new process; gives its exit code and what it wrote.</summary>
+    Public Function ArrancaAparte() As String
+        Dim p As New Process
+        p.StartInfo = New ProcessStartInfo("mono", """" & Reflection.Assembly.GetExecutingAssembly().Location & """")
+        p.StartInfo.UseShellExecute = False
+        p.StartInfo.RedirectStandardOutput = True
+        p.Start()
+        Dim salida As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return p.ExitCode & ":" & salida
     End Function
 
     Public Sub Borra(ByVal fichero As String)
@@ -56,11 +96,18 @@ Public Module Programa
         For Each f As Form In Application.OpenForms
             abiertos.Add(f)
         Next
+        ' A dialog is disposed once it has closed, while its owner still stands: left to the
+        ' finalizer, Mono lays out the owner, which may be finalized already, and ends the run.
+        For Each f As Form In conocidos.ToArray()
+            If Not abiertos.Contains(f) Then conocidos.Remove(f) : f.Dispose()
+        Next
         For Each f As Form In abiertos
+            If f.Modal AndAlso Not conocidos.Contains(f) Then conocidos.Add(f)
             If Not f.Modal OrElse vistos.Contains(f) OrElse Not f.IsHandleCreated Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 vistos.Add(f)
                 Mensajes.Add(CStr(campo(f, "msgbox_text")))
+                If aparte Then Console.WriteLine(Mensajes(Mensajes.Count - 1))
                 If Respuestas.Count > 0 Then
                     f.DialogResult = Respuestas.Dequeue()
                 Else
@@ -71,6 +118,9 @@ Public Module Programa
                 Dim accion As Action(Of Form) = dialogos.Dequeue()
                 ' Run from the dialog's own loop, so that boxes it opens are answered too.
                 f.BeginInvoke(New MethodInvoker(Sub() accion(f)))
+            ElseIf aparte Then
+                vistos.Add(f)
+                f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
             End If
         Next
     End Sub

@@ -6,4 +6,4 @@ cd "$s/../tests"
 dotnet build elriRo.Tests.vbproj -nologo -v q || exit 1
 cd bin/Debug/net48
 export TMPDIR=$(mktemp -d)
-xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe elriRo.Tests.dll -noshadow -parallel none
+xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe elriRo.Tests.exe -noshadow -parallel none
