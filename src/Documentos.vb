@@ -214,7 +214,7 @@ Partial Module General
         totales.AddCell(celda(Format(total, "0.00"), True, True))
         doc.Add(totales)
         doc.Close()
-        Process.Start("xdg-open", fichero)
+        Process.Start("xdg-open", """" & fichero & """")
     End Sub
 
     ''' <summary>
@@ -267,7 +267,7 @@ Partial Module General
             doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(395).Item(idioma) & ": ______________________________", letra(10)))
         Next
         doc.Close()
-        Process.Start("xdg-open", fichero)
+        Process.Start("xdg-open", """" & fichero & """")
     End Sub
 
     ''' <summary>

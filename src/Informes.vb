@@ -41,6 +41,8 @@ Partial Module General
         Next
         doc.Add(lista)
         doc.Close()
-        Process.Start(fichero)
+        ' Como en Documentos.vb, con el visor del escritorio: Mono no abre un documento con
+        ' Process.Start(fichero).
+        Process.Start("xdg-open", """" & fichero & """")
     End Sub
 End Module

@@ -50,6 +50,10 @@ Partial Public Class frmListaImpreso
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 
+    ''' <summary>
+    ''' La reserva guarda el CIF del cliente; su nombre se toma de la primera ficha con ese CIF
+    ''' (la reserva y el parte de viajeros pueden haber dado de alta la misma dos veces).
+    ''' </summary>
     Public Sub cargaDatos()
         If tipoLista <> 11 AndAlso Not IsDate(txtFecha.Text) Then
             MessageBox.Show(lanDs.Tables(0).Rows(104).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
@@ -61,7 +65,7 @@ Partial Public Class frmListaImpreso
         Select Case tipoLista
             Case 6, 7, 8
                 criterio = "SELECT r.ID, r.NumHab, c.Nombre, c.Apellidos, r.FechaIn, r.FechaOut, r.NumAdultos, r.NumNinos " & _
-                    "FROM Reservas r LEFT JOIN Clientes c ON c.CIF=r.IDCliente WHERE "
+                    "FROM Reservas r LEFT JOIN Clientes c ON c.ID=(SELECT MIN(ID) FROM Clientes WHERE CIF=r.IDCliente) WHERE "
                 If tipoLista = 6 Then
                     actualiza(criterio & "r.FechaIn>=? AND r.FechaIn<? ORDER BY r.NumHab", dia, dia.AddDays(1))
                 ElseIf tipoLista = 7 Then
@@ -74,7 +78,7 @@ Partial Public Class frmListaImpreso
             Case 9
                 ' Los cargos de las reservas sin facturar de los alojados ese día; Importe lleva el IVA.
                 actualiza("SELECT l.Habitacion, l.Reserva, c.Nombre, c.Apellidos, l.Fecha, l.Descripcion, l.Cantidad, l.Importe " & _
-                    "FROM LineasCargo l INNER JOIN Reservas r ON r.ID=l.Reserva LEFT JOIN Clientes c ON c.CIF=r.IDCliente " & _
+                    "FROM LineasCargo l INNER JOIN Reservas r ON r.ID=l.Reserva LEFT JOIN Clientes c ON c.ID=(SELECT MIN(ID) FROM Clientes WHERE CIF=r.IDCliente) " & _
                     "WHERE r.Facturada=0 AND r.FechaIn<? AND r.FechaOut>=? ORDER BY l.Habitacion, l.Reserva, l.Fecha", dia.AddDays(1), dia)
                 tabla = dbDataSet.Tables(0)
                 If tabla.Rows.Count > 0 Then
@@ -111,23 +115,23 @@ Partial Public Class frmListaImpreso
         estilo.MappingName = nombreTabla
         Select Case tipoLista
             Case 6, 7, 8
-                columnaLista(estilo, "ID", 9, 50)
-                columnaLista(estilo, "NumHab", 58, 60)
-                columnaLista(estilo, "Nombre", 20, 110)
-                columnaLista(estilo, "Apellidos", 63, 150)
-                columnaLista(estilo, "FechaIn", 59, 80, "d")
-                columnaLista(estilo, "FechaOut", 60, 80, "d")
+                columnaLista(estilo, "ID", 9, 60)
+                columnaLista(estilo, "NumHab", 58, 75)
+                columnaLista(estilo, "Nombre", 20, 100)
+                columnaLista(estilo, "Apellidos", 63, 130)
+                columnaLista(estilo, "FechaIn", 59, 90, "d")
+                columnaLista(estilo, "FechaOut", 60, 90, "d")
                 columnaLista(estilo, "NumAdultos", 146, 60)
-                columnaLista(estilo, "NumNinos", 147, 60)
+                columnaLista(estilo, "NumNinos", 147, 50)
             Case 9
-                columnaLista(estilo, "Habitacion", 58, 60)
-                columnaLista(estilo, "Reserva", 9, 50)
-                columnaLista(estilo, "Nombre", 20, 90)
-                columnaLista(estilo, "Apellidos", 63, 120)
+                columnaLista(estilo, "Habitacion", 58, 75)
+                columnaLista(estilo, "Reserva", 9, 60)
+                columnaLista(estilo, "Nombre", 20, 80)
+                columnaLista(estilo, "Apellidos", 63, 110)
                 columnaLista(estilo, "Fecha", 69, 75, "d")
-                columnaLista(estilo, "Descripcion", 34, 150)
-                columnaLista(estilo, "Cantidad", 88, 55, "0.##")
-                columnaLista(estilo, "Importe", 125, 60, "0.00")
+                columnaLista(estilo, "Descripcion", 34, 130)
+                columnaLista(estilo, "Cantidad", 88, 65, "0.##")
+                columnaLista(estilo, "Importe", 125, 65, "0.00")
             Case Else
                 columnaLista(estilo, "Tipo", 31, 90)
                 columnaLista(estilo, "Numero", 28, 90)
