@@ -48,6 +48,8 @@ Partial Public Class frmDisponibilidad
             dgLista.TableStyles.Add(estilo)
         End If
         dgLista.DataSource = ds.Tables(0)
+        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
+        dgLista.Enabled = ds.Tables(0).Rows.Count > 0
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click

@@ -108,6 +108,8 @@ Partial Public Class frmListaImpreso
         tabla.AcceptChanges()
         If dgLista.TableStyles.Count = 0 Then cfgLista(tabla.TableName)
         dgLista.DataSource = tabla
+        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
+        dgLista.Enabled = tabla.Rows.Count > 0
     End Sub
 
     Public Sub cfgLista(ByVal nombreTabla As String)

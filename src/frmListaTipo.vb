@@ -46,6 +46,8 @@ Partial Public Class frmListaTipo
         End Select
         actualiza(criterio)
         dgLista.DataSource = dbDataSet.Tables(0)
+        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
+        dgLista.Enabled = dbDataSet.Tables(0).Rows.Count > 0
         cfgLista(dbDataSet.Tables(0).ToString)
     End Sub
 

@@ -77,10 +77,10 @@ Public Class frmProducts
             txtDes.Text = dt.Rows(0)("Nombre")
             txtPrecio.Text = dt.Rows(0)("PRECIO")
             cbIVA.Text = dt.Rows(0)("IVA")
-            ' Setting Checked raises CheckedChanged only when the value changes, and that handler
-            ' reloads the stock fields from this single-row result; when it does not change, the
-            ' stock fields keep their earlier values.
+            ' Setting Checked raises CheckedChanged only when the value changes, so the stock
+            ' fields are reloaded from this single-row result here as well, as cargaDatos does.
             chkControlStock.Checked = CBool(dt.Rows(0)("ControlaStocks"))
+            activaControlStock(chkControlStock.Checked)
 
             dt = Nothing
 
@@ -137,11 +137,12 @@ Public Class frmProducts
 
         If activado = True Then
 
-            ' Reads Stock and Consumible from the first row of whatever query last filled
-            ' dbDataSet, not from the form fields.
-            If IsDBNull(dbDataSet.Tables(0).Rows(0)("Stock")) = False Then
+            ' Reads Stock and Consumible from the loaded row of the item shown; an item not yet
+            ' saved has none and starts with a stock of 0.
+            Dim filas() As DataRow = dbDataSet.Tables(0).Select("id=" & Val(txtID.Text))
+            If filas.Length > 0 AndAlso IsDBNull(filas(0)("Stock")) = False Then
 
-                txtStock.Text = dbDataSet.Tables(0).Rows(0)("Stock")
+                txtStock.Text = filas(0)("Stock")
 
             Else
 
@@ -149,7 +150,7 @@ Public Class frmProducts
 
             End If
 
-            chkConsumible.Checked = CBool(dbDataSet.Tables(0).Rows(0)("Consumible"))
+            chkConsumible.Checked = filas.Length > 0 AndAlso CBool(filas(0)("Consumible"))
             chkConsumible.Enabled = True
             lblStock.Enabled = True
             txtStock.Enabled = True
@@ -249,6 +250,7 @@ Public Class frmProducts
         txtDes.Text = "-"
         txtPrecio.Text = 0
         cbIVA.Text = cbIVA.Items(0)
+        chkControlStock.Checked = False
         activaControlStock(False)
 
         txtDes.Focus()

@@ -54,6 +54,8 @@ Partial Public Class frmStatus
         Next
         ds.AcceptChanges()
         dgLista.DataSource = ds.Tables(0)
+        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
+        dgLista.Enabled = ds.Tables(0).Rows.Count > 0
         If listaConfigurada = False Then
             cfgLista(ds.Tables(0).ToString)
             listaConfigurada = True

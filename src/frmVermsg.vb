@@ -25,6 +25,8 @@ Partial Public Class frmVermsg
     Public Sub cargaDatos()
         actualiza("SELECT Fecha, Hora, Mensaje FROM Mensajes WHERE Reserva=? ORDER BY id", xReserva)
         dgLista.DataSource = dbDataSet.Tables(0)
+        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
+        dgLista.Enabled = dbDataSet.Tables(0).Rows.Count > 0
         cfgLista(dbDataSet.Tables(0).ToString)
         muestraMensaje()
     End Sub
