@@ -25,8 +25,7 @@ Partial Module General
     ' Contadores: la fila 1 de Contadores tiene el próximo número de cada documento.
 
     Private Function leeContador(ByVal campo As String) As Long
-        actualiza("SELECT * FROM Contadores WHERE id=1")
-        Return CLng(dbDataSet.Tables(0).Rows(0).Item(campo))
+        Return CLng(leeTabla("SELECT * FROM Contadores WHERE id=1").Rows(0).Item(campo))
     End Function
 
     Private Sub incContador(ByVal campo As String)
@@ -91,10 +90,8 @@ Partial Module General
         Dim precio, iva, total As Double
         Dim j As Short
 
-        actualiza("SELECT LinContrato.* FROM LinContrato, Habitacion WHERE LinContrato.Contrato=? AND LinContrato.TipoHab=Habitacion.TipoHab AND Habitacion.Numero=? AND LinContrato.Regimen=?", contrato, habitacion, regimen)
-        precios = dbDataSet.Tables(0)
-        actualiza("SELECT * FROM MesesTemporada")
-        meses = dbDataSet.Tables(0)
+        precios = leeTabla("SELECT LinContrato.* FROM LinContrato, Habitacion WHERE LinContrato.Contrato=? AND LinContrato.TipoHab=Habitacion.TipoHab AND Habitacion.Numero=? AND LinContrato.Regimen=?", contrato, habitacion, regimen)
+        meses = leeTabla("SELECT * FROM MesesTemporada")
         If tipoSerie = 0 Then iva = Lee_cfg("ivageneral")
 
         For j = 0 To dias - 1
@@ -150,27 +147,25 @@ Partial Module General
         Dim albaran As Boolean = False
         Dim base, total As Double
 
-        actualiza("SELECT * FROM CabFras WHERE Numero=? AND TextoSerie=? AND TipoDoc=?", numero, serie, tipoDoc)
-        If dbDataSet.Tables(0).Rows.Count = 0 And tipoDoc = 1 Then
+        Dim cabs As DataTable = leeTabla("SELECT * FROM CabFras WHERE Numero=? AND TextoSerie=? AND TipoDoc=?", numero, serie, tipoDoc)
+        If cabs.Rows.Count = 0 And tipoDoc = 1 Then
             albaran = True
-            actualiza("SELECT * FROM CabAlb WHERE Numero=?", numero)
+            cabs = leeTabla("SELECT * FROM CabAlb WHERE Numero=?", numero)
         End If
-        If dbDataSet.Tables(0).Rows.Count = 0 Then Exit Sub
-        cab = dbDataSet.Tables(0).Rows(0)
+        If cabs.Rows.Count = 0 Then Exit Sub
+        cab = cabs.Rows(0)
         If albaran Then
             titulo = lanDs.Tables(0).Rows(391).Item(idioma) & " " & numero
-            actualiza("SELECT * FROM LinAlb WHERE NumFra=? ORDER BY NumLinea", numero)
+            lineas = leeTabla("SELECT * FROM LinAlb WHERE NumFra=? ORDER BY NumLinea", numero)
         Else
             If tipoDoc = 0 Then
                 titulo = lanDs.Tables(0).Rows(86).Item(idioma) & " " & serie & " " & numero
             Else
                 titulo = lanDs.Tables(0).Rows(390).Item(idioma) & " " & serie & " " & numero
             End If
-            actualiza("SELECT * FROM LinFras WHERE NumFra=? AND TextoSerie=? AND TipoDoc=? ORDER BY NumLinea", numero, serie, tipoDoc)
+            lineas = leeTabla("SELECT * FROM LinFras WHERE NumFra=? AND TextoSerie=? AND TipoDoc=? ORDER BY NumLinea", numero, serie, tipoDoc)
         End If
-        lineas = dbDataSet.Tables(0)
-        actualiza("SELECT * FROM CFG WHERE id=1")
-        cfg = dbDataSet.Tables(0).Rows(0)
+        cfg = leeTabla("SELECT * FROM CFG WHERE id=1").Rows(0)
 
         Dim fichero As String = ficheroDocumento(titulo)
         Dim doc As Pdf.Document = abrePDF(fichero, cfg)
@@ -225,13 +220,10 @@ Partial Module General
         Dim cfg, rsv As DataRow
         Dim viajeros As DataTable
 
-        actualiza("SELECT * FROM PartesViajeros WHERE Reserva=? ORDER BY id", reserva)
-        viajeros = dbDataSet.Tables(0)
+        viajeros = leeTabla("SELECT * FROM PartesViajeros WHERE Reserva=? ORDER BY id", reserva)
         If viajeros.Rows.Count = 0 Then Exit Sub
-        actualiza("SELECT * FROM Reservas WHERE ID=?", reserva)
-        rsv = dbDataSet.Tables(0).Rows(0)
-        actualiza("SELECT * FROM CFG WHERE id=1")
-        cfg = dbDataSet.Tables(0).Rows(0)
+        rsv = leeTabla("SELECT * FROM Reservas WHERE ID=?", reserva).Rows(0)
+        cfg = leeTabla("SELECT * FROM CFG WHERE id=1").Rows(0)
 
         Dim fichero As String = ficheroDocumento(lanDs.Tables(0).Rows(394).Item(idioma) & " " & reserva)
         Dim doc As Pdf.Document = abrePDF(fichero, cfg)

@@ -14,8 +14,7 @@ Partial Module General
     ''' del estilo de la lista (cabecera, ancho y formato), en el orden de la lista; luego lo abre.
     ''' </summary>
     Public Sub imprimeLista(ByVal titulo As String, ByVal fecha As String, ByVal tabla As DataTable, ByVal estilo As DataGridTableStyle)
-        actualiza("SELECT * FROM CFG WHERE id=1")
-        Dim cfg As DataRow = dbDataSet.Tables(0).Rows(0)
+        Dim cfg As DataRow = leeTabla("SELECT * FROM CFG WHERE id=1").Rows(0)
         Dim fichero As String = ficheroDocumento(Trim(titulo & " " & fecha))
         Dim doc As Pdf.Document = abrePDF(fichero, cfg)
         datosHotel(doc, cfg)

@@ -190,8 +190,8 @@ Partial Module General
 
     '--- Búsquedas ----------------------------------------------------------------------------------
 
-    ' Lee sin tocar dbDataSet ni dsTmp.
-    Private Function leeTabla(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
+    ' Lee sin tocar dbDataSet ni dsTmp, que la pantalla que abre una lista puede seguir leyendo.
+    Public Function leeTabla(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
         Return leeDatos(ruta, sql, valores).Tables(0)
     End Function
 

@@ -83,6 +83,7 @@ Public Class frmAddLinea
         criterio = "SELECT * FROM LinContrato"
         actualiza(criterio)
         If compruebaCampos(Me) = False Then
+            MessageBox.Show(lanDs.Tables(0).Rows(102).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
             Exit Sub
         End If
 

@@ -65,6 +65,8 @@ Public Class frmCustomers
 	
     Public Sub cargaDatos()
         Dim contador, i, j As Short
+        ' Emptied first: deleting a guest loads the form again.
+        cmbTipoCli.Items.Clear() : cmdTipoDoc.Items.Clear() : cmbpais.Items.Clear() : cmbProv.Items.Clear()
         criterio = "SELECT * FROM TipoCli"
         actualiza(criterio)
         If dbDataSet.Tables(0).Rows.Count > 0 Then

@@ -67,20 +67,18 @@ Partial Public Class frmListaImpreso
                 criterio = "SELECT r.ID, r.NumHab, c.Nombre, c.Apellidos, r.FechaIn, r.FechaOut, r.NumAdultos, r.NumNinos " & _
                     "FROM Reservas r LEFT JOIN Clientes c ON c.ID=(SELECT MIN(ID) FROM Clientes WHERE CIF=r.IDCliente) WHERE "
                 If tipoLista = 6 Then
-                    actualiza(criterio & "r.FechaIn>=? AND r.FechaIn<? ORDER BY r.NumHab", dia, dia.AddDays(1))
+                    tabla = leeTabla(criterio & "r.FechaIn>=? AND r.FechaIn<? ORDER BY r.NumHab", dia, dia.AddDays(1))
                 ElseIf tipoLista = 7 Then
-                    actualiza(criterio & "r.FechaOut>=? AND r.FechaOut<? ORDER BY r.NumHab", dia, dia.AddDays(1))
+                    tabla = leeTabla(criterio & "r.FechaOut>=? AND r.FechaOut<? ORDER BY r.NumHab", dia, dia.AddDays(1))
                 Else
                     ' Alojado, como en el resto del programa: entrada <= día <= salida.
-                    actualiza(criterio & "r.FechaIn<? AND r.FechaOut>=? ORDER BY r.NumHab", dia.AddDays(1), dia)
+                    tabla = leeTabla(criterio & "r.FechaIn<? AND r.FechaOut>=? ORDER BY r.NumHab", dia.AddDays(1), dia)
                 End If
-                tabla = dbDataSet.Tables(0)
             Case 9
                 ' Los cargos de las reservas sin facturar de los alojados ese día; Importe lleva el IVA.
-                actualiza("SELECT l.Habitacion, l.Reserva, c.Nombre, c.Apellidos, l.Fecha, l.Descripcion, l.Cantidad, l.Importe " & _
+                tabla = leeTabla("SELECT l.Habitacion, l.Reserva, c.Nombre, c.Apellidos, l.Fecha, l.Descripcion, l.Cantidad, l.Importe " & _
                     "FROM LineasCargo l INNER JOIN Reservas r ON r.ID=l.Reserva LEFT JOIN Clientes c ON c.ID=(SELECT MIN(ID) FROM Clientes WHERE CIF=r.IDCliente) " & _
                     "WHERE r.Facturada=0 AND r.FechaIn<? AND r.FechaOut>=? ORDER BY l.Habitacion, l.Reserva, l.Fecha", dia.AddDays(1), dia)
-                tabla = dbDataSet.Tables(0)
                 If tabla.Rows.Count > 0 Then
                     Dim total As DataRow = tabla.NewRow
                     total("Descripcion") = lanDs.Tables(0).Rows(368).Item(idioma)
@@ -95,12 +93,10 @@ Partial Public Class frmListaImpreso
                 tabla.Columns.Add("Fecha", GetType(Date))
                 tabla.Columns.Add("FechaOut", GetType(Date))
                 tabla.Columns.Add("Importe", GetType(Double))
-                actualiza("SELECT ID, NumHab, FechaIn, FechaOut FROM Reservas WHERE IDCliente=?", IdCliente)
-                For Each r As DataRow In dbDataSet.Tables(0).Rows
+                For Each r As DataRow In leeTabla("SELECT ID, NumHab, FechaIn, FechaOut FROM Reservas WHERE IDCliente=?", IdCliente).Rows
                     tabla.Rows.Add(lanDs.Tables(0).Rows(9).Item(idioma), r("ID"), r("NumHab"), r("FechaIn"), r("FechaOut"), DBNull.Value)
                 Next
-                actualiza("SELECT TextoSerie, Numero, Fecha, ImporteIVAincl FROM CabFras WHERE CIFHuesped=? AND TipoDoc=0", IdCliente)
-                For Each f As DataRow In dbDataSet.Tables(0).Rows
+                For Each f As DataRow In leeTabla("SELECT TextoSerie, Numero, Fecha, ImporteIVAincl FROM CabFras WHERE CIFHuesped=? AND TipoDoc=0", IdCliente).Rows
                     tabla.Rows.Add(lanDs.Tables(0).Rows(86).Item(idioma), Trim(f("TextoSerie") & " " & f("Numero")), DBNull.Value, f("Fecha"), DBNull.Value, f("ImporteIVAincl"))
                 Next
                 tabla.DefaultView.Sort = "Fecha"

@@ -44,11 +44,11 @@ Partial Public Class frmListaTipo
             Case Else
                 criterio = "SELECT codigo, Descripcion FROM FormaPago ORDER BY codigo"
         End Select
-        actualiza(criterio)
-        dgLista.DataSource = dbDataSet.Tables(0)
+        Dim tabla As DataTable = leeTabla(criterio)
+        dgLista.DataSource = tabla
         ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = dbDataSet.Tables(0).Rows.Count > 0
-        cfgLista(dbDataSet.Tables(0).ToString)
+        dgLista.Enabled = tabla.Rows.Count > 0
+        cfgLista(tabla.ToString)
     End Sub
 
     Public Sub cfgLista(ByVal tabla As String)

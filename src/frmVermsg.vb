@@ -23,11 +23,11 @@ Partial Public Class frmVermsg
     End Sub
 
     Public Sub cargaDatos()
-        actualiza("SELECT Fecha, Hora, Mensaje FROM Mensajes WHERE Reserva=? ORDER BY id", xReserva)
-        dgLista.DataSource = dbDataSet.Tables(0)
+        Dim tabla As DataTable = leeTabla("SELECT Fecha, Hora, Mensaje FROM Mensajes WHERE Reserva=? ORDER BY id", xReserva)
+        dgLista.DataSource = tabla
         ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = dbDataSet.Tables(0).Rows.Count > 0
-        cfgLista(dbDataSet.Tables(0).ToString)
+        dgLista.Enabled = tabla.Rows.Count > 0
+        cfgLista(tabla.ToString)
         muestraMensaje()
     End Sub
 
