@@ -289,7 +289,7 @@ Public Class Form1
         Dim frm As New frmCargos
 
         ' The charges form starts cleared with only the room field editable. The date is fixed
-        ' to today; code, quantity and price stay disabled.
+        ' to today; code, quantity and price stay disabled until a room with a stay today is typed.
         borraFicha(frm)
         frm.txtHab.Enabled = True
         frm.txtFecha.Text = Today

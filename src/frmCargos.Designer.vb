@@ -214,6 +214,7 @@ Partial Public Class frmCargos
 		'
 		Me.dgLineas.DataMember = ""
 		Me.dgLineas.HeaderForeColor = System.Drawing.SystemColors.ControlText
+		Me.dgLineas.Enabled = False
 		Me.dgLineas.Location = New System.Drawing.Point(16, 128)
 		Me.dgLineas.Name = "dgLineas"
 		Me.dgLineas.ReadOnly = True

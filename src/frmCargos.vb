@@ -64,6 +64,10 @@ salir:
 				' was.
 				If rsv <> 0 Then
 					recargalista(rsv, txtHab.Text)
+					' Form1 opens the form with these three disabled until a stay is found.
+					txtCodigo.Enabled = True
+					txtQty.Enabled = True
+					txtPrecio.Enabled = True
 				Else
 					MessageBox.Show(lanDs.Tables(0).Rows(90).Item(idioma))
 				End If
@@ -86,6 +90,8 @@ salir:
 		' Single quotes are doubled so the room text stays inside the SQL literal.
 		criterio = "SELECT * FROM lineasCargo WHERE habitacion='" & Replace(habitacion, "'", "''") & "' and reserva=" & reserva
 		actualiza(criterio)
+		' El DataGrid de solo lectura de Mono falla al tomar o dejar el foco sin filas.
+		dgLineas.Enabled = dbDataSet.Tables(0).Rows.Count > 0
 		If dbDataSet.Tables(0).Rows.Count > 0 Then
 			dgLineas.DataSource = dbDataSet.Tables(0)
 			' The table style is added only on the first load, so the grid never gets a second
@@ -150,6 +156,7 @@ salir:
 		col.Width = 10
 		tsLineas.GridColumnStyles.Add(col)
 		dgLineas.TableStyles.Add(tsLineas)
+		dobleClicLista(tsLineas, AddressOf dgLineas_DoubleClick)
 
 	End Sub
 
@@ -202,8 +209,8 @@ salir:
 		' The code is upper-cased before the lookup, and the upper-cased form stays in the
 		' box.
 		txtCodigo.Text = UCase(txtCodigo.Text)
+		' buscoProducto already tells when the code is not found.
 		If buscoProducto(txtCodigo.Text, 2) = False Then
-			MessageBox.Show(lanDs.Tables(0).Rows(94).Item(idioma))
 		End If
 	End Sub
 
@@ -261,7 +268,7 @@ salir:
 				guardar_datos(a, ruta, "SELECT * FROM lineascargo", "NUEVO")
 			Else
 				a("linea") = lineaMod
-				criterio = "SELECT * FROM lineascargo WHERE reserva=" & CLng(lblRsv.Text) & " and linea=" & lineaMod
+				criterio = "SELECT * FROM lineascargo WHERE reserva=" & rsv & " and linea=" & lineaMod
 				guardar_datos(a, ruta, criterio, "MODIFICA")
 			End If
 			recargalista(rsv, txtHab.Text)
@@ -300,7 +307,7 @@ salir:
 
 	Public Sub cargalinea(ByVal linea As String)
 		' The line must exist, because Rows(0) is read with no row count check.
-		criterio = "SELECT * FROM LineasCargo WHERE reserva=" & CLng(lblRsv.Text) & " and  Linea=" & CLng(linea)
+		criterio = "SELECT * FROM LineasCargo WHERE reserva=" & rsv & " and  Linea=" & CLng(linea)
 		actualiza(criterio)
 		With dbDataSet.Tables(0)
 			txtCodigo.Text = .Rows(0).Item("cargo")
@@ -321,9 +328,9 @@ salir:
 	Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
 		' lineaMod is set only by a double-click on a line, which is also the only place
 		' cmdRemove becomes visible.
-		criterio = "DELETE * FROM LINEASCARGO where reserva=" & CLng(lblRsv.Text) & " and linea=" & lineaMod
+		criterio = "DELETE * FROM LINEASCARGO where reserva=" & rsv & " and linea=" & lineaMod
 		borrar_datos(ruta, criterio)
-		recargalista(CLng(lblRsv.Text), txtHab.Text)
+		recargalista(rsv, txtHab.Text)
 		txtCodigo.Text = ""
 		txtDes.Text = ""
 		txtPrecio.Text = CStr(0)

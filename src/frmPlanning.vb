@@ -98,7 +98,7 @@ Public Class frmPlanning
     End Sub
     Public Sub cargaReservas(ByVal anio As Short, ByVal numMes As Short, _
                              ByVal pagina As Short)
-        Dim cxpag As Short = 1
+        Dim cxpag As Short = 0
         txtNumMes.Text = numMes
         txtNumAnio.Text = anio
         Dim numDias As Short = DateTime.DaysInMonth(anio, numMes)
@@ -140,10 +140,10 @@ Public Class frmPlanning
         Dim num_reg As Short = dbDataSet.Tables(0).Rows.Count
         Dim num_reg_full As Short = num_reg
         ' cxpag becomes the index of the last page. For example, 23 rooms at 10 per page gives
-        ' cxpag = 2, and page 2 shows rooms 20 to 22.
+        ' cxpag = 2, and page 2 shows rooms 20 to 22; 20 rooms give cxpag = 1.
         If num_reg > HabxPag Then
             num_reg = HabxPag
-            cxpag = num_reg_full \ HabxPag
+            cxpag = (num_reg_full - 1) \ HabxPag
             Dim num_reg_fin As Short = num_reg_full Mod HabxPag
         End If
 

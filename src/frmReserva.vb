@@ -547,6 +547,8 @@ Public Class frmReserva
                 Me.Hide()
                 Me.Close()
             Else
+                '   vuelvo a poner los dias que estaban antes
+                rellenaDiasReservados(cmbNumHab.Text, fechaInTmp, DateDiff(DateInterval.Day, fechaInTmp, fechaOutTmp), CLng(lblReserva.Text), cbRegimen.Text)
                 MessageBox.Show(lanDs.Tables(0).Rows(110).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
                 Exit Sub
             End If
@@ -578,7 +580,7 @@ Public Class frmReserva
 
         'Formato correcto para la consulta de selected date
 
-        criterio = "SELECT * FROM DiasReservados WHERE (diareservado>=#" & finicio & "# and diareservado<=#" & destino & "#) and habitacion='" & habitacion & "' and NumReserva<>" & reserva & " AND estado=1"
+        criterio = "SELECT * FROM DiasReservados WHERE (diareservado>=#" & finicio & "# and diareservado<#" & destino & "#) and habitacion='" & habitacion & "' and NumReserva<>" & reserva & " AND estado=1"
         actualiza(criterio)
 
         If dbDataSet.Tables(0).Rows.Count > 0 Then

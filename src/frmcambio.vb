@@ -66,6 +66,8 @@ Public Class frmcambio
             End If
 
             Me.dgCambio.DataSource = ds.Tables(0)
+            ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
+            Me.dgCambio.Enabled = ds.Tables(0).Rows.Count > 0
 
         End If
 

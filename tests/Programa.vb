@@ -15,6 +15,7 @@ Public Module Programa
     Private dialogos As New Queue(Of Action(Of Form))
     Private vistos As New List(Of Form)
     Private conocidos As New List(Of Form)
+    Private fallo As Exception
     Private WithEvents reloj As Timer
 
     ''' <summary>
@@ -24,6 +25,7 @@ Public Module Programa
         Borra("\elriRo.mdb")
         Borra(cfgFile)
         Mensajes.Clear() : Respuestas.Clear() : dialogos.Clear() : vistos.Clear()
+        fallo = Nothing
         Return Rearranca()
     End Function
 
@@ -89,6 +91,11 @@ Public Module Programa
     Public Sub Abre(ByVal frm As Form, ByVal accion As Action(Of Form))
         AlAbrir(accion)
         frm.ShowDialog()
+        If fallo IsNot Nothing Then
+            Dim ex As Exception = fallo
+            fallo = Nothing
+            Throw New Exception(ex.Message, ex)
+        End If
     End Sub
 
     Private Sub reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles reloj.Tick
@@ -117,7 +124,15 @@ Public Module Programa
                 vistos.Add(f)
                 Dim accion As Action(Of Form) = dialogos.Dequeue()
                 ' Run from the dialog's own loop, so that boxes it opens are answered too.
-                f.BeginInvoke(New MethodInvoker(Sub() accion(f)))
+                ' A failure closes the dialog, so that the test goes on to report it.
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Try
+                                                        accion(f)
+                                                    Catch ex As Exception
+                                                        fallo = ex
+                                                        f.Close()
+                                                    End Try
+                                                End Sub))
             ElseIf aparte Then
                 vistos.Add(f)
                 f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
