@@ -21,6 +21,7 @@ Partial Module General
 
     ' Carpeta junto al programa donde se guardan los documentos impresos.
     Private Const carpetaDocumentos As String = "\Documentos"
+    Private salidaPDF As IO.Stream
 
     ' Contadores: la fila 1 de Contadores tiene el próximo número de cada documento.
 
@@ -208,7 +209,7 @@ Partial Module General
         totales.AddCell(celda(lanDs.Tables(0).Rows(393).Item(idioma), False, True))
         totales.AddCell(celda(Format(total, "0.00"), True, True))
         doc.Add(totales)
-        doc.Close()
+        cierraPDF(doc)
         Process.Start("xdg-open", """" & fichero & """")
     End Sub
 
@@ -258,7 +259,7 @@ Partial Module General
             doc.Add(New Pdf.Paragraph(" "))
             doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(395).Item(idioma) & ": ______________________________", letra(10)))
         Next
-        doc.Close()
+        cierraPDF(doc)
         Process.Start("xdg-open", """" & fichero & """")
     End Sub
 
@@ -276,7 +277,8 @@ Partial Module General
     ''' </summary>
     Private Function abrePDF(ByVal fichero As String, ByVal cfg As DataRow) As Pdf.Document
         Dim doc As New Pdf.Document(Pdf.PageSize.A4, 50, 50, 50, 60)
-        PdfWriter.GetInstance(doc, New IO.FileStream(fichero, IO.FileMode.Create))
+        salidaPDF = New IO.FileStream(fichero, IO.FileMode.Create)
+        PdfWriter.GetInstance(doc, salidaPDF)
         Dim pie As New Pdf.HeaderFooter(New Pdf.Phrase(cfg.Item("Publicidad"), letra(8)), False)
         pie.Border = Pdf.Rectangle.NO_BORDER
         pie.Alignment = Pdf.Element.ALIGN_CENTER
@@ -284,6 +286,14 @@ Partial Module General
         doc.Open()
         Return doc
     End Function
+
+    ''' <summary>
+    ''' Cierra el documento y su fichero, para que se pueda imprimir otra vez.
+    ''' </summary>
+    Private Sub cierraPDF(ByVal doc As Pdf.Document)
+        doc.Close()
+        salidaPDF.Close()
+    End Sub
 
     Private Sub datosHotel(ByVal doc As Pdf.Document, ByVal cfg As DataRow)
         doc.Add(New Pdf.Paragraph(cfg.Item("Nombre"), letra(14, Pdf.Font.BOLD)))

@@ -39,7 +39,7 @@ Partial Module General
             Next
         Next
         doc.Add(lista)
-        doc.Close()
+        cierraPDF(doc)
         ' Como en Documentos.vb, con el visor del escritorio: Mono no abre un documento con
         ' Process.Start(fichero).
         Process.Start("xdg-open", """" & fichero & """")

@@ -200,6 +200,7 @@ Public Class frmdoc
         ' The configurada flag keeps this style from being added to the grid more than once while
         ' the form is open.
         DGLineas.TableStyles.Add(TableStyle1)
+        dobleClicLista(TableStyle1, AddressOf DGLineas_DoubleClick)
         configurada = True
     End Sub
 
@@ -362,7 +363,9 @@ Public Class frmdoc
         End If
         ' The header is marked as changed even when the CIF text is the same as before.
         Me.cabModificada = True
-        If Me.tipoDoc = 1 Then
+        ' Mono also validates every box when the form closes, once it is hidden: no quote is
+        ' started then (nor one just invoiced started again).
+        If Me.tipoDoc = 1 And Me.Visible Then
             ' Same header creation as in cmdBuscar_Click, so a quote gets its header from
             ' whichever of the two runs first.
             criterio = "SELECT * FROM CabFras where (numero='" & textoSQL(Me.DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
@@ -413,7 +416,7 @@ Public Class frmdoc
             Me.txtDes.Text = .Rows(0).Item("descripcion")
             Me.txtQty.Text = .Rows(0).Item("Cantidad")
             Me.txtPrecio.Text = .Rows(0).Item("precio")
-            Me.txtImporte.Text = .Rows(0).Item("Importe")
+            Me.txtImporte.Text = .Rows(0).Item("ImporteIVA")
             Me.txtIVA.Text = .Rows(0).Item("IVA")
             Me.lineaMod = .Rows(0).Item("NumLinea")
         End With
@@ -494,8 +497,8 @@ Public Class frmdoc
             ' VAT.
             nuevoRegistro.Item("Importe") = StrToDouble(txtQty.Text) * StrToDouble(txtPrecio.Text)
             nuevoRegistro.Item("IVA") = StrToDouble(txtIVA.Text)
-            ' Importeiva is taken from txtImporte as last computed by a Validated handler, not
-            ' recomputed from the values stored above.
+            ' Importeiva is taken from txtImporte, as loaded with the line or last computed by a
+            ' Validated handler, not recomputed from the values stored above.
             nuevoRegistro.Item("Importeiva") = StrToDouble(txtImporte.Text)
             ' When a line was loaded by double-click the row keeps its old number lineaMod and
             ' replaces that line; otherwise it is added with the new number.
