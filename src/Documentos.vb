@@ -156,13 +156,13 @@ Partial Module General
         If cabs.Rows.Count = 0 Then Exit Sub
         cab = cabs.Rows(0)
         If albaran Then
-            titulo = lanDs.Tables(0).Rows(391).Item(idioma) & " " & numero
+            titulo = lanDs.Tables(0).Rows(300).Item(idioma) & " " & numero
             lineas = leeTabla("SELECT * FROM LinAlb WHERE NumFra=? ORDER BY NumLinea", numero)
         Else
             If tipoDoc = 0 Then
                 titulo = lanDs.Tables(0).Rows(86).Item(idioma) & " " & serie & " " & numero
             Else
-                titulo = lanDs.Tables(0).Rows(390).Item(idioma) & " " & serie & " " & numero
+                titulo = lanDs.Tables(0).Rows(299).Item(idioma) & " " & serie & " " & numero
             End If
             lineas = leeTabla("SELECT * FROM LinFras WHERE NumFra=? AND TextoSerie=? AND TipoDoc=? ORDER BY NumLinea", numero, serie, tipoDoc)
         End If
@@ -202,11 +202,11 @@ Partial Module General
         totales.WidthPercentage = 50
         totales.HorizontalAlignment = Pdf.Element.ALIGN_RIGHT
         totales.SpacingBefore = 10
-        totales.AddCell(celda(lanDs.Tables(0).Rows(392).Item(idioma), False))
+        totales.AddCell(celda(lanDs.Tables(0).Rows(301).Item(idioma), False))
         totales.AddCell(celda(Format(base, "0.00"), True))
         totales.AddCell(celda(lanDs.Tables(0).Rows(124).Item(idioma), False))
         totales.AddCell(celda(Format(total - base, "0.00"), True))
-        totales.AddCell(celda(lanDs.Tables(0).Rows(393).Item(idioma), False, True))
+        totales.AddCell(celda(lanDs.Tables(0).Rows(302).Item(idioma), False, True))
         totales.AddCell(celda(Format(total, "0.00"), True, True))
         doc.Add(totales)
         cierraPDF(doc)
@@ -226,12 +226,12 @@ Partial Module General
         rsv = leeTabla("SELECT * FROM Reservas WHERE ID=?", reserva).Rows(0)
         cfg = leeTabla("SELECT * FROM CFG WHERE id=1").Rows(0)
 
-        Dim fichero As String = ficheroDocumento(lanDs.Tables(0).Rows(394).Item(idioma) & " " & reserva)
+        Dim fichero As String = ficheroDocumento(lanDs.Tables(0).Rows(303).Item(idioma) & " " & reserva)
         Dim doc As Pdf.Document = abrePDF(fichero, cfg)
         For Each v As DataRow In viajeros.Rows
             If v IsNot viajeros.Rows(0) Then doc.NewPage()
             datosHotel(doc, cfg)
-            doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(394).Item(idioma), letra(13, Pdf.Font.BOLD)))
+            doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(303).Item(idioma), letra(13, Pdf.Font.BOLD)))
             doc.Add(New Pdf.Paragraph(" "))
             Dim tabla As New PdfPTable(New Single() {35, 65})
             tabla.WidthPercentage = 100
@@ -245,9 +245,9 @@ Partial Module General
             datoFicha(tabla, 63, v.Item("PrimerApellido") & " " & v.Item("SegundoApellido"))
             datoFicha(tabla, 20, v.Item("Nombre"))
             If v.Item("Sexo") = "M" Then
-                datoFicha(tabla, 396, lanDs.Tables(0).Rows(134).Item(idioma))
+                datoFicha(tabla, 305, lanDs.Tables(0).Rows(134).Item(idioma))
             Else
-                datoFicha(tabla, 396, lanDs.Tables(0).Rows(135).Item(idioma))
+                datoFicha(tabla, 305, lanDs.Tables(0).Rows(135).Item(idioma))
             End If
             datoFicha(tabla, 132, convierteTxtFecha(v.Item("FechaNac")))
             datoFicha(tabla, 122, v.Item("Nacionalidad"))
@@ -257,7 +257,7 @@ Partial Module General
             doc.Add(tabla)
             doc.Add(New Pdf.Paragraph(" "))
             doc.Add(New Pdf.Paragraph(" "))
-            doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(395).Item(idioma) & ": ______________________________", letra(10)))
+            doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(304).Item(idioma) & ": ______________________________", letra(10)))
         Next
         cierraPDF(doc)
         Process.Start("xdg-open", """" & fichero & """")

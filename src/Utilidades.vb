@@ -33,7 +33,7 @@ Partial Module General
     Private Const ficheroINEProv As String = "\INEProvincias.xml"
 
     ' Primera fila del idioma con los nombres de los meses (enero ... diciembre).
-    Private Const filaEnero As Short = 410
+    Private Const filaEnero As Short = 306
     Private Const letrasDNI As String = "TRWAGMYFPDXBNJZSQVHLCKE"
     ' Campos que pueden quedar vacíos en las fichas que pasan por compruebaCampos: fax, correo,
     ' web y logotipo del hotel y la publicidad de las facturas.

@@ -24,9 +24,9 @@ Partial Public Class frmDetalles
 
     Public Sub RellenaIdioma()
         Me.Text = lanDs.Tables(0).Rows(268).Item(idioma) & " - " & lanDs.Tables(0).Rows(273).Item(idioma)
-        lblDesde.Text = lanDs.Tables(0).Rows(361).Item(idioma)
-        lblHasta.Text = lanDs.Tables(0).Rows(362).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        lblDesde.Text = lanDs.Tables(0).Rows(292).Item(idioma)
+        lblHasta.Text = lanDs.Tables(0).Rows(293).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 
@@ -91,8 +91,8 @@ Partial Public Class frmDetalles
             estilo.MappingName = tabla.TableName
             columnaLista(estilo, "Codigo", 33, 60)
             columnaLista(estilo, "Residencia", 271, 180)
-            columnaLista(estilo, "Viajeros", 366, 110)
-            columnaLista(estilo, "Pernoctaciones", 367, 100)
+            columnaLista(estilo, "Viajeros", 296, 110)
+            columnaLista(estilo, "Pernoctaciones", 297, 100)
             dgLista.TableStyles.Add(estilo)
         End If
         dgLista.DataSource = tabla

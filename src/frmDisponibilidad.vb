@@ -25,7 +25,7 @@ Partial Public Class frmDisponibilidad
         Me.Text = lanDs.Tables(0).Rows(217).Item(idioma)
         lblDesde.Text = lanDs.Tables(0).Rows(59).Item(idioma)
         lblHasta.Text = lanDs.Tables(0).Rows(60).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class frmListaDatos
 
     Public Sub RellenaIdioma()
         Me.Text = lanDs.Tables(0).Rows(157).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 

@@ -26,8 +26,8 @@ Partial Public Class frmListaDocs
             Me.Text = lanDs.Tables(0).Rows(8).Item(idioma)
         End If
         cmdAdd.Visible = (tipoLista = 12)
-        cmdAdd.Text = lanDs.Tables(0).Rows(332).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        cmdAdd.Text = lanDs.Tables(0).Rows(289).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 

@@ -41,12 +41,12 @@ Partial Public Class frmListaImpreso
             Case 9
                 Me.Text = lanDs.Tables(0).Rows(225).Item(idioma)
             Case Else
-                Me.Text = lanDs.Tables(0).Rows(369).Item(idioma) & " " & xNombre & " " & xApellido
+                Me.Text = lanDs.Tables(0).Rows(298).Item(idioma) & " " & xNombre & " " & xApellido
                 lblFecha.Visible = False
                 txtFecha.Visible = False
         End Select
         lblFecha.Text = lanDs.Tables(0).Rows(69).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(360).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(291).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class frmListaImpreso
                     "WHERE r.Facturada=0 AND r.FechaIn<? AND r.FechaOut>=? ORDER BY l.Habitacion, l.Reserva, l.Fecha", dia.AddDays(1), dia)
                 If tabla.Rows.Count > 0 Then
                     Dim total As DataRow = tabla.NewRow
-                    total("Descripcion") = lanDs.Tables(0).Rows(368).Item(idioma)
+                    total("Descripcion") = lanDs.Tables(0).Rows(302).Item(idioma)
                     total("Importe") = tabla.Compute("SUM(Importe)", "")
                     tabla.Rows.Add(total)
                 End If

@@ -21,8 +21,8 @@ Partial Public Class frmListaRsv
 
     Public Sub RellenaIdioma()
         Me.Text = lanDs.Tables(0).Rows(58).Item(idioma) & " " & Habitacion & " - " & Fecha.ToShortDateString
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
-        cmdAdd.Text = lanDs.Tables(0).Rows(331).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
+        cmdAdd.Text = lanDs.Tables(0).Rows(288).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 

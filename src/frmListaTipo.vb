@@ -29,7 +29,7 @@ Partial Public Class frmListaTipo
             Case 6
                 Me.Text = lanDs.Tables(0).Rows(167).Item(idioma)
         End Select
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 

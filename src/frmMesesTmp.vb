@@ -26,7 +26,7 @@ Partial Public Class frmMesesTmp
     End Sub
     Public Sub RellenaIdioma()
         Me.Text = lanDs.Tables(0).Rows(16).Item(idioma)
-        lblMes.Text = lanDs.Tables(0).Rows(301).Item(idioma)
+        lblMes.Text = lanDs.Tables(0).Rows(286).Item(idioma)
         lblTemporada.Text = lanDs.Tables(0).Rows(15).Item(idioma)
     End Sub
 
@@ -80,7 +80,7 @@ Partial Public Class frmMesesTmp
         cfgFecha = New DataGridTextBoxColumn
         With cfgFecha
             .MappingName = "Mes"
-            .HeaderText = lanDs.Tables(0).Rows(301).Item(idioma)
+            .HeaderText = lanDs.Tables(0).Rows(286).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 25
             .ReadOnly = True
@@ -89,7 +89,7 @@ Partial Public Class frmMesesTmp
         cfgFecha = New DataGridTextBoxColumn
         With cfgFecha
             .MappingName = "Nombre"
-            .HeaderText = lanDs.Tables(0).Rows(301).Item(idioma)
+            .HeaderText = lanDs.Tables(0).Rows(286).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 70
             .ReadOnly = True

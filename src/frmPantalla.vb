@@ -20,7 +20,7 @@ Partial Public Class frmPantalla
     End Sub
     Public Sub RellenaIdioma()
         Me.Text = lanDs.Tables(0).Rows(277).Item(idioma)
-        lblHabxPag.Text = lanDs.Tables(0).Rows(300).Item(idioma)
+        lblHabxPag.Text = lanDs.Tables(0).Rows(285).Item(idioma)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click

@@ -22,8 +22,8 @@ Partial Public Class frmStats
 
     Public Sub RellenaIdioma()
         Me.Text = lanDs.Tables(0).Rows(268).Item(idioma) & " - " & lanDs.Tables(0).Rows(219).Item(idioma)
-        lblAnio.Text = lanDs.Tables(0).Rows(363).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        lblAnio.Text = lanDs.Tables(0).Rows(294).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 
@@ -66,9 +66,9 @@ Partial Public Class frmStats
         If dgLista.TableStyles.Count = 0 Then
             Dim estilo As New DataGridTableStyle
             estilo.MappingName = tabla.TableName
-            columnaLista(estilo, "Mes", 364, 100)
+            columnaLista(estilo, "Mes", 286, 100)
             columnaLista(estilo, "Noches", 61, 60)
-            columnaLista(estilo, "Ocupacion", 365, 80, "0.0")
+            columnaLista(estilo, "Ocupacion", 295, 80, "0.0")
             columnaLista(estilo, "Importe", 71, 100, "0.00")
             columnaLista(estilo, "ImporteIVAincl", 125, 100, "0.00")
             dgLista.TableStyles.Add(estilo)

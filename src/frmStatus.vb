@@ -20,10 +20,10 @@ Partial Public Class frmStatus
     End Sub
 
     Public Sub RellenaIdioma()
-        Me.Text = lanDs.Tables(0).Rows(333).Item(idioma)
+        Me.Text = lanDs.Tables(0).Rows(290).Item(idioma)
         lblNumero.Text = lanDs.Tables(0).Rows(28).Item(idioma)
         lblEstado.Text = lanDs.Tables(0).Rows(32).Item(idioma)
-        cmdOk.Text = lanDs.Tables(0).Rows(330).Item(idioma)
+        cmdOk.Text = lanDs.Tables(0).Rows(287).Item(idioma)
         cmdCancel.Text = lanDs.Tables(0).Rows(5).Item(idioma)
     End Sub
 
