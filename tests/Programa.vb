@@ -22,6 +22,10 @@ Public Module Programa
     ''' A new installation: no database and no settings file; then Form1 as the program opens it.
     ''' </summary>
     Public Function Arranca() As Form1
+        ' What earlier tests left is finalized now, while this thread waits: libgdiplus does not
+        ' bear the finalizer freeing its objects while this thread draws.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Borra("\elriRo.mdb")
         Borra(cfgFile)
         Mensajes.Clear() : Respuestas.Clear() : dialogos.Clear() : vistos.Clear()
@@ -103,13 +107,16 @@ Public Module Programa
         For Each f As Form In Application.OpenForms
             abiertos.Add(f)
         Next
-        ' A dialog is disposed once it has closed, while its owner still stands: left to the
+        ' A dialog loses its owner once seen, and is disposed once it has closed: left to the
         ' finalizer, Mono lays out the owner, which may be finalized already, and ends the run.
         For Each f As Form In conocidos.ToArray()
             If Not abiertos.Contains(f) Then conocidos.Remove(f) : f.Dispose()
         Next
         For Each f As Form In abiertos
-            If f.Modal AndAlso Not conocidos.Contains(f) Then conocidos.Add(f)
+            If f.Modal AndAlso Not conocidos.Contains(f) Then
+                conocidos.Add(f)
+                f.Owner = Nothing
+            End If
             If Not f.Modal OrElse vistos.Contains(f) OrElse Not f.IsHandleCreated Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 vistos.Add(f)
