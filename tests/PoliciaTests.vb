@@ -122,6 +122,7 @@ Public Class PoliciaTests
                     partes.Button1.PerformClick()
                     partes.Close()
                 End Sub)
+        Dim hora As String = Now.ToString("HHmm")
         principal.btnGestion.PerformClick()
         principal.btnPolicia.PerformClick()
 
@@ -129,6 +130,8 @@ Public Class PoliciaTests
         Dim lineas() As String = IO.File.ReadAllLines(IO.Path.Combine(destino, "H290000001.001"))
         Assert.Equal("1|H290000001||" & ConvierteFecha(Today), lineas(0).Substring(0, 22))
         Assert.EndsWith("|2", lineas(0))
+        ' La hora del envío, como HHmm.
+        Assert.InRange(lineas(0).Split("|"c)(4), hora, Now.ToString("HHmm"))
         Assert.Equal("2|12345678Z||D|20200101|PEREZ|RUIZ|JUAN|M|19800505|ESPANA|20261215", lineas(1))
         Assert.Equal("2||X1234567L|P|20200201|SMITH||ANNE|F|19700201|REINO UNIDO|20261215", lineas(2))
         Assert.Equal(3, lineas.Length)
