@@ -6,7 +6,7 @@ Imports Pdf = iTextSharp.text
 
 ''' <summary>
 ''' Contadores de los documentos, series de factura, precio de las estancias y documentos
-''' impresos: facturas, proformas, albaranes y fichas de viajeros, en PDF.
+''' impresos: facturas, proformas, albaranes, fichas de viajeros y listados, en PDF.
 ''' </summary>
 Partial Module General
     ''' <summary>
@@ -209,8 +209,7 @@ Partial Module General
         totales.AddCell(celda(lanDs.Tables(0).Rows(302).Item(idioma), False, True))
         totales.AddCell(celda(Format(total, "0.00"), True, True))
         doc.Add(totales)
-        cierraPDF(doc)
-        Process.Start("xdg-open", """" & fichero & """")
+        cierraPDF(doc, fichero)
     End Sub
 
     ''' <summary>
@@ -259,10 +258,42 @@ Partial Module General
             doc.Add(New Pdf.Paragraph(" "))
             doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(304).Item(idioma) & ": ______________________________", letra(10)))
         Next
-        cierraPDF(doc)
-        Process.Start("xdg-open", """" & fichero & """")
+        cierraPDF(doc, fichero)
     End Sub
 
+    ''' <summary>
+    ''' Imprime una lista (frmListaImpreso) como los documentos del programa: un PDF en su carpeta,
+    ''' con los datos del hotel, el título, el día listado si lo hay y una tabla con las columnas
+    ''' del estilo de la lista (cabecera, ancho y formato), en el orden de la lista; luego lo abre.
+    ''' </summary>
+    Public Sub imprimeLista(ByVal titulo As String, ByVal fecha As String, ByVal tabla As DataTable, ByVal estilo As DataGridTableStyle)
+        Dim cfg As DataRow = leeTabla("SELECT * FROM CFG WHERE id=1").Rows(0)
+        Dim fichero As String = ficheroDocumento(Trim(titulo & " " & fecha))
+        Dim doc As Pdf.Document = abrePDF(fichero, cfg)
+        datosHotel(doc, cfg)
+        doc.Add(New Pdf.Paragraph(titulo, letra(13, Pdf.Font.BOLD)))
+        If fecha <> "" Then doc.Add(New Pdf.Paragraph(lanDs.Tables(0).Rows(69).Item(idioma) & ": " & fecha, letra(10)))
+        doc.Add(New Pdf.Paragraph(" "))
+
+        Dim anchos As New List(Of Single)
+        For Each col As DataGridTextBoxColumn In estilo.GridColumnStyles
+            anchos.Add(col.Width)
+        Next
+        Dim lista As New PdfPTable(anchos.ToArray())
+        lista.WidthPercentage = 100
+        lista.HeaderRows = 1
+        For Each col As DataGridTextBoxColumn In estilo.GridColumnStyles
+            lista.AddCell(celda(col.HeaderText, tabla.Columns(col.MappingName).DataType IsNot GetType(String), True))
+        Next
+        For Each fila As DataRowView In tabla.DefaultView
+            For Each col As DataGridTextBoxColumn In estilo.GridColumnStyles
+                Dim valor As Object = fila(col.MappingName)
+                lista.AddCell(celda(If(IsDBNull(valor), "", Format(valor, col.Format)), tabla.Columns(col.MappingName).DataType IsNot GetType(String)))
+            Next
+        Next
+        doc.Add(lista)
+        cierraPDF(doc, fichero)
+    End Sub
     ''' <summary>
     ''' Fichero del documento en la carpeta de documentos junto al programa, que se crea si falta.
     ''' </summary>
@@ -288,11 +319,13 @@ Partial Module General
     End Function
 
     ''' <summary>
-    ''' Cierra el documento y su fichero, para que se pueda imprimir otra vez.
+    ''' Cierra el documento y su fichero, para que se pueda imprimir otra vez, y lo abre con el
+    ''' visor del escritorio: Mono no abre un documento con Process.Start(fichero).
     ''' </summary>
-    Private Sub cierraPDF(ByVal doc As Pdf.Document)
+    Private Sub cierraPDF(ByVal doc As Pdf.Document, ByVal fichero As String)
         doc.Close()
         salidaPDF.Close()
+        Process.Start("xdg-open", """" & fichero & """")
     End Sub
 
     Private Sub datosHotel(ByVal doc As Pdf.Document, ByVal cfg As DataRow)

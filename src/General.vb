@@ -18,7 +18,7 @@ Partial Module General
     ''' <summary>
     ''' El esquema de la base de datos, junto al programa.
     ''' </summary>
-    Public esquema As String = "\elriRo.sql"
+    Private Const esquema As String = "\elriRo.sql"
 
     ' Idioma: los textos de cada pantalla son filas de lanDs, en la columna idioma.
     Public lanDs As New DataSet
@@ -47,7 +47,7 @@ Partial Module General
     ''' Pasa el SQL de Jet al de SQLite: las fechas #MM/dd/yy# y #MM/dd/yyyy# al texto con que
     ''' se guardan (yyyy-MM-dd HH:mm:ss) y DELETE * FROM a DELETE FROM.
     ''' </summary>
-    Public Function traduceSQL(ByVal sql As String) As String
+    Private Function traduceSQL(ByVal sql As String) As String
         sql = Regex.Replace(sql, "#(\d{1,2})/(\d{1,2})/(\d{2}|\d{4})#", AddressOf fechaJet)
         Return Regex.Replace(sql, "DELETE\s+\*\s+FROM", "DELETE FROM", RegexOptions.IgnoreCase)
     End Function

@@ -18,6 +18,15 @@ Partial Module General
     End Sub
 
     ''' <summary>
+    ''' Pone la tabla en la lista. Sin filas la lista queda desactivada: el DataGrid de solo
+    ''' lectura de Mono falla al tomar o dejar el foco vacío.
+    ''' </summary>
+    Public Sub enlazaLista(ByVal lista As DataGrid, ByVal tabla As DataTable)
+        lista.DataSource = tabla
+        lista.Enabled = tabla.Rows.Count > 0
+    End Sub
+
+    ''' <summary>
     ''' El doble clic en una celda de la lista le llega a la caja de texto de su columna, no a la
     ''' lista: se lo pasa a manejador.
     ''' </summary>

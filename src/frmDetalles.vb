@@ -95,9 +95,7 @@ Partial Public Class frmDetalles
             columnaLista(estilo, "Pernoctaciones", 297, 100)
             dgLista.TableStyles.Add(estilo)
         End If
-        dgLista.DataSource = tabla
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = tabla.Rows.Count > 0
+        enlazaLista(dgLista, tabla)
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click

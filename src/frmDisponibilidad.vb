@@ -47,9 +47,7 @@ Partial Public Class frmDisponibilidad
             columnaLista(estilo, "Tipo", 3, 200)
             dgLista.TableStyles.Add(estilo)
         End If
-        dgLista.DataSource = ds.Tables(0)
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = ds.Tables(0).Rows.Count > 0
+        enlazaLista(dgLista, ds.Tables(0))
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click

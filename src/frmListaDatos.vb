@@ -40,7 +40,6 @@ Partial Public Class frmListaDatos
     ''' Deja la estancia elegida en xReserva, xHab, xNombre y xApellido y cierra.
     ''' </summary>
     Private Sub eligeFila()
-        If CType(dgLista.DataSource, DataTable).Rows.Count = 0 Then Exit Sub
         Dim fila As Integer = dgLista.CurrentCell.RowNumber
         xReserva = CStr(dgLista.Item(fila, 0))
         xHab = CStr(dgLista.Item(fila, 1))

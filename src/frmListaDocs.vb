@@ -37,9 +37,7 @@ Partial Public Class frmListaDocs
     ''' </summary>
     Public Sub cargaDatos()
         actualiza("SELECT Numero, TextoSerie, Fecha, NomHuesped, ImporteIVAincl FROM CabFras WHERE TipoDoc=? ORDER BY TextoSerie, Numero", tipoDocumento())
-        dgLista.DataSource = dbDataSet.Tables(0)
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = dbDataSet.Tables(0).Rows.Count > 0
+        enlazaLista(dgLista, dbDataSet.Tables(0))
         If listaConfigurada = False Then
             cfgLista(dbDataSet.Tables(0).ToString)
             listaConfigurada = True

@@ -103,9 +103,7 @@ Partial Public Class frmListaImpreso
         End Select
         tabla.AcceptChanges()
         If dgLista.TableStyles.Count = 0 Then cfgLista(tabla.TableName)
-        dgLista.DataSource = tabla
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = tabla.Rows.Count > 0
+        enlazaLista(dgLista, tabla)
     End Sub
 
     Public Sub cfgLista(ByVal nombreTabla As String)

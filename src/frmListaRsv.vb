@@ -68,7 +68,6 @@ Partial Public Class frmListaRsv
     End Sub
 
     Private Sub eligeFila()
-        If CType(dgLista.DataSource, DataTable).Rows.Count = 0 Then Exit Sub
         abreFicha(CLng(dgLista.Item(dgLista.CurrentCell.RowNumber, 0)))
     End Sub
 

@@ -45,9 +45,7 @@ Partial Public Class frmListaTipo
                 criterio = "SELECT codigo, Descripcion FROM FormaPago ORDER BY codigo"
         End Select
         Dim tabla As DataTable = leeTabla(criterio)
-        dgLista.DataSource = tabla
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = tabla.Rows.Count > 0
+        enlazaLista(dgLista, tabla)
         cfgLista(tabla.ToString)
     End Sub
 

@@ -74,8 +74,6 @@ Partial Public Class frmStats
             dgLista.TableStyles.Add(estilo)
         End If
         dgLista.DataSource = tabla
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = tabla.Rows.Count > 0
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click

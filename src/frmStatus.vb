@@ -53,9 +53,7 @@ Partial Public Class frmStatus
             ds.Tables(0).Rows.Add(fila)
         Next
         ds.AcceptChanges()
-        dgLista.DataSource = ds.Tables(0)
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = ds.Tables(0).Rows.Count > 0
+        enlazaLista(dgLista, ds.Tables(0))
         If listaConfigurada = False Then
             cfgLista(ds.Tables(0).ToString)
             listaConfigurada = True

@@ -41,13 +41,11 @@ Partial Public Class frmTipoCli
     ''' </summary>
     Public Sub actualizaLista()
         actualiza("SELECT id, Descripcion, Descuento FROM TipoCli")
-        ListaHab.DataSource = dbDataSet.Tables(0)
+        enlazaLista(ListaHab, dbDataSet.Tables(0))
         If listaConfigurada = False Then
             cfgLista(dbDataSet.Tables(0).ToString)
             listaConfigurada = True
         End If
-        ' Mono's DataGrid fails when an empty list takes the focus.
-        ListaHab.Enabled = dbDataSet.Tables(0).Rows.Count > 0
         If dbDataSet.Tables(0).Rows.Count > 0 Then
             RellenaTipo(ListaHab.Item(0, 0))
         Else

@@ -24,9 +24,7 @@ Partial Public Class frmVermsg
 
     Public Sub cargaDatos()
         Dim tabla As DataTable = leeTabla("SELECT Fecha, Hora, Mensaje FROM Mensajes WHERE Reserva=? ORDER BY id", xReserva)
-        dgLista.DataSource = tabla
-        ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-        dgLista.Enabled = tabla.Rows.Count > 0
+        enlazaLista(dgLista, tabla)
         cfgLista(tabla.ToString)
         muestraMensaje()
     End Sub

@@ -65,9 +65,7 @@ Public Class frmcambio
                 ds = buscaHabDisponibles(fechaIn, fechaOut, Me.txtNumHab.Text)
             End If
 
-            Me.dgCambio.DataSource = ds.Tables(0)
-            ' El DataGrid de solo lectura de Mono falla al tomar el foco sin filas.
-            Me.dgCambio.Enabled = ds.Tables(0).Rows.Count > 0
+            enlazaLista(Me.dgCambio, ds.Tables(0))
 
         End If
 

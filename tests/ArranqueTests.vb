@@ -7,10 +7,6 @@ Option Explicit On
 ''' </summary>
 Public Class ArranqueTests
 
-    Private Shared Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
-    End Function
-
     Private Shared Function Seg() As DataRow
         actualiza("SELECT * FROM Seg WHERE id=1")
         Return dbDataSet.Tables(0).Rows(0)

@@ -8,36 +8,12 @@ Option Explicit On
 ''' </summary>
 Public Class ComercialTests
 
-    Private Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
-    Private Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
-    End Function
-
     ''' <summary>Arranca en una instalación nueva y entra en el grupo Gestión.</summary>
     Private Function Gestion() As Form1
         Dim f1 As Form1 = Arranca()
         f1.btnGestion.PerformClick()
         Return f1
     End Function
-
-    ''' <summary>Pulsa la tesela; accion trabaja la pantalla que abre, que luego se cierra.</summary>
-    Private Sub Pulsa(ByVal boton As Button, ByVal accion As Action(Of Form))
-        AlAbrir(Sub(f)
-                    accion(f)
-                    f.Close()
-                End Sub)
-        boton.PerformClick()
-        ' Unos tics del reloj de Programa, que desecha los diálogos ya cerrados: dejados al
-        ' finalizador, Mono termina la ejecución de las pruebas (GDI+ InvalidParameter).
-        For i As Integer = 1 To 3
-            Threading.Thread.Sleep(60)
-            Application.DoEvents()
-        Next
-    End Sub
 
     ''' <summary>El clic del usuario en una fila de las líneas del contrato; accion trabaja la línea.</summary>
     Private Sub ClicLinea(ByVal c As frmContrato, ByVal fila As Integer, ByVal accion As Action(Of Form))

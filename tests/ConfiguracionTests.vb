@@ -8,29 +8,6 @@ Option Explicit On
 ''' </summary>
 Public Class ConfiguracionTests
 
-    Private Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
-    Private Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
-    End Function
-
-    ''' <summary>El programa arranca otra vez sobre la misma instalación.</summary>
-    Private Function Rearranca() As Form1
-        lanDs = New DataSet : idioma = "ES"
-        Dim frm As New Form1
-        frm.Show()
-        Application.DoEvents()
-        Return frm
-    End Function
-
-    ''' <summary>El clic del usuario sobre un control que no es un botón.</summary>
-    Private Sub Clic(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub CadaTeselaAbreSuPantallaOSuGrupoYAtrasVuelve()
         Dim f1 As Form1 = Arranca()
@@ -97,7 +74,7 @@ Public Class ConfiguracionTests
                                     If c.Text = "Open" Then CType(c, Button).PerformClick()
                                 Next
                             End Sub)
-                    Clic(h.PictureBox1)
+                    Dispara(h.PictureBox1, "OnClick")
                     h.chkGesthotel.Checked = True
                     h.cmdOk.PerformClick()
                 End Sub)
@@ -133,12 +110,12 @@ Public Class ConfiguracionTests
                     r.cmbEstado.SelectedIndex = 3
                     r.cmdOk.PerformClick()
                     r.ListaHab.CurrentCell = New DataGridCell(1, 0)
-                    Clic(r.ListaHab)
+                    Dispara(r.ListaHab, "OnClick")
                     elegida = r.txtNumero.Text & " " & r.cmbEstado.Text
                     r.txtZona.Text = "Norte"
                     r.cmdOk.PerformClick()
                     r.ListaHab.CurrentCell = New DataGridCell(0, 0)
-                    Clic(r.ListaHab)
+                    Dispara(r.ListaHab, "OnClick")
                     Respuestas.Enqueue(DialogResult.Yes)
                     r.Button2.PerformClick()
                     r.Close()
@@ -213,7 +190,7 @@ Public Class ConfiguracionTests
                     v.txtPorc.Text = "4"
                     v.cmdOk.PerformClick()
                     v.ListaHab.CurrentCell = New DataGridCell(1, 0)
-                    Clic(v.ListaHab)
+                    Dispara(v.ListaHab, "OnClick")
                     Respuestas.Enqueue(DialogResult.Yes)
                     v.Button2.PerformClick()
                     v.Close()

@@ -24,11 +24,6 @@ Public Class DocumentosTests
         If IO.Directory.Exists(carpeta) Then IO.Directory.Delete(carpeta, True)
     End Sub
 
-    Private Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
     ''' <summary>Una reserva nueva, como la abre el planning en un día libre; da su número.</summary>
     Private Function Reserva(ByVal hab As String, ByVal fechaIn As Date, ByVal noches As Integer, ByVal cif As String, ByVal contrato As String) As Long
         NuevaReserva = True

@@ -7,11 +7,6 @@ Option Explicit On
 ''' </summary>
 Public Class FacturasTests
 
-    Private Shared Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
     ''' <summary>El doble clic del usuario en la fila de una línea del documento.</summary>
     Private Shared Sub DobleClic(ByVal doc As frmdoc, ByVal fila As Integer)
         doc.DGLineas.CurrentCell = New DataGridCell(fila, 0)

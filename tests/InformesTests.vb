@@ -60,18 +60,13 @@ Public Class InformesTests
                     v.txtFechaExp.Text = "01/01/2020"
                     v.txtFechaNac.Text = "01/01/1980"
                     v.cmbPaisRes.Text = pais
-                    Valida(v.cmbPaisRes)
+                    Dispara(v.cmbPaisRes, "OnValidated")
                     v.cmbProv.Text = provincia
-                    Valida(v.cmbProv)
+                    Dispara(v.cmbProv, "OnValidated")
                     v.cmdOk.PerformClick()
                 End Sub)
         f.cmdPartes.PerformClick()
         f.Button3.PerformClick()
-    End Sub
-
-    ''' <summary>Lo que pasa al dejar el control, como al elegir en la lista y salir de ella.</summary>
-    Private Shared Sub Valida(ByVal c As Control)
-        GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
     Private Shared Function Lista(ByVal f As Form) As DataTable
@@ -92,15 +87,6 @@ Public Class InformesTests
         If TypeOf valor Is Date Then Return CDate(valor).ToShortDateString
         Return valor & ""
     End Function
-
-    ''' <summary>Abre la pantalla del botón de Form1 y la trabaja con accion.</summary>
-    Private Shared Sub Pulsa(ByVal boton As Button, ByVal accion As Action(Of Form))
-        AlAbrir(Sub(f)
-                    accion(f)
-                    f.Close()
-                End Sub)
-        boton.PerformClick()
-    End Sub
 
     <Fact>
     Public Sub MensualCuentaLasNochesYLaOcupacionDeCadaMesYLoFacturado()

@@ -13,11 +13,6 @@ Public Class ListasTests
         CType(lista.Controls("cmdOk"), Button).PerformClick()
     End Sub
 
-    Private Shared Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
     <Fact>
     Public Sub ClienteElegidoRellenaLaFichaDeClientes()
         Arranca()

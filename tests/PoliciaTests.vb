@@ -7,15 +7,6 @@ Option Explicit On
 ''' </summary>
 Public Class PoliciaTests
 
-    Private Shared Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
-    End Function
-
-    Private Shared Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
     ''' <summary>La reserva 5 de la habitación 101, de Juan Pérez Ruiz, para adultos personas.</summary>
     Private Shared Sub Reserva(ByVal adultos As Integer)
         Ejecomand("INSERT INTO Habitacion (Numero, TipoHab) VALUES (101, 1)")

@@ -79,6 +79,31 @@ Public Module Programa
         Return p.ExitCode & ":" & salida
     End Function
 
+    ''' <summary>Clicks the button; accion works the screen it opens, which is closed afterwards.</summary>
+    Public Sub Pulsa(ByVal boton As Button, ByVal accion As Action(Of Form))
+        AlAbrir(Sub(f)
+                    accion(f)
+                    f.Close()
+                End Sub)
+        boton.PerformClick()
+    End Sub
+
+    ''' <summary>What the user does on a control: "OnClick", "OnValidated", "OnLostFocus"...</summary>
+    Public Sub Dispara(ByVal c As Control, ByVal evento As String)
+        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The first value the query gives.</summary>
+    Public Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
+        actualiza(sql, valores)
+        Return dbDataSet.Tables(0).Rows(0).Item(0)
+    End Function
+
+    ''' <summary>The text of that row of the language table.</summary>
+    Public Function Texto(ByVal fila As Integer) As String
+        Return lanDs.Tables(0).Rows(fila).Item(idioma)
+    End Function
+
     Public Sub Borra(ByVal fichero As String)
         IO.File.Delete((Application.StartupPath & fichero).Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub

@@ -9,20 +9,6 @@ Option Explicit On
 ''' </summary>
 Public Class ReglasTests
 
-    Private Shared Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
-    End Function
-
-    Private Shared Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
-    ''' <summary>Lo que pasa al dejar el control.</summary>
-    Private Shared Sub Valida(ByVal c As Control)
-        GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub UnDNISinLetraSeCompletaConSuLetraYOtroDocumentoQuedaComoSeEscribe()
         Arranca()
@@ -40,7 +26,7 @@ Public Class ReglasTests
         ' mayúsculas. Con el documento se encuentra el cliente.
         For Each escrito As String In New String() {"1234567", "x1234567l"}
             r.txtCIF.Text = escrito
-            Valida(r.txtCIF)
+            Dispara(r.txtCIF, "OnValidated")
             vistos.Add(r.txtCIF.Text & " " & r.txtNombre.Text)
         Next
         r.Close()
@@ -115,7 +101,7 @@ Public Class ReglasTests
                     Dim c As frmCargos = DirectCast(f, frmCargos)
                     For Each hab As String In New String() {"999", "101"}
                         c.txtHab.Text = hab
-                        Valida(c.txtHab)
+                        Dispara(c.txtHab, "OnValidated")
                     Next
                     habilitados = c.txtCodigo.Enabled
                     avisos = Mensajes.ToArray()

@@ -59,11 +59,6 @@ Public Class ReservasTests
         f.cbRegimen.Text = regimen
     End Sub
 
-    ''' <summary>Lo que hace el usuario al pulsar, dejar o hacer doble clic en un control.</summary>
-    Private Shared Sub Dispara(ByVal c As Control, ByVal evento As String)
-        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     ''' <summary>La casilla del planning de esa habitación y ese día del mes que se ve.</summary>
     Private Shared Function Casilla(ByVal planning As Form, ByVal hab As String, ByVal dia As Integer) As Control
         For Each c As Control In planning.Controls
@@ -78,15 +73,6 @@ Public Class ReservasTests
         For Each c As Control In planning.Controls
             If c.Name = "HAB" AndAlso c.Location.X = 15 Then Habitaciones &= c.Text & " "
         Next
-    End Function
-
-    Private Shared Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
-        actualiza(sql, valores)
-        Return dbDataSet.Tables(0).Rows(0).Item(0)
-    End Function
-
-    Private Shared Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
     End Function
 
     <Fact>

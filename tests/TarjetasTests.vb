@@ -7,10 +7,6 @@ Option Explicit On
 ''' </summary>
 Public Class TarjetasTests
 
-    Private Shared Function Texto(ByVal fila As Integer) As String
-        Return lanDs.Tables(0).Rows(fila).Item(idioma)
-    End Function
-
     ''' <summary>
     ''' Una instalación nueva con GestHotel marcado en los datos del hotel y las habitaciones 101 y
     ''' 102 ocupadas desde ayer; el grabador de tarjetas guarda la última en la carpeta temporal:
