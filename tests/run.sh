@@ -4,7 +4,7 @@
 # A run that the Mono runtime itself aborts before the tests' summary is run once more.
 . "$(dirname "$0")/../stubs/entorno.sh"
 cd "$s/../tests"
-dotnet build elriRo.Tests.vbproj -nologo -v q || exit 1
+http_proxy=$proxy_maquina dotnet build elriRo.Tests.vbproj -nologo -v q || exit 1
 cd bin/Debug/net48
 for intento in 1 2; do
     export TMPDIR=$(mktemp -d)
