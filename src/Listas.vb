@@ -19,9 +19,11 @@ Partial Module General
 
     ''' <summary>
     ''' Pone la tabla en la lista. Sin filas la lista queda desactivada: el DataGrid de solo
-    ''' lectura de Mono falla al tomar o dejar el foco vacío.
+    ''' lectura de Mono falla al tomar o dejar el foco vacío; sin fila nueva no edita al recibir
+    ''' el foco que ya iba hacia ella cuando se vació.
     ''' </summary>
     Public Sub enlazaLista(ByVal lista As DataGrid, ByVal tabla As DataTable)
+        tabla.DefaultView.AllowNew = False
         lista.DataSource = tabla
         lista.Enabled = tabla.Rows.Count > 0
     End Sub

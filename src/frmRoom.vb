@@ -109,7 +109,7 @@ Public Class frmRoom
                 dsUsuarios.Tables(0).Rows.Add(fila)
                 fila.AcceptChanges()
             Next
-            Me.ListaHab.DataSource() = dsUsuarios.Tables(0)
+            enlazaLista(Me.ListaHab, dsUsuarios.Tables(0))
             ' Styles are added only once per form. The grid matches a style to its table by
             ' mapping name, so a repeat style for the same name is not added.
             If listaConfigurada = False Then
@@ -125,6 +125,7 @@ Public Class frmRoom
         Else
             ' The "-" marker means there are no rooms, and RellenaHab then shows default values.
             RellenaHab("-")
+            enlazaLista(Me.ListaHab, New DataTable)
         End If
 
     End Sub

@@ -98,9 +98,10 @@ Public Class ConfiguracionTests
     Public Sub UnaHabitacionSeDaDeAltaSeCambiaSeEligeEnLaListaYSeBorra()
         Dim f1 As Form1 = Arranca()
         f1.btnCfg.PerformClick()
-        Dim elegida As String = ""
+        Dim elegida As String = "", vaciaActiva As Boolean = True
         AlAbrir(Sub(f)
                     Dim r As frmRoom = DirectCast(f, frmRoom)
+                    vaciaActiva = r.ListaHab.Enabled
                     ' Sin habitaciones propone la 101; Nuevo da la siguiente.
                     r.cmdOk.PerformClick()
                     r.Button1.PerformClick()
@@ -121,6 +122,8 @@ Public Class ConfiguracionTests
                     r.Close()
                 End Sub)
         f1.btnRoom.PerformClick()
+        ' La lista vacía no se puede pulsar.
+        Assert.False(vaciaActiva)
         Assert.Contains(Texto(102), Mensajes)
         Assert.Equal("102 " & Texto(281), elegida)
         actualiza("SELECT Numero, Planta, Zona, Estado FROM Habitacion")

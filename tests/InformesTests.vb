@@ -189,8 +189,12 @@ Public Class InformesTests
         Prepara()
         Dim entradas(), ninguna() As String
         Informe("rb3", Sub(f)
-                           f.Controls("txtFecha").Text = Dia(3, 11)
-                           CType(f.Controls("cmdOk"), Button).PerformClick()
+                           ' Un día con entradas y Tab a la lista; luego uno sin ninguna y Tab.
+                           For Each fecha As String In New String() {Dia(4, 29), Dia(3, 11)}
+                               f.Controls("txtFecha").Focus()
+                               f.Controls("txtFecha").Text = fecha
+                               f.SelectNextControl(f.Controls("txtFecha"), True, True, True, True)
+                           Next
                            ninguna = Filas(f, "NumHab")
                            f.Controls("txtFecha").Text = Dia(4, 29)
                            CType(f.Controls("cmdOk"), Button).PerformClick()
