@@ -94,6 +94,8 @@ Public Class frmReserva
     Private Sub frmReserva_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RellenaIdioma()
         cargaDatos()
+        ' Lo que cargaDatos pone en la ficha no es un cambio del cliente.
+        ClienteMod = False
     End Sub
     Public Sub RellenaIdioma()
         Me.lblNumHab.Text = lanDs.Tables(0).Rows(58).Item(idioma)

@@ -147,9 +147,14 @@ Public Class ReservasTests
         Assert.Equal(CStr(Today.AddMonths(1).Year), anio)
     End Sub
 
+    ''' <summary>
+    ''' Guardar la reserva no cambia los datos del cliente que la ficha no muestra; lo que se
+    ''' escribe del cliente en ella sí llega a su ficha.
+    ''' </summary>
     <Fact>
-    Public Sub UnaReservaCambiaDeNoches()
+    Public Sub UnaReservaCambiaDeNochesSinRehacerASuCliente()
         Prepara()
+        Ejecomand("UPDATE Clientes SET TipoDoc='Pasaporte', FechaNacimiento='19800505', Nacionalidad='ESPAÑOLA', Sexo='F'")
         Estancia(5, 101, Today.AddDays(10), 3)
         Dim f As frmReserva = Ficha(5, "101")
         f.txtEstancia.Text = "5"
@@ -157,6 +162,12 @@ Public Class ReservasTests
         f.Button3.PerformClick()
         Assert.Equal(Today.AddDays(15), CDate(Valor("SELECT FechaOut FROM Reservas WHERE ID=5")))
         Assert.Equal(5L, Valor("SELECT COUNT(*) FROM DiasReservados WHERE NumReserva=5"))
+        actualiza("SELECT TipoDoc, FechaNacimiento, Nacionalidad, Sexo FROM Clientes")
+        Assert.Equal(New Object() {"Pasaporte", "19800505", "ESPAÑOLA", "F"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        f = Ficha(5, "101")
+        f.txtTlf.Text = "600111222"
+        f.Button3.PerformClick()
+        Assert.Equal("600111222", Valor("SELECT Telefono FROM Clientes"))
     End Sub
 
     <Fact>
