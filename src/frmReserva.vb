@@ -862,6 +862,7 @@ Public Class frmReserva
         Dim j As Short
         Dim totalLi As Double
         Dim precio As Double
+        Dim precioAlb, ivaAlb As Double
 
         NumTotalFilas = 0
         If Not completa Then
@@ -905,6 +906,8 @@ Public Class frmReserva
         End If
 
         contador = 0
+        ' El albarán lleva la habitación y la factura solo los cargos.
+        If Not completa Then precioAlb = precio : ivaAlb = importeIVA : precio = 0 : importeIVA = 0
 
         'Busco las lineas de cargo que haya en la reserva
         criterio = "SELECT * FROM lineasCargo WHERE reserva=" & CStr(reserva)
@@ -964,9 +967,9 @@ Public Class frmReserva
             row.Item("cpHuesped") = sCP
             row.Item("estadohuesped") = sEst
             row.Item("telhuesped") = sTlf
-            row.Item("Importe") = precio
-            row.Item("iva") = importeIVA
-            row.Item("ImporteIVAincl") = precio + importeIVA
+            row.Item("Importe") = precioAlb
+            row.Item("iva") = ivaAlb
+            row.Item("ImporteIVAincl") = precioAlb + ivaAlb
             row.Item("Facturado") = False
             row.Item("Grupo") = quienPaga
             guardar_datos(row, ruta, "SELECT * FROM CABAlb", "NUEVO")

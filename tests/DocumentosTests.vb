@@ -101,12 +101,17 @@ Public Class DocumentosTests
         Assert.Equal(1L, Valor("SELECT numFacturas FROM Contadores"))
     End Sub
 
+    ''' <summary>
+    ''' El albarán lleva la habitación y una factura aparte los cargos; cada cabecera, los
+    ''' totales de sus líneas.
+    ''' </summary>
     <Fact>
-    Public Sub UnContratoDePagoAgrupadoDaUnAlbaran()
+    Public Sub UnContratoDePagoAgrupadoDaUnAlbaranYLosCargosVanEnUnaFactura()
         Prepara()
         Ejecomand("INSERT INTO Contratos (Codigo, Nombre, PagoAgrupado) VALUES ('AGEN', 'Agencia', 1)")
         Ejecomand("INSERT INTO LinContrato (Contrato, TipoHab, Temporada, Regimen, Precio) VALUES ('AGEN', 1, 0, 'AD', 40)")
         Dim id As Long = Reserva("102", New Date(Today.Year + 1, 8, 10), 2, "X1234567L", "Agencia")
+        Ejecomand("INSERT INTO LineasCargo (Reserva, Linea, Habitacion, Cargo, Descripcion, Cantidad, Precio, IVA, Importe) VALUES (?, 10, 102, 'BAR', 'Minibar', 1, 4, 10, 4.4)", id)
 
         PulsaEnReserva(id, Function(f) f.cmdFactura, "btnSerie1")
 
@@ -116,6 +121,8 @@ Public Class DocumentosTests
         Assert.Equal(80.0, Valor("SELECT SUM(Importe) FROM LinAlb WHERE NumFra=1"))
         Assert.Equal(2L, Valor("SELECT numAlbaranes FROM Contadores"))
         Assert.Contains("(" & Format(88, "0.00") & ")", TextoPDF("Albarán_1.pdf"))
+        Assert.Equal(88.0, Valor("SELECT ImporteIVAincl FROM CabAlb WHERE Numero=1"), 6)
+        Assert.Equal(4.4, Valor("SELECT ImporteIVAincl FROM CabFras WHERE Numero=1"), 6)
     End Sub
 
     <Fact>
