@@ -735,6 +735,7 @@ Public Class frmReserva
                 Me.chkFacturado.Checked = True
                 ' Actualizo el número de factura
                 Me.txtFra.Text = numFactura
+                Me.txtSerie.Text = btnFra
 
 
                 'Generamos todas las líneas de la factura necesarias
@@ -778,6 +779,7 @@ Public Class frmReserva
                 ' Actualizo el número de factura
                 Me.txtFra.Text = codContrato
                 Me.txtAlb.Text = Me.numAlbaran
+                Me.txtSerie.Text = btnFra
 
 
                 'Generamos todas las líneas de la factura necesarias
@@ -1027,6 +1029,7 @@ Public Class frmReserva
             row.Item("factura") = Me.numFactura
             'guardo el resto de campos sin modificar y la factura y que está facturada
             guardar_datos(row, ruta, "SELECT * FROM Reservas where id=" & Me.lblReserva.Text, "MODIFICA")
+            Me.txtFra.Text = Me.numFactura
         End If
 
     End Sub

@@ -125,6 +125,24 @@ Public Class DocumentosTests
         Assert.Equal(4.4, Valor("SELECT ImporteIVAincl FROM CabFras WHERE Numero=1"), 6)
     End Sub
 
+    ''' <summary>Volver a pulsar el botón sin cerrar la reserva imprime la factura otra vez.</summary>
+    <Theory>
+    <InlineData("Directo")>
+    <InlineData("Agencia")>
+    Public Sub LaFacturaSeVuelveAImprimirSinCerrarLaReserva(ByVal contrato As String)
+        Prepara()
+        Ejecomand("INSERT INTO Contratos (Codigo, Nombre, PagoAgrupado) VALUES ('AGEN', 'Agencia', 1)")
+        Dim id As Long = Reserva("102", New Date(Today.Year + 1, 8, 10), 2, "X1234567L", contrato)
+        Ejecomand("INSERT INTO LineasCargo (Reserva, Linea, Habitacion, Cargo, Descripcion, Cantidad, Precio, IVA, Importe) VALUES (?, 10, 102, 'BAR', 'Minibar', 1, 4, 10, 4.4)", id)
+        PulsaEnReserva(id, Function(f)
+                               AlAbrir(Sub(s As Form) CType(s, frmSerie).btnSerie1.PerformClick())
+                               f.cmdFactura.PerformClick()
+                               Borra("\Documentos\Factura_A_1.pdf")
+                               Return f.cmdFactura
+                           End Function)
+        Assert.Contains("(Minibar)", TextoPDF("Factura_A_1.pdf"))
+    End Sub
+
     <Fact>
     Public Sub DosEstanciasDeUnClienteVanEnUnaFacturaAgrupada()
         Prepara()
