@@ -536,6 +536,9 @@ Public Class frmdoc
         End If
         ' txtImpTotal is the value later saved as ImporteIVAincl when the header is stored.
         Me.txtImpTotal.Text = calculaImporte(CStr(fra))
+        ' The header keeps the totals of its saved lines: base, VAT and with VAT.
+        Ejecomand("WITH l AS (SELECT * FROM LinFras WHERE NumFra=? AND TextoSerie=? AND TipoDoc=?) UPDATE CabFras SET Importe=(SELECT TOTAL(Importe) FROM l), " & _
+                  "IVA=(SELECT TOTAL(ImporteIVA-Importe) FROM l), ImporteIVAincl=(SELECT TOTAL(ImporteIVA) FROM l) WHERE Numero=? AND TextoSerie=? AND TipoDoc=?", fra, serie, tipo, fra, serie, tipo)
     End Sub
 
     Private Sub txtPrecio_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrecio.Validated

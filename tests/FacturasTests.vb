@@ -55,6 +55,9 @@ Public Class FacturasTests
         Assert.Equal(New Object() {20L, "Cena de gala", 44.0}, dbDataSet.Tables(0).Rows(0).ItemArray)
         Assert.Equal(New Object() {30L, "Bar", 12.1}, dbDataSet.Tables(0).Rows(1).ItemArray)
         Assert.Equal(56.1, Valor("SELECT ImporteIVAincl FROM CabFras WHERE Numero=7"), 6)
+        ' La base y el IVA de la cabecera, que suma Estadísticas > Mensual, son los de las líneas.
+        Assert.Equal(50.0, Valor("SELECT Importe FROM CabFras WHERE Numero=7"), 6)
+        Assert.Equal(6.1, Valor("SELECT IVA FROM CabFras WHERE Numero=7"), 6)
         Assert.True(IO.File.Exists(pdf))
     End Sub
 
@@ -82,6 +85,8 @@ Public Class FacturasTests
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM CabFras WHERE TipoDoc=1"))
         Assert.Equal(4L, Valor("SELECT numOfertas FROM Contadores"))
         Assert.Equal("Cena", Valor("SELECT Descripcion FROM LinFras WHERE NumFra=1 AND TextoSerie='A' AND TipoDoc=0"))
+        actualiza("SELECT Importe, IVA, ImporteIVAincl FROM CabFras WHERE Numero=1 AND TextoSerie='A' AND TipoDoc=0")
+        Assert.Equal(New Object() {40.0, 4.0, 44.0}, dbDataSet.Tables(0).Rows(0).ItemArray)
     End Sub
 
     <Fact>
