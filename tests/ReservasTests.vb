@@ -296,15 +296,23 @@ Public Class ReservasTests
         Assert.Equal(Today.AddDays(13), CDate(Valor("SELECT FechaOut FROM Reservas WHERE ID=5")))
     End Sub
 
+    ''' <summary>Ni desde su ficha ni desde los cargos de la pantalla principal.</summary>
     <Fact>
     Public Sub UnaReservaFacturadaNoSeCambiaNiTomaCargosNiSeBorra()
-        Prepara()
-        Estancia(5, 101, Today.AddDays(10), 3, True)
+        Dim principal As Form1 = Prepara()
+        Estancia(5, 101, Today.AddDays(-1), 3, True)
         Dim f As frmReserva = Ficha(5, "101")
         f.Button3.PerformClick()
         f.Button1.PerformClick()
         f.Button6.PerformClick()
-        Assert.Equal(New String() {Texto(182), Texto(113), Texto(114)}, Mensajes.ToArray())
+        Dim habilitado As Boolean = True
+        Pulsa(principal.btnCargos, Sub(c)
+                                       DirectCast(c, frmCargos).txtHab.Text = "101"
+                                       Dispara(DirectCast(c, frmCargos).txtHab, "OnValidated")
+                                       habilitado = DirectCast(c, frmCargos).txtCodigo.Enabled
+                                   End Sub)
+        Assert.Equal(New String() {Texto(182), Texto(113), Texto(114), Texto(113)}, Mensajes.GetRange(0, 4).ToArray())
+        Assert.False(habilitado)
         Assert.Equal(1L, Valor("SELECT COUNT(*) FROM Reservas"))
     End Sub
 
