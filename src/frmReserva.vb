@@ -94,6 +94,8 @@ Public Class frmReserva
     Private Sub frmReserva_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RellenaIdioma()
         cargaDatos()
+        ' Lo que cargaDatos pone en la ficha no es un cambio del cliente.
+        ClienteMod = False
     End Sub
     Public Sub RellenaIdioma()
         Me.lblNumHab.Text = lanDs.Tables(0).Rows(58).Item(idioma)
@@ -733,6 +735,7 @@ Public Class frmReserva
                 Me.chkFacturado.Checked = True
                 ' Actualizo el número de factura
                 Me.txtFra.Text = numFactura
+                Me.txtSerie.Text = btnFra
 
 
                 'Generamos todas las líneas de la factura necesarias
@@ -776,6 +779,7 @@ Public Class frmReserva
                 ' Actualizo el número de factura
                 Me.txtFra.Text = codContrato
                 Me.txtAlb.Text = Me.numAlbaran
+                Me.txtSerie.Text = btnFra
 
 
                 'Generamos todas las líneas de la factura necesarias
@@ -860,6 +864,7 @@ Public Class frmReserva
         Dim j As Short
         Dim totalLi As Double
         Dim precio As Double
+        Dim precioAlb, ivaAlb As Double
 
         NumTotalFilas = 0
         If Not completa Then
@@ -903,6 +908,8 @@ Public Class frmReserva
         End If
 
         contador = 0
+        ' El albarán lleva la habitación y la factura solo los cargos.
+        If Not completa Then precioAlb = precio : ivaAlb = importeIVA : precio = 0 : importeIVA = 0
 
         'Busco las lineas de cargo que haya en la reserva
         criterio = "SELECT * FROM lineasCargo WHERE reserva=" & CStr(reserva)
@@ -962,9 +969,9 @@ Public Class frmReserva
             row.Item("cpHuesped") = sCP
             row.Item("estadohuesped") = sEst
             row.Item("telhuesped") = sTlf
-            row.Item("Importe") = precio
-            row.Item("iva") = importeIVA
-            row.Item("ImporteIVAincl") = precio + importeIVA
+            row.Item("Importe") = precioAlb
+            row.Item("iva") = ivaAlb
+            row.Item("ImporteIVAincl") = precioAlb + ivaAlb
             row.Item("Facturado") = False
             row.Item("Grupo") = quienPaga
             guardar_datos(row, ruta, "SELECT * FROM CABAlb", "NUEVO")
@@ -1022,6 +1029,7 @@ Public Class frmReserva
             row.Item("factura") = Me.numFactura
             'guardo el resto de campos sin modificar y la factura y que está facturada
             guardar_datos(row, ruta, "SELECT * FROM Reservas where id=" & Me.lblReserva.Text, "MODIFICA")
+            Me.txtFra.Text = Me.numFactura
         End If
 
     End Sub

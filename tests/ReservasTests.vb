@@ -147,9 +147,14 @@ Public Class ReservasTests
         Assert.Equal(CStr(Today.AddMonths(1).Year), anio)
     End Sub
 
+    ''' <summary>
+    ''' Guardar la reserva no cambia los datos del cliente que la ficha no muestra; lo que se
+    ''' escribe del cliente en ella sí llega a su ficha.
+    ''' </summary>
     <Fact>
-    Public Sub UnaReservaCambiaDeNoches()
+    Public Sub UnaReservaCambiaDeNochesSinRehacerASuCliente()
         Prepara()
+        Ejecomand("UPDATE Clientes SET TipoDoc='Pasaporte', FechaNacimiento='19800505', Nacionalidad='ESPAÑOLA', Sexo='F'")
         Estancia(5, 101, Today.AddDays(10), 3)
         Dim f As frmReserva = Ficha(5, "101")
         f.txtEstancia.Text = "5"
@@ -157,6 +162,12 @@ Public Class ReservasTests
         f.Button3.PerformClick()
         Assert.Equal(Today.AddDays(15), CDate(Valor("SELECT FechaOut FROM Reservas WHERE ID=5")))
         Assert.Equal(5L, Valor("SELECT COUNT(*) FROM DiasReservados WHERE NumReserva=5"))
+        actualiza("SELECT TipoDoc, FechaNacimiento, Nacionalidad, Sexo FROM Clientes")
+        Assert.Equal(New Object() {"Pasaporte", "19800505", "ESPAÑOLA", "F"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        f = Ficha(5, "101")
+        f.txtTlf.Text = "600111222"
+        f.Button3.PerformClick()
+        Assert.Equal("600111222", Valor("SELECT Telefono FROM Clientes"))
     End Sub
 
     <Fact>
@@ -285,15 +296,23 @@ Public Class ReservasTests
         Assert.Equal(Today.AddDays(13), CDate(Valor("SELECT FechaOut FROM Reservas WHERE ID=5")))
     End Sub
 
+    ''' <summary>Ni desde su ficha ni desde los cargos de la pantalla principal.</summary>
     <Fact>
     Public Sub UnaReservaFacturadaNoSeCambiaNiTomaCargosNiSeBorra()
-        Prepara()
-        Estancia(5, 101, Today.AddDays(10), 3, True)
+        Dim principal As Form1 = Prepara()
+        Estancia(5, 101, Today.AddDays(-1), 3, True)
         Dim f As frmReserva = Ficha(5, "101")
         f.Button3.PerformClick()
         f.Button1.PerformClick()
         f.Button6.PerformClick()
-        Assert.Equal(New String() {Texto(182), Texto(113), Texto(114)}, Mensajes.ToArray())
+        Dim habilitado As Boolean = True
+        Pulsa(principal.btnCargos, Sub(c)
+                                       DirectCast(c, frmCargos).txtHab.Text = "101"
+                                       Dispara(DirectCast(c, frmCargos).txtHab, "OnValidated")
+                                       habilitado = DirectCast(c, frmCargos).txtCodigo.Enabled
+                                   End Sub)
+        Assert.Equal(New String() {Texto(182), Texto(113), Texto(114), Texto(113)}, Mensajes.GetRange(0, 4).ToArray())
+        Assert.False(habilitado)
         Assert.Equal(1L, Valor("SELECT COUNT(*) FROM Reservas"))
     End Sub
 
