@@ -207,6 +207,7 @@ Public Class frmCustomers
         ' before the fields are copied into the row.
         If Not compruebaCamposCli() Then Exit Sub
         Dim rs As DataRow
+        actualiza("SELECT * FROM clientes WHERE ID=?", txtID.Text)
         ' NewRow gives a row with the columns of the last query on clientes. The row is not added
         ' to the table; it is handed to guardar_datos.
         rs = dbDataSet.Tables(0).NewRow
@@ -251,9 +252,8 @@ Public Class frmCustomers
 
         Dim dv As New DataView
         dv.Table = dbDataSet.Tables(0)
-        ' Whether this is a new guest depends on the rows in dbDataSet.Tables(0) right now, that
-        ' is, whatever the last actualiza call on this form loaded. If the ID is found, the save
-        ' is MODIFICA, otherwise NUEVO.
+        ' The guest with this ID was read from clientes just before the row was made. If he is
+        ' found, the save is MODIFICA, otherwise NUEVO.
         dv.RowFilter = "[ID]=" & txtID.Text
         If dv.Count > 0 Then
             guardar_datos(rs, ruta, "SELECT * FROM CLIENTES WHERE ID=" & txtID.Text, "MODIFICA")

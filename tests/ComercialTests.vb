@@ -113,7 +113,7 @@ Public Class ComercialTests
     End Sub
 
     <Fact>
-    Public Sub UnClienteNuevoSeGuarda()
+    Public Sub UnClienteNuevoSeGuardaYSuCambioEnLaMismaFichaSeGuardaSobreEl()
         Dim id As String = ""
         Pulsa(Gestion().btnCardex, Sub(f)
             Dim c As frmCustomers = DirectCast(f, frmCustomers)
@@ -121,13 +121,15 @@ Public Class ComercialTests
             id = c.txtID.Text
             c.cmdTipoDoc.Text = "Pasaporte"
             c.txtCIF.Text = "X1234567L"
-            c.txtNombre.Text = "John"
+            c.txtNombre.Text = "Jon"
             c.txtApellidos.Text = "Smith"
             c.rbMujer.Checked = True
             c.cmdOk.PerformClick()
+            c.txtNombre.Text = "John"
+            c.cmdOk.PerformClick()
         End Sub)
         Assert.Equal("1", id)
-        Assert.Equal(New String() {Texto(272)}, Mensajes.ToArray())
+        Assert.Equal(New String() {Texto(272), Texto(272)}, Mensajes.ToArray())
         actualiza("SELECT ID, CIF, TipoDoc, Nombre, Apellidos, Sexo, TipoCli, FechaNacimiento FROM Clientes")
         Assert.Equal(1, dbDataSet.Tables(0).Rows.Count)
         ' Sin fecha de nacimiento se guarda el 1 de enero de 1900.
