@@ -335,6 +335,7 @@ Public Class frmCustomers
             txtDireccion.Text = dbDataSet.Tables(0).Rows(0).Item("direccion")
             txtPoblacion.Text = dbDataSet.Tables(0).Rows(0).Item("poblacion")
             txtCP.Text = dbDataSet.Tables(0).Rows(0).Item("cp")
+            cmbpais.SelectedIndex = -1
             cmbpais.Text = dbDataSet.Tables(0).Rows(0).Item("estado")
             txtTlf.Text = dbDataSet.Tables(0).Rows(0).Item("telefono")
             txtMovil.Text = dbDataSet.Tables(0).Rows(0).Item("movil")
@@ -345,6 +346,7 @@ Public Class frmCustomers
             cmdTipoDoc.Text = xTable.Rows(0).Item("tipodoc")
             txtapellidos2.Text = xTable.Rows(0).Item("apellidos2") 'guardamos el apellido 2
             txtFechaExp.Text = convierteTxtFecha(xTable.Rows(0).Item("Fechaexpedicion"))
+            cmbProv.SelectedIndex = -1
             cmbProv.Text = xTable.Rows(0).Item("provincia")
             txtNacionalidad.Text = xTable.Rows(0).Item("nacionalidad")
             txtFechaNac.Text = convierteTxtFecha(xTable.Rows(0).Item("fechanacimiento"))

@@ -298,8 +298,8 @@ Public Class frmParte
         txtNombre.Text = ""
         txtApellidos.Text = ""
         txtapellidos2.Text = ""
-        cmbPais.Text = ""
-        cmbProv.Text = ""
+        cmbPais.SelectedIndex = -1
+        cmbProv.SelectedIndex = -1
         txtCodProv.Text = ""
         txtPaisCode.Text = ""
         txtCom.Text = ""
@@ -325,6 +325,9 @@ Public Class frmParte
     ''' overwritten.
     ''' </summary>
     Sub RellenaFicha(ByVal indice As Int16)
+        cmbPais.SelectedIndex = -1
+        cmbProv.SelectedIndex = -1
+        cmbPaisRes.SelectedIndex = -1
         criterio = "SELECT * FROM PartesViajeros WHERE Reserva=" & "'" & Replace(Me.txtReserva.Text, "'", "''") & "'"
         actualiza(criterio)
         If dbDataSet.Tables(0).Rows.Count > indice Then

@@ -173,6 +173,26 @@ Public Class ComercialTests
     End Sub
 
     <Fact>
+    Public Sub UnClienteBuscadoSinProvinciaNiPaisNoTomaLosDelQueSeVeiaAntes()
+        Dim f1 As Form1 = Gestion()
+        Ejecomand("INSERT INTO Clientes (ID, CIF, Nombre, Apellidos, Provincia, Estado) VALUES (1, '11111111H', 'Ana', 'García', 'MADRID', 'ESPAÑA'), (2, 'X2222222B', 'John', 'Smith', '-', '-')")
+        Dim vistos As String = ""
+        Pulsa(f1.btnCardex, Sub(f)
+            Dim c As frmCustomers = DirectCast(f, frmCustomers)
+            vistos = c.cmbProv.Text & "/" & c.cmbpais.Text
+            AlAbrir(Sub(l)
+                        DirectCast(l, frmListaTipo).dgLista.CurrentCell = New DataGridCell(1, 0)
+                        DirectCast(l, frmListaTipo).cmdOk.PerformClick()
+                    End Sub)
+            c.cmdBuscar.PerformClick()
+            vistos &= " " & c.txtNombre.Text & c.cmbProv.Text & "/" & c.cmbpais.Text
+            c.cmdOk.PerformClick()
+        End Sub)
+        Assert.Equal("MADRID/ESPAÑA John/", vistos)
+        Assert.Equal("/", Valor("SELECT Provincia || '/' || Estado FROM Clientes WHERE ID=2"))
+    End Sub
+
+    <Fact>
     Public Sub UnClienteSeBorraYLaFichaPasaAlSiguiente()
         Dim f1 As Form1 = Gestion()
         Ejecomand("INSERT INTO Clientes (ID, CIF, Nombre, Apellidos) VALUES (1, '11111111H', 'Ana', 'García'), (2, 'X2222222B', 'John', 'Smith')")

@@ -49,9 +49,10 @@ Public Class PoliciaTests
         Dim vistos As New List(Of String)
         Partes(Sub(p)
                    ' El primero viene del cliente de la reserva.
-                   p.txtNacionalidad.Text = "ESPAÑOLA"
+                   p.txtNacionalidad.Text = "ESPAÑOLA" : p.cmbProv.Text = "MADRID"
                    p.cmdOk.PerformClick()
-                   vistos.Add(p.lblNum.Text & p.txtNombre.Text)
+                   ' El segundo empieza sin el país ni la provincia del primero.
+                   vistos.Add(p.lblNum.Text & p.txtNombre.Text & p.cmbPais.Text & p.cmbProv.Text)
                    p.cmdTipoDoc.Text = "Pasaporte" : p.txtCIF.Text = "X1234567L"
                    p.txtNombre.Text = "Anne" : p.txtApellidos.Text = "Smith"
                    p.cmbPais.Text = "REINO UNIDO" : p.txtNacionalidad.Text = "BRITÁNICA" : p.rbMujer.Checked = True
@@ -60,18 +61,18 @@ Public Class PoliciaTests
                    p.cmdOk.PerformClick()
                End Sub)
         Partes(Sub(p)
-                   vistos.Add(p.txtNombre.Text)
+                   vistos.Add(p.txtNombre.Text & p.cmbProv.Text)
                    p.btnAdelante.PerformClick()
-                   vistos.Add(p.txtNombre.Text)
+                   vistos.Add(p.txtNombre.Text & p.cmbProv.Text)
                    p.btnAtras.PerformClick()
-                   vistos.Add(p.txtNombre.Text)
+                   vistos.Add(p.txtNombre.Text & p.cmbProv.Text)
                    p.Close()
                End Sub)
 
-        Assert.Equal(New String() {"2", "Juan", "Anne", "Juan"}, vistos.ToArray())
-        actualiza("SELECT NumDocEsp, NumDocExt, Sexo, FechaNac FROM PartesViajeros WHERE Reserva=5 ORDER BY id")
-        Assert.Equal(New Object() {"12345678Z", " ", "M", ConvierteFecha(Today)}, dbDataSet.Tables(0).Rows(0).ItemArray)
-        Assert.Equal(New Object() {" ", "X1234567L", "F", "19700201"}, dbDataSet.Tables(0).Rows(1).ItemArray)
+        Assert.Equal(New String() {"2", "JuanMADRID", "Anne", "JuanMADRID"}, vistos.ToArray())
+        actualiza("SELECT NumDocEsp, NumDocExt, Sexo, FechaNac, Provincia FROM PartesViajeros WHERE Reserva=5 ORDER BY id")
+        Assert.Equal(New Object() {"12345678Z", " ", "M", ConvierteFecha(Today), "MADRID"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        Assert.Equal(New Object() {" ", "X1234567L", "F", "19700201", "-"}, dbDataSet.Tables(0).Rows(1).ItemArray)
         ' El viajero nuevo queda como cliente.
         Assert.Equal("Smith", Valor("SELECT Apellidos FROM Clientes WHERE CIF='X1234567L'"))
     End Sub
