@@ -122,7 +122,8 @@ Partial Public Class frmPartesPolicia
 
             Dim ficheroExtObsEnvio As String = dbDataSet.Tables(0).Rows(0).Item("codigo")
             Dim nombreEstablecimiento As String = dbDataSet.Tables(0).Rows(0).Item("Nombre")
-            ' txtNumReg holds the number of unsent guests found when the form loaded; with none
+            cargaDatos()
+            ' txtNumReg holds the number of unsent guests, counted again just above; with none
             ' there is nothing to send.
             If Val(txtNumReg.Text) = 0 Then
                 MessageBox.Show(lanDs.Tables(0).Rows(247).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
@@ -257,8 +258,8 @@ Partial Public Class frmPartesPolicia
                     ' StreamWriter replaces any file already at this path, and names repeat once
                     ' the register number wraps.
                     man_Archivo = New StreamWriter(BDDESTINO)
-                    ' The header is record type 1 and ends with the count held in txtNumReg since
-                    ' the form loaded; each guest below is a type 2 record.
+                    ' The header is record type 1 and ends with the count held in txtNumReg; each
+                    ' guest below is a type 2 record.
                     Dim sal As String = "1|" & NomUsuario & puntero & nombreEstablecimiento & puntero & ConvierteFecha(Today) & puntero & ConvierteHora(Now) & puntero & txtNumReg.Text
                     man_Archivo.WriteLine(sal)
 

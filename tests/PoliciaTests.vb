@@ -112,13 +112,16 @@ Public Class PoliciaTests
                             End Sub)
                     partes.Button2.PerformClick()
                     partes.Button1.PerformClick()
+                    ' Pulsado otra vez, no queda nada que enviar.
+                    partes.Button1.PerformClick()
                     partes.Close()
                 End Sub)
         Dim hora As String = Now.ToString("HHmm")
         principal.btnGestion.PerformClick()
         principal.btnPolicia.PerformClick()
 
-        Assert.Equal(New String() {Texto(201)}, Mensajes.ToArray())
+        Assert.Equal(New String() {Texto(201), Texto(247)}, Mensajes.ToArray())
+        Assert.Equal(IO.Path.Combine(destino, "H290000001.001"), Assert.Single(IO.Directory.GetFiles(destino)))
         Dim lineas() As String = IO.File.ReadAllLines(IO.Path.Combine(destino, "H290000001.001"))
         Assert.Equal("1|H290000001||" & ConvierteFecha(Today), lineas(0).Substring(0, 22))
         Assert.EndsWith("|2", lineas(0))
