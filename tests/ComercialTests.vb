@@ -113,7 +113,7 @@ Public Class ComercialTests
     End Sub
 
     <Fact>
-    Public Sub UnClienteNuevoSeGuarda()
+    Public Sub UnClienteNuevoSeGuardaYSuCambioEnLaMismaFichaSeGuardaSobreEl()
         Dim id As String = ""
         Pulsa(Gestion().btnCardex, Sub(f)
             Dim c As frmCustomers = DirectCast(f, frmCustomers)
@@ -121,13 +121,15 @@ Public Class ComercialTests
             id = c.txtID.Text
             c.cmdTipoDoc.Text = "Pasaporte"
             c.txtCIF.Text = "X1234567L"
-            c.txtNombre.Text = "John"
+            c.txtNombre.Text = "Jon"
             c.txtApellidos.Text = "Smith"
             c.rbMujer.Checked = True
             c.cmdOk.PerformClick()
+            c.txtNombre.Text = "John"
+            c.cmdOk.PerformClick()
         End Sub)
         Assert.Equal("1", id)
-        Assert.Equal(New String() {Texto(272)}, Mensajes.ToArray())
+        Assert.Equal(New String() {Texto(272), Texto(272)}, Mensajes.ToArray())
         actualiza("SELECT ID, CIF, TipoDoc, Nombre, Apellidos, Sexo, TipoCli, FechaNacimiento FROM Clientes")
         Assert.Equal(1, dbDataSet.Tables(0).Rows.Count)
         ' Sin fecha de nacimiento se guarda el 1 de enero de 1900.
@@ -168,6 +170,26 @@ Public Class ComercialTests
         Assert.Equal(New String() {Texto(272), Texto(272)}, Mensajes.ToArray())
         Assert.Equal(2L, Valor("SELECT COUNT(*) FROM Clientes"))
         Assert.Equal("Anabel García Ruiz", Valor("SELECT Nombre || ' ' || Apellidos FROM Clientes WHERE ID=1"))
+    End Sub
+
+    <Fact>
+    Public Sub UnClienteBuscadoSinProvinciaNiPaisNoTomaLosDelQueSeVeiaAntes()
+        Dim f1 As Form1 = Gestion()
+        Ejecomand("INSERT INTO Clientes (ID, CIF, Nombre, Apellidos, Provincia, Estado) VALUES (1, '11111111H', 'Ana', 'García', 'MADRID', 'ESPAÑA'), (2, 'X2222222B', 'John', 'Smith', '-', '-')")
+        Dim vistos As String = ""
+        Pulsa(f1.btnCardex, Sub(f)
+            Dim c As frmCustomers = DirectCast(f, frmCustomers)
+            vistos = c.cmbProv.Text & "/" & c.cmbpais.Text
+            AlAbrir(Sub(l)
+                        DirectCast(l, frmListaTipo).dgLista.CurrentCell = New DataGridCell(1, 0)
+                        DirectCast(l, frmListaTipo).cmdOk.PerformClick()
+                    End Sub)
+            c.cmdBuscar.PerformClick()
+            vistos &= " " & c.txtNombre.Text & c.cmbProv.Text & "/" & c.cmbpais.Text
+            c.cmdOk.PerformClick()
+        End Sub)
+        Assert.Equal("MADRID/ESPAÑA John/", vistos)
+        Assert.Equal("/", Valor("SELECT Provincia || '/' || Estado FROM Clientes WHERE ID=2"))
     End Sub
 
     <Fact>
