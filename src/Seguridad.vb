@@ -32,8 +32,7 @@ Partial Module General
     ''' Un número de registro nuevo para esta instalación.
     ''' </summary>
     Public Function genera_numero() As String
-        Randomize()
-        Return Format(Int(Rnd() * 900000000) + 100000000, "000000000")
+        Return Format(New Random().Next(100000000, 1000000000), "000000000")
     End Function
 
     ''' <summary>

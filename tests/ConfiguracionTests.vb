@@ -267,6 +267,20 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub ElNumeroDeRegistroTomaSusNueveCifrasDelAzar()
+        Dim numeros As New List(Of String)
+        For i As Integer = 1 To 3
+            Dim f1 As Form1 = Arranca()
+            f1.btnCfg.PerformClick()
+            Pulsa(f1.btnAcerca, Sub(f) numeros.Add(DirectCast(f, frmacerca).lblReg.Text))
+            f1.Close()
+        Next
+        ' Con las dos últimas cifras del azar, no acaban las tres en 00.
+        Assert.All(numeros, Sub(n) Assert.Matches("^[1-9][0-9]{8}$", n))
+        Assert.False(numeros.TrueForAll(Function(n) n.EndsWith("00")))
+    End Sub
+
+    <Fact>
     Public Sub QuinceDiasAntesDeAcabarLaPruebaSeAvisaYElProgramaSigue()
         Arranca().Close()
         Ejecomand("UPDATE Seg SET fechaInstalacion=? WHERE id=1", Today.AddDays(-50))
