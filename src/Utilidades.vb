@@ -145,8 +145,8 @@ Partial Module General
     '--- Fichas y permisos --------------------------------------------------------------------------
 
     ''' <summary>
-    ''' Vacía los campos de entrada de la ficha (cajas de texto y combos, también dentro de
-    ''' marcos); las listas de los combos se quedan.
+    ''' Vacía los campos de entrada de la ficha (cajas de texto, combos y casillas, también dentro
+    ''' de marcos); las listas de los combos se quedan.
     ''' </summary>
     Public Sub borraFicha(ByVal ficha As Control)
         For Each c As Control In ficha.Controls
@@ -155,6 +155,8 @@ Partial Module General
             ElseIf TypeOf c Is ComboBox Then
                 CType(c, ComboBox).SelectedIndex = -1
                 c.Text = ""
+            ElseIf TypeOf c Is CheckBox Then
+                CType(c, CheckBox).Checked = False
             ElseIf esMarco(c) Then
                 borraFicha(c)
             End If

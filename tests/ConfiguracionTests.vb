@@ -281,6 +281,19 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub UnUsuarioNuevoEmpiezaSinNingunPermisoMarcado()
+        Dim f1 As Form1 = Arranca()
+        f1.btnCfg.PerformClick()
+        Pulsa(f1.btnUsers, Sub(f)
+                               Dim u As frmUsers = DirectCast(f, frmUsers)
+                               u.Button1.PerformClick()
+                               u.txtNombre.Text = "recepcion"
+                               u.cmdOk.PerformClick()
+                           End Sub)
+        Assert.Equal("00000000", Valor("SELECT permisos FROM Usuarios WHERE nombre='recepcion'"))
+    End Sub
+
+    <Fact>
     Public Sub QuinceDiasAntesDeAcabarLaPruebaSeAvisaYElProgramaSigue()
         Arranca().Close()
         Ejecomand("UPDATE Seg SET fechaInstalacion=? WHERE id=1", Today.AddDays(-50))
