@@ -28,6 +28,7 @@ Partial Public Class frmTemporada
         Me.lblDes = New System.Windows.Forms.Label
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
         Me.ListaHab = New System.Windows.Forms.DataGrid
         CType(Me.ListaHab, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -92,6 +93,13 @@ Partial Public Class frmTemporada
         Me.Button2.Size = New System.Drawing.Size(64, 48)
         Me.Button2.TabIndex = 53
         '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(312, 104)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(64, 48)
+        Me.Button3.TabIndex = 55
+        '
         'ListaHab
         '
         Me.ListaHab.DataMember = ""
@@ -113,6 +121,7 @@ Partial Public Class frmTemporada
         Me.ClientSize = New System.Drawing.Size(482, 367)
         Me.ControlBox = False
         Me.Controls.Add(Me.ListaHab)
+        Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.txtDes)
@@ -137,6 +146,7 @@ Partial Public Class frmTemporada
 	Friend WithEvents txtNumero As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents ListaHab As System.Windows.Forms.DataGrid
     Friend WithEvents txtDes As System.Windows.Forms.TextBox
     Friend WithEvents lblDes As System.Windows.Forms.Label

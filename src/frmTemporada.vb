@@ -28,6 +28,7 @@ Partial Public Class frmTemporada
         Me.Text = lanDs.Tables(0).Rows(15).Item(idioma)
         lblNumero.Text = lanDs.Tables(0).Rows(41).Item(idioma)
         lblDes.Text = lanDs.Tables(0).Rows(34).Item(idioma)
+        Button3.Text = lanDs.Tables(0).Rows(16).Item(idioma)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -123,6 +124,11 @@ Partial Public Class frmTemporada
             Ejecomand("DELETE FROM Temporadas WHERE id=?", Val(txtNumero.Text))
             actualizaLista()
         End If
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim frm As New frmMesesTmp
+        frm.ShowDialog()
     End Sub
 
     Private Sub ListaHab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaHab.Click

@@ -89,13 +89,19 @@ Public Class MaestrosTests
         Ejecomand("INSERT INTO Habitacion (Numero, TipoHab) VALUES (101, 1)")
         Ejecomand("INSERT INTO Temporadas (id, Descripcion) VALUES (1, 'Alta'), (2, 'Baja')")
         Ejecomand("INSERT INTO LinContrato (Contrato, TipoHab, Temporada, Regimen, Precio) VALUES ('DIRECTO', 1, 0, 'AD', 50), ('DIRECTO', 1, 1, 'AD', 100)")
-        Abre(New frmMesesTmp, Sub(f)
-                                  Dim m As frmMesesTmp = DirectCast(f, frmMesesTmp)
-                                  m.cmbMes.SelectedIndex = 6
-                                  m.cmbTemporada.SelectedIndex = 1
-                                  m.cmdOk.PerformClick()
-                                  m.Close()
-                              End Sub)
+        ' El calendario se abre con su botón en Temporadas.
+        Dim boton As String = ""
+        Abre(New frmTemporada, Sub(t)
+                                   boton = DirectCast(t, frmTemporada).Button3.Text
+                                   Pulsa(DirectCast(t, frmTemporada).Button3, Sub(f)
+                                                                                   Dim m As frmMesesTmp = DirectCast(f, frmMesesTmp)
+                                                                                   m.cmbMes.SelectedIndex = 6
+                                                                                   m.cmbTemporada.SelectedIndex = 1
+                                                                                   m.cmdOk.PerformClick()
+                                                                               End Sub)
+                                   t.Close()
+                               End Sub)
+        Assert.Equal(Texto(16), boton)
         ' Del 30 de junio al 2 de julio: junio sin temporada (50), 1 de julio en Alta (100).
         actualiza("SELECT * FROM LinFras WHERE id=0")
         Dim lineas As DataSet = dbDataSet
