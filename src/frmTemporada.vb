@@ -120,7 +120,12 @@ Partial Public Class frmTemporada
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
-        If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
+        ' Contract lines and months keep a season as its position (the first is 1): only the last
+        ' season goes, and only while none of them uses it.
+        actualiza("SELECT Temporada FROM LinContrato WHERE Temporada=? UNION SELECT Temporada FROM MesesTemporada WHERE Temporada=?", Val(txtNumero.Text), Val(txtNumero.Text))
+        If Val(txtNumero.Text) < buscaUltimo("Temporadas", "id") - 1 Or dbDataSet.Tables(0).Rows.Count > 0 Then
+            MessageBox.Show(lanDs.Tables(0).Rows(97).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+        ElseIf MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Ejecomand("DELETE FROM Temporadas WHERE id=?", Val(txtNumero.Text))
             actualizaLista()
         End If

@@ -133,7 +133,12 @@ Partial Public Class frmTipoCli
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
-        If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
+        ' Clients keep their type as its position (the first is 0): only the last type goes, and only
+        ' while no client has it; never the first, which new clients take.
+        actualiza("SELECT ID FROM Clientes WHERE TipoCli=?", Val(txtNumero.Text) - 1)
+        If Val(txtNumero.Text) = 1 Or Val(txtNumero.Text) < buscaUltimo("TipoCli", "id") - 1 Or dbDataSet.Tables(0).Rows.Count > 0 Then
+            MessageBox.Show(lanDs.Tables(0).Rows(97).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+        ElseIf MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Ejecomand("DELETE FROM TipoCli WHERE id=?", Val(txtNumero.Text))
             actualizaLista()
         End If

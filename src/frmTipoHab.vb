@@ -119,7 +119,12 @@ Partial Public Class frmTipoHab
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
-        If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
+        ' Rooms and contract lines keep a type as its position plus one: only the last type goes, and
+        ' only while none of them uses it; never the first, which new rooms and lines take.
+        actualiza("SELECT TipoHab FROM Habitacion WHERE TipoHab=? UNION SELECT TipoHab FROM LinContrato WHERE TipoHab=?", Val(txtNumero.Text), Val(txtNumero.Text))
+        If Val(txtNumero.Text) = 1 Or Val(txtNumero.Text) < buscaUltimo("TipoHab", "id") - 1 Or dbDataSet.Tables(0).Rows.Count > 0 Then
+            MessageBox.Show(lanDs.Tables(0).Rows(97).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+        ElseIf MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Ejecomand("DELETE FROM TipoHab WHERE id=?", Val(txtNumero.Text))
             actualizaLista()
         End If

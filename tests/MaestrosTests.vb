@@ -108,6 +108,43 @@ Public Class MaestrosTests
         Assert.Equal(150.0, calculaPrecioHab(lineas, "101", 2, New Date(Today.Year + 1, 6, 30), "DIRECTO", "AD", "1", True, "A"))
     End Sub
 
+    ''' <summary>Elige la fila de la lista y pulsa Borrar; la pregunta se acepta.</summary>
+    Private Shared Sub BorraFila(ByVal f As Form, ByVal fila As Integer)
+        Dim lista As DataGrid = CType(f.Controls("ListaHab"), DataGrid)
+        lista.CurrentCell = New DataGridCell(fila, 0)
+        Dispara(lista, "OnClick")
+        CType(f.Controls("Button2"), Button).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SoloSeBorraElUltimoTipoOTemporadaSiNingunRegistroLoUsa()
+        Arranca()
+        ' Tres de cada; el segundo lo usa una habitación, un cliente o un mes.
+        Ejecomand("INSERT INTO TipoHab (id, Descripcion) VALUES (2, 'Suite'), (3, 'Triple')")
+        Ejecomand("INSERT INTO TipoCli (id, Descripcion) VALUES (2, 'Agencia'), (3, 'Empresa')")
+        Ejecomand("INSERT INTO Temporadas (id, Descripcion) VALUES (1, 'Alta'), (2, 'Media'), (3, 'Baja')")
+        Ejecomand("INSERT INTO Habitacion (Numero, TipoHab) VALUES (101, 2)")
+        Ejecomand("INSERT INTO Clientes (ID, TipoCli) VALUES (1, 1)")
+        Ejecomand("UPDATE MesesTemporada SET Temporada=2 WHERE Mes=8")
+        For Each pantalla As Form In New Form() {New frmTipoHab, New frmTipoCli, New frmTemporada}
+            Abre(pantalla, Sub(f)
+                               ' El primero no es el último; el segundo está en uso; el tercero se borra.
+                               BorraFila(f, 0) : BorraFila(f, 1) : BorraFila(f, 2)
+                               f.Close()
+                           End Sub)
+        Next
+        For i As Integer = 0 To 8
+            Assert.Equal(Texto(If(i Mod 3 = 2, 100, 97)), Mensajes(i))
+        Next
+        Assert.Equal("Doble,Suite Particular,Agencia Alta,Media", Valor("SELECT (SELECT group_concat(Descripcion) FROM TipoHab) || ' ' || (SELECT group_concat(Descripcion) FROM TipoCli) || ' ' || (SELECT group_concat(Descripcion) FROM Temporadas)"))
+        Dim tipo As String = ""
+        Abre(New frmRoom, Sub(f)
+                              tipo = DirectCast(f, frmRoom).cmbTipoHab.Text
+                              f.Close()
+                          End Sub)
+        Assert.Equal("Suite", tipo)
+    End Sub
+
     <Fact>
     Public Sub UnaFormaDePagoNuevaSeEligeEnLosDatosDeFacturacion()
         Arranca()
