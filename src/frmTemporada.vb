@@ -28,6 +28,7 @@ Partial Public Class frmTemporada
         Me.Text = lanDs.Tables(0).Rows(15).Item(idioma)
         lblNumero.Text = lanDs.Tables(0).Rows(41).Item(idioma)
         lblDes.Text = lanDs.Tables(0).Rows(34).Item(idioma)
+        Button3.Text = lanDs.Tables(0).Rows(16).Item(idioma)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -119,10 +120,20 @@ Partial Public Class frmTemporada
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
-        If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
+        ' Contract lines and months keep a season as its position (the first is 1): only the last
+        ' season goes, and only while none of them uses it.
+        actualiza("SELECT Temporada FROM LinContrato WHERE Temporada=? UNION SELECT Temporada FROM MesesTemporada WHERE Temporada=?", Val(txtNumero.Text), Val(txtNumero.Text))
+        If Val(txtNumero.Text) < buscaUltimo("Temporadas", "id") - 1 Or dbDataSet.Tables(0).Rows.Count > 0 Then
+            MessageBox.Show(lanDs.Tables(0).Rows(97).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+        ElseIf MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Ejecomand("DELETE FROM Temporadas WHERE id=?", Val(txtNumero.Text))
             actualizaLista()
         End If
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim frm As New frmMesesTmp
+        frm.ShowDialog()
     End Sub
 
     Private Sub ListaHab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaHab.Click
