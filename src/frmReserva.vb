@@ -1106,16 +1106,21 @@ Public Class frmReserva
         nClie.Item("tipocli") = cmbTipoCli.SelectedIndex
         nClie.Item("EMAIL") = novacia(txtEmail.Text)
         nClie.Item("observaciones") = novacia(txtObservaciones.Text)
-        nClie.Item("tipodoc") = "DNI"
-        nClie.Item("FechaExpedicion") = ConvierteFecha(Today)
+        ' Lo que la ficha de la reserva no muestra solo se pone al cliente nuevo.
+        If tipo = 0 Then
+            nClie.Item("tipodoc") = "DNI"
+            nClie.Item("FechaExpedicion") = ConvierteFecha(Today)
+        End If
 
         nClie.Item("provincia") = novacia(Me.cmbProv.Text)
         nClie.Item("codProvincia") = novacia(Me.txtCodProv.Text)
         nClie.Item("comunidad") = novacia(Me.txtComunidad.Text)
-        nClie.Item("nacionalidad") = "-"
-        nClie.Item("FechaNacimiento") = ConvierteFecha(CDate("01/01/1900"))
-        nClie.Item("Lugarnacimiento") = "-"
-        nClie.Item("sexo") = "M"
+        If tipo = 0 Then
+            nClie.Item("nacionalidad") = "-"
+            nClie.Item("FechaNacimiento") = ConvierteFecha(CDate("01/01/1900"))
+            nClie.Item("Lugarnacimiento") = "-"
+            nClie.Item("sexo") = "M"
+        End If
 
         If tipo = 0 Then
             guardar_datos(nClie, ruta, "SELECT * FROM CLIENTES", "NUEVO")

@@ -686,6 +686,8 @@ Public Class frmdoc
             'hay que llamar a la clase serie para seleccionar una serie para la fra
             'despues buscar cual es el siguiente numero de factura para esa serie
             'y por ultimo actualizar los datos de la fra (numero y serie, tipodoc y numeroserie)
+            ' The header takes the totals of its lines, also those added before its customer.
+            Me.recargalista(CShort(Me.DatoAMostrar), Me.SerieAMostrar, Me.tipoDoc)
             claseSerie = New frmSerie
             claseSerie.ShowDialog()
             ' -1 means no series was chosen in the dialog, and nothing is changed.

@@ -74,16 +74,19 @@ Public Class FacturasTests
     Public Sub UnaProformaSinClienteOYaFacturadaNoQuedaAlCerrarla()
         Arranca()
         Ejecomand("UPDATE Contadores SET numOfertas=4")
-        Ejecomand("INSERT INTO CabFras (Numero, TextoSerie, TipoDoc, Fecha, CIFHuesped, NomHuesped) VALUES (3, 'P', 1, ?, 'Y2', 'Luis')", Today)
-        Ejecomand("INSERT INTO LinFras (NumFra, TextoSerie, TipoDoc, NumLinea, Descripcion, Cantidad, Precio, Importe, IVA, ImporteIVA) VALUES (3, 'P', 1, 10, 'Cena', 2, 20, 40, 10, 44)")
         ' Una nueva, que se cierra sin cliente.
         Proforma("4").cmdCancel.PerformClick()
-        ' La guardada, que pasa a factura.
+        ' La misma, con su línea antes que su cliente, que pasa a factura.
+        Dim p As frmdoc = Proforma("4")
+        p.txtDes.Text = "Cena" : p.txtQty.Text = "2" : p.txtPrecio.Text = "20" : p.txtIVA.Text = "10" : p.txtImporte.Text = "44"
+        p.Button2.PerformClick()
+        p.txtcif.Text = "Y2"
+        Dispara(p.txtcif, "OnValidated")
         AlAbrir(Sub(s) CType(s, frmSerie).btnSerie1.PerformClick())
-        Proforma("3").btnFacturar.PerformClick()
+        p.btnFacturar.PerformClick()
 
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM CabFras WHERE TipoDoc=1"))
-        Assert.Equal(4L, Valor("SELECT numOfertas FROM Contadores"))
+        Assert.Equal(5L, Valor("SELECT numOfertas FROM Contadores"))
         Assert.Equal("Cena", Valor("SELECT Descripcion FROM LinFras WHERE NumFra=1 AND TextoSerie='A' AND TipoDoc=0"))
         actualiza("SELECT Importe, IVA, ImporteIVAincl FROM CabFras WHERE Numero=1 AND TextoSerie='A' AND TipoDoc=0")
         Assert.Equal(New Object() {40.0, 4.0, 44.0}, dbDataSet.Tables(0).Rows(0).ItemArray)

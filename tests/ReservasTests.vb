@@ -167,7 +167,8 @@ Public Class ReservasTests
         f = Ficha(5, "101")
         f.txtTlf.Text = "600111222"
         f.Button3.PerformClick()
-        Assert.Equal("600111222", Valor("SELECT Telefono FROM Clientes"))
+        actualiza("SELECT Telefono, TipoDoc, FechaNacimiento, Nacionalidad, Sexo FROM Clientes")
+        Assert.Equal(New Object() {"600111222", "Pasaporte", "19800505", "ESPAÑOLA", "F"}, dbDataSet.Tables(0).Rows(0).ItemArray)
     End Sub
 
     <Fact>
