@@ -18,6 +18,24 @@ Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Mono no libera los diálogos ni los mensajes al cerrarlos: los finaliza más tarde, o al
+    ''' terminar el programa, y entonces recoloca su dueño desde el hilo del finalizador, lo que
+    ''' termina el programa. Cada ventana modal pierde su dueño al cerrarse.
+    ''' </summary>
+    Private Shared Sub vigilaDialogos(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.Modal Then
+                RemoveHandler f.HandleDestroyed, AddressOf sinDueno
+                AddHandler f.HandleDestroyed, AddressOf sinDueno
+            End If
+        Next
+    End Sub
+
+    Private Shared Sub sinDueno(ByVal sender As Object, ByVal e As EventArgs)
+        CType(sender, Form).Owner = Nothing
+    End Sub
+
     Public Sub New()
         MyBase.New()
 
@@ -91,6 +109,9 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cfgDs As New DataSet
+
+        RemoveHandler Application.Idle, AddressOf vigilaDialogos
+        AddHandler Application.Idle, AddressOf vigilaDialogos
 
         ' buscamos los datos para la empresa
         posiciona(grupo1)

@@ -43,12 +43,6 @@ Public Module Programa
         If reloj Is Nothing Then reloj = New Timer With {.Interval = 50}
         reloj.Start()
         Dim frm As New Form1
-        ' Closing the main window only hides it: the dialogs it owned are finalized later, and
-        ' Mono lays out their owner then, which must not be disposed by that time.
-        AddHandler frm.Closing, Sub(s, e)
-                                    e.Cancel = True
-                                    frm.Hide()
-                                End Sub
         frm.Show()
         Application.DoEvents()
         Return frm
@@ -132,16 +126,13 @@ Public Module Programa
         For Each f As Form In Application.OpenForms
             abiertos.Add(f)
         Next
-        ' A dialog loses its owner once seen, and is disposed once it has closed: left to the
-        ' finalizer, Mono lays out the owner, which may be finalized already, and ends the run.
+        ' A dialog is disposed once it has closed: the tests close it before the program's idle
+        ' handler sees it, and their one process would finalize all of them.
         For Each f As Form In conocidos.ToArray()
             If Not abiertos.Contains(f) Then conocidos.Remove(f) : f.Dispose()
         Next
         For Each f As Form In abiertos
-            If f.Modal AndAlso Not conocidos.Contains(f) Then
-                conocidos.Add(f)
-                f.Owner = Nothing
-            End If
+            If f.Modal AndAlso Not conocidos.Contains(f) Then conocidos.Add(f)
             If Not f.Modal OrElse vistos.Contains(f) OrElse Not f.IsHandleCreated Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 vistos.Add(f)
