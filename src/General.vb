@@ -74,7 +74,7 @@ Partial Module General
     Private Function leeDatos(ByVal fichero As String, ByVal sql As String, ByVal valores() As Object) As DataSet
         Dim ds As New DataSet
         Using con As SqliteConnection = abreConexion(fichero)
-            Using da As New SqliteDataAdapter(creaComando(con, sql, valores))
+            Using cmd As SqliteCommand = creaComando(con, sql, valores), da As New SqliteDataAdapter(cmd)
                 da.Fill(ds)
             End Using
         End Using
@@ -100,14 +100,14 @@ Partial Module General
     End Sub
 
     Public Sub Ejecomand(ByVal sql As String, ByVal ParamArray valores() As Object)
-        Using con As SqliteConnection = abreConexion(ruta)
-            creaComando(con, sql, valores).ExecuteNonQuery()
+        Using con As SqliteConnection = abreConexion(ruta), cmd As SqliteCommand = creaComando(con, sql, valores)
+            cmd.ExecuteNonQuery()
         End Using
     End Sub
 
     Public Sub borrar_datos(ByVal fichero As String, ByVal sql As String)
-        Using con As SqliteConnection = abreConexion(fichero)
-            creaComando(con, sql, Nothing).ExecuteNonQuery()
+        Using con As SqliteConnection = abreConexion(fichero), cmd As SqliteCommand = creaComando(con, sql, Nothing)
+            cmd.ExecuteNonQuery()
         End Using
     End Sub
 
@@ -154,9 +154,7 @@ Partial Module General
         ' Solo las columnas que la tabla tiene y a las que se ha dado valor.
         Dim columnas As New List(Of String)
         Dim valores As New List(Of Object)
-        Dim info As SqliteCommand = con.CreateCommand()
-        info.CommandText = "PRAGMA table_info(" & tabla & ")"
-        Using rd As SqliteDataReader = info.ExecuteReader()
+        Using info As SqliteCommand = creaComando(con, "PRAGMA table_info(" & tabla & ")", Nothing), rd As SqliteDataReader = info.ExecuteReader()
             While rd.Read()
                 Dim nombre As String = rd("name")
                 If fila.Table.Columns.Contains(nombre) AndAlso Not IsDBNull(fila(nombre)) Then
@@ -173,7 +171,9 @@ Partial Module General
             sql = "UPDATE " & tabla & " SET " & String.Join(", ", columnas.ConvertAll(Function(c) c & "=?").ToArray()) & _
                 " WHERE rowid IN (SELECT rowid FROM " & tabla & resto & ")"
         End If
-        creaComando(con, sql, valores.ToArray()).ExecuteNonQuery()
+        Using cmd As SqliteCommand = creaComando(con, sql, valores.ToArray())
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     ''' <summary>
