@@ -64,7 +64,10 @@ salir:
 				' was.
 				If rsv <> 0 Then
 					' An invoiced stay takes no charges, as its reservation's Cargos button says.
-					If leeTabla("SELECT Facturada FROM Reservas WHERE ID=?", rsv).Rows(0).Item(0) Then MessageBox.Show(lanDs.Tables(0).Rows(113).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK) : Exit Sub
+					If leeTabla("SELECT Facturada FROM Reservas WHERE ID=?", rsv).Rows(0).Item(0) Then
+						MessageBox.Show(lanDs.Tables(0).Rows(113).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+						Exit Sub
+					End If
 					recargalista(rsv, txtHab.Text)
 					' Form1 opens the form with these three disabled until a stay is found.
 					txtCodigo.Enabled = True
