@@ -182,7 +182,7 @@ Public Class frmCards
                                    , c15, Usuario, FechaBateria, FechaBateria, Bateria)
         Select Case res
             Case 0, 2
-                txtNumHab.Text = Numerador
+                txtNumHab.Text = Habitacion
                 ' The read room number is shown only for type 1 cards and is hidden for the
                 ' others.
                 If Tipo <> 1 Then

@@ -22,8 +22,8 @@ Public Class clsPrincipal
         Return 0
     End Function
 
-    ' Gives back the last card encoded; Bateria "1" while now is within its stay. frmCards shows
-    ' the fourth value as the room read.
+    ' Gives back the last card encoded; Bateria "1" while now is within its stay. Numerador is the
+    ' card's counter, 1: the stand-in keeps one card only.
     Public Function InterGH_LeeTarjeta(ByVal lector As Short, ByRef Tipo As Short, ByRef Regeneracion As Short, _
             ByRef Numerador As Short, ByRef Serie As String, ByRef Habitacion As Short, ByRef c15 As String, _
             ByRef Usuario As String, ByRef FechaBateria As String, ByRef FechaBateria2 As String, _
@@ -32,7 +32,7 @@ Public Class clsPrincipal
         Dim t() As String = IO.File.ReadAllLines(archivo)
         Dim dIn, dOut As Date
         LeeFecha(t(2), dIn) : LeeFecha(t(3), dOut)
-        Habitacion = t(0) : Numerador = Habitacion : Tipo = t(1)
+        Habitacion = t(0) : Numerador = 1 : Tipo = t(1)
         Bateria = IIf(dIn <= Now AndAlso Now <= dOut, "1", "0")
         Return 0
     End Function
