@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Public Class frmIdiomas
     Inherits System.Windows.Forms.Form
+    Dim idiomaAnterior As String
 
 #Region " Windows Form Designer generated code "
 
@@ -16,15 +17,17 @@ Public Class frmIdiomas
 #End Region
 
     ''' <summary>
-    ''' idioma is not restored here, so a language clicked before cancelling stays in effect for
-    ''' this session.
+    ''' idioma goes back to the language the form opened with, so a language clicked before
+    ''' cancelling is discarded.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        idioma = idiomaAnterior
         Me.Hide()
         Me.Close()
     End Sub
 
     Private Sub frmIdiomas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        idiomaAnterior = idioma
         ' Translation rows are read by fixed position and the column by language code, so
         ' reordering rows in the translation file changes these captions.
         Me.Text = lanDs.Tables(0).Rows(87).Item(idioma)
