@@ -84,7 +84,9 @@ Public Class frmHotel
         If Len(fileLogotipo) > 0 Then
             If System.IO.File.Exists(fileLogotipo) Then
                 Try
+                    Dim anterior As System.Drawing.Image = Me.pbLogo.Image
                     Me.pbLogo.Image = (New System.Drawing.Bitmap(fileLogotipo))
+                    If Not anterior Is Nothing Then anterior.Dispose()
                     Me.pbLogo.SizeMode = PictureBoxSizeMode.StretchImage
                     Me.pbLogo.Refresh()
                     txtLogo.Text = fileLogotipo
@@ -151,9 +153,9 @@ Public Class frmHotel
                     If Not IsDate(Lee_Seg("Fechanotificacion")) Then
                         If DataSend("Instalacion") = 1 Then
                             Dim f As String
-                            ' Month-first order, wrapped in # below as a date literal in the SQL
-                            ' text.
-                            f = Format(Today, "MM/dd/yy")
+                            ' Month-first order with slashes whatever the culture's separator,
+                            ' wrapped in # below as a date literal in the SQL text.
+                            f = Format(Today, "MM\/dd\/yy")
                             criterio = "UPDATE SEG SET fechanotificacion=#" & f & "# WHERE id=1"
                             Ejecomand(criterio)
                         End If
