@@ -38,7 +38,7 @@ Public Class frmCards
         Me.Text = lanDs.Tables(0).Rows(206).Item(idioma)
     End Sub
     Sub CargaDatos()
-        Dim fecha As String = Format(Today, "MM/dd/yy")
+        Dim fecha As String = Format(Today, "MM\/dd\/yy")
         Dim i As Short
 
         txtNum.Text = 1
@@ -89,7 +89,7 @@ Public Class frmCards
             Exit Sub
         End If
 
-        fecha = Format(Today, "MM/dd/yy")
+        fecha = Format(Today, "MM\/dd\/yy")
 
         ' Quotes in the room text are doubled so they cannot close the SQL string. Only the first
         ' matching reservation's dates are used.
