@@ -21,8 +21,12 @@ Module GestHotel
             If IO.File.Exists(rcfg) Then        'cojo ruta BD de GH
                 FileOpen(1, rcfg, OpenMode.Input)
                 ' cfg.txt must list path, port and reader in this order; values stay in the module
-                ' fields.
-                Input(1, rutaBDGH) : Input(1, cfgPuerto) : Input(1, cfgLector) : FileClose(1) : existe = True
+                ' fields. File 1 is closed also when a read fails.
+                Try
+                    Input(1, rutaBDGH) : Input(1, cfgPuerto) : Input(1, cfgLector) : existe = True
+                Finally
+                    FileClose(1)
+                End Try
             End If
         Else        'carpeta no existe
             existe = False
