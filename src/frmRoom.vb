@@ -125,7 +125,10 @@ Public Class frmRoom
         Else
             ' The "-" marker means there are no rooms, and RellenaHab then shows default values.
             RellenaHab("-")
-            enlazaLista(Me.ListaHab, New DataTable)
+            ' Unbound, as Mono's grid bound to a table with no style clears the style it had, and
+            ' the next room added would find the list with no columns.
+            Me.ListaHab.DataSource = Nothing
+            Me.ListaHab.Enabled = False
         End If
 
     End Sub
@@ -168,6 +171,7 @@ Public Class frmRoom
     Public Sub RellenaHab(ByVal numHab As String)
         ' "-" is never looked up; it fills the fields with room 101, floor 1, zone 1.
         If Not numHab = "-" Then
+            Me.cmdBuscar.Enabled = True
             criterio = "SELECT * FROM HABITACION where Numero='" & Replace(numHab, "'", "''") & "'"
             actualiza(criterio)
             Me.txtNumero.Text = dbDataSet.Tables(0).Rows(0).Item("numero")
@@ -194,6 +198,7 @@ Public Class frmRoom
         ' loaded.
         DatoBusqueda = ""
         bu.ShowDialog()
+        bu.Dispose()
 
         If Len(DatoBusqueda) > 0 Then
             criterio = "Select * from Habitacion where numero='" & Replace(DatoBusqueda, "'", "''") & "'"
@@ -214,8 +219,11 @@ Public Class frmRoom
             Exit Sub
         End If
 
+        ' All the rooms are loaded so the filter below finds any existing number, and the new row
+        ' takes this table's columns.
+        criterio = "SELECT * FROM HABITACION"
+        actualiza(criterio)
         Dim drNueva As DataRow
-        ' The new row takes its columns from whatever table the last query loaded.
         drNueva = dbDataSet.Tables(0).NewRow()
         drNueva("numero") = Me.txtNumero.Text
         drNueva("planta") = Me.txtPlanta.Text
@@ -228,8 +236,8 @@ Public Class frmRoom
         'comprobamos que ya existe el registro
         Dim dtvTemp As New DataView
         dtvTemp.Table = dbDataSet.Tables(0)
-        ' Update or insert is chosen by whether the number is among the rows of the last query run
-        ' on dbDataSet. The number is compared as a number here.
+        ' Update or insert is chosen by whether the number is among the stored rooms. The number is
+        ' compared as a number here.
         dtvTemp.RowFilter = "[numero]=" & Me.txtNumero.Text
         If dtvTemp.Count > 0 Then
             'existe modificamos

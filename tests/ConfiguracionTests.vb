@@ -102,7 +102,10 @@ Public Class ConfiguracionTests
         AlAbrir(Sub(f)
                     Dim r As frmRoom = DirectCast(f, frmRoom)
                     vaciaActiva = r.ListaHab.Enabled
-                    ' Sin habitaciones propone la 101; Nuevo da la siguiente.
+                    ' Sin habitaciones propone la 101; borrada, se da otra vez de alta; Nuevo da la siguiente.
+                    r.cmdOk.PerformClick()
+                    Respuestas.Enqueue(DialogResult.Yes)
+                    r.Button2.PerformClick()
                     r.cmdOk.PerformClick()
                     r.Button1.PerformClick()
                     r.txtPlanta.Text = ""
@@ -115,6 +118,11 @@ Public Class ConfiguracionTests
                     elegida = r.txtNumero.Text & " " & r.cmbEstado.Text
                     r.txtZona.Text = "Norte"
                     r.cmdOk.PerformClick()
+                    ' Elegida la 102 en la lista, el número de otra que ya existe la cambia.
+                    r.ListaHab.CurrentCell = New DataGridCell(1, 0)
+                    Dispara(r.ListaHab, "OnClick")
+                    r.txtNumero.Text = "101"
+                    r.cmdOk.PerformClick()
                     r.ListaHab.CurrentCell = New DataGridCell(0, 0)
                     Dispara(r.ListaHab, "OnClick")
                     Respuestas.Enqueue(DialogResult.Yes)
@@ -124,7 +132,7 @@ Public Class ConfiguracionTests
         f1.btnRoom.PerformClick()
         ' La lista vacía no se puede pulsar.
         Assert.False(vaciaActiva)
-        Assert.Contains(Texto(102), Mensajes)
+        Assert.Equal(New String() {Texto(100), Texto(102), Texto(100)}, Mensajes.ToArray())
         Assert.Equal("102 " & Texto(281), elegida)
         actualiza("SELECT Numero, Planta, Zona, Estado FROM Habitacion")
         Assert.Equal(1, dbDataSet.Tables(0).Rows.Count)
