@@ -64,7 +64,7 @@ End Sub
                 mRow.AcceptChanges()
             Next
 
-            ListaHab.DataSource = ds.Tables(0)
+            enlazaLista(ListaHab, ds.Tables(0))
             If listaConfigurada = False Then
                 ' DataTable.ToString returns the table name ("Table1" for a table made by
                 ' Tables.Add()), which must equal the style's MappingName or the grid ignores the
@@ -80,8 +80,11 @@ End Sub
             RellenaIVA(ListaHab.Item(0, 0))
         Else
             ' "-" is the marker RellenaIVA takes for an empty table; it clears the fields to "0"
-            ' instead of querying.
+            ' instead of querying. The list is emptied, so no deleted rate is left to click; it is
+            ' unbound, as Mono's grid bound to a table with no style clears the style it had.
             RellenaIVA("-")
+            ListaHab.DataSource = Nothing
+            ListaHab.Enabled = False
         End If
         End Sub
         Public Sub cfgLista(ByVal tabla As String)

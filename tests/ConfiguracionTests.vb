@@ -190,6 +190,7 @@ Public Class ConfiguracionTests
         Dim f1 As Form1 = Arranca()
         f1.btnCfg.PerformClick()
         f1.btnFactura.PerformClick()
+        Dim listas As String = ""
         AlAbrir(Sub(f)
                     Dim v As frmIVA = DirectCast(f, frmIVA)
                     v.Button1.PerformClick()
@@ -204,9 +205,18 @@ Public Class ConfiguracionTests
                     Dispara(v.ListaHab, "OnClick")
                     Respuestas.Enqueue(DialogResult.Yes)
                     v.Button2.PerformClick()
+                    ' Borrado también el último, la lista vacía no se puede pulsar; se da otra vez de alta.
+                    Respuestas.Enqueue(DialogResult.Yes)
+                    v.Button2.PerformClick()
+                    listas = v.ListaHab.Enabled & " "
+                    v.Button1.PerformClick()
+                    v.txtPorc.Text = "4"
+                    v.cmdOk.PerformClick()
+                    listas &= v.ListaHab.Enabled
                     v.Close()
                 End Sub)
         f1.btnIva.PerformClick()
+        Assert.Equal("False True", listas)
         Assert.Contains(Texto(102), Mensajes)
         f1.btnAtras111.PerformClick()
         Dim tipos As New List(Of String)
