@@ -59,6 +59,8 @@ Public Class frmContrato
         If ListaContratos.Items.Count > 0 Then
             ListaContratos.SelectedIndex = 0
             rellenaCampos(ListaContratos.Items(0))
+        Else
+            enlazaLista(DgLineas, New DataTable)
         End If
     End Sub
 
@@ -110,7 +112,7 @@ Public Class frmContrato
             dslin.Tables(0).Rows.Add(row)
             dslin.AcceptChanges()
         Next
-        DgLineas.DataSource = dslin.Tables(0)
+        enlazaLista(DgLineas, dslin.Tables(0))
 
     End Sub
 
@@ -156,7 +158,7 @@ Public Class frmContrato
         Me.txtComision.Text = CStr(0)
         Me.txtSabana.Text = CStr(0)
         Me.chkAgrupado.Checked = False
-        DgLineas.DataSource = Nothing
+        enlazaLista(DgLineas, New DataTable)
 
     End Sub
 

@@ -24,10 +24,13 @@ Public Class ComercialTests
 
     <Fact>
     Public Sub UnContratoNuevoConSuLineaCambiadaDaElPrecioDeLaEstancia()
-        Dim regimen As String = "", lineas As Integer
+        Dim regimen As String = "", lineas As Integer, vacias As String = ""
         Pulsa(Gestion().btnAgencias, Sub(f)
             Dim c As frmContrato = DirectCast(f, frmContrato)
+            ' Las líneas vacías, del contrato sin ninguna y tras Nuevo, no se pueden pulsar.
+            vacias = c.DgLineas.Enabled & " "
             c.cmdAdd.PerformClick()
+            vacias &= c.DgLineas.Enabled
             c.txtID.Text = "AGEN"
             c.txtNombre.Text = "Agencia Sol"
             AlAbrir(Sub(l)
@@ -47,6 +50,7 @@ Public Class ComercialTests
             lineas = CType(c.DgLineas.DataSource, DataTable).Rows.Count
             c.cmdOk.PerformClick()
         End Sub)
+        Assert.Equal("False False", vacias)
         Assert.Equal("AD", regimen)
         Assert.Equal(1, lineas)
         Assert.Equal("Agencia Sol", Valor("SELECT Nombre FROM Contratos WHERE Codigo='AGEN'"))
