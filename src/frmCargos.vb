@@ -93,7 +93,7 @@ salir:
 		'borro los cambios existentes, recargo el datareader y repinto la lista
 		dgLineas.DataSource = Nothing
 		' Single quotes are doubled so the room text stays inside the SQL literal.
-		criterio = "SELECT * FROM lineasCargo WHERE habitacion='" & Replace(habitacion, "'", "''") & "' and reserva=" & reserva
+		criterio = "SELECT * FROM lineasCargo WHERE habitacion='" & Replace(habitacion, "'", "''") & "' and reserva=" & reserva & " ORDER BY Linea"
 		actualiza(criterio)
 		' El DataGrid de solo lectura de Mono falla al tomar o dejar el foco sin filas.
 		dgLineas.Enabled = dbDataSet.Tables(0).Rows.Count > 0
@@ -105,8 +105,8 @@ salir:
 				cfgLista(dbDataSet.Tables(0).ToString)
 				firstTime = False
 			End If
-			' NumLineas takes the Linea of the last row returned, and new lines are numbered
-			' from it. It is 0 when the room has no lines.
+			' NumLineas takes the Linea of the last row returned, the highest, and new lines are
+			' numbered from it. It is 0 when the room has no lines.
 			NumLineas = CLng(dbDataSet.Tables(0).Rows(dbDataSet.Tables(0).Rows.Count - 1).Item("Linea"))
 		Else
 			NumLineas = 0
@@ -200,6 +200,7 @@ salir:
 		' chosen.
 		DatoBusqueda = ""
 		list.ShowDialog()
+		list.Dispose()
 		If Len(DatoBusqueda) > 0 Then
 			If buscoProducto(DatoBusqueda, 1) Then
 			End If

@@ -62,6 +62,7 @@ Public Class frmProducts
         ' Cleared first so that an empty value after the dialog means nothing was chosen.
         DatoBusqueda = ""
         dato.ShowDialog()
+        dato.Dispose()
 
         ' si despues de consultar la ventana, hay algo, es que Temas lleno el datobusqueda
         If Len(DatoBusqueda) > 0 Then
