@@ -106,8 +106,7 @@ Public Class frmAgrupa
         dg1.TableStyles.Add(ts1)
     End Sub
     ''' <summary>
-    ''' Looks up columns by fixed names, which match only when the captions loaded in cargadatos
-    ''' equal them.
+    ''' Looks up columns by the captions loaded in cargadatos, as cmdOk_Click does.
     ''' </summary>
     Private Sub btnAgrupa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgrupa.Click
         Dim dv As New DataView, flag As Boolean, i As Short
@@ -115,12 +114,12 @@ Public Class frmAgrupa
         Dim numFra, textoserie As String
         flag = False
         dv.Table = ds.Tables(0)
-        criterio = "Agrupar=TRUE"
+        criterio = txtAgrupar & "=TRUE"
         dv.RowFilter = criterio
         If dv.Count > 1 Then
-            cif = dv(0).Item("cif")
+            cif = dv(0).Item(txtDNI)
             For i = 0 To dv.Count - 1
-                If dv(i).Item("CIF") <> cif Then
+                If dv(i).Item(txtDNI) <> cif Then
                     MessageBox.Show("No se pueden facturar agrupadamente, reservas del distintos CIF", "Atencion", MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -137,9 +136,9 @@ Public Class frmAgrupa
             For i = 0 To dv.Count - 1
                 ' Same order as in cmdOk_Click: stamp the reservation first, since
                 ' GeneraFacturaAgrupada takes the invoice number and series from it.
-                criterio = "UPDATE reservas SET facturada=TRUE, factura=" & numFra & ",textoserie='" & Replace(textoserie, "'", "''") & "', numSerie=" & CStr(tiposerie) & " WHERE ID=" & dv(i).Item("RESERVA")
+                criterio = "UPDATE reservas SET facturada=TRUE, factura=" & numFra & ",textoserie='" & Replace(textoserie, "'", "''") & "', numSerie=" & CStr(tiposerie) & " WHERE ID=" & dv(i).Item(txtReserva)
                 Ejecomand(criterio)
-                GeneraFacturaAgrupada((dv(i).Item("reserva")))
+                GeneraFacturaAgrupada((dv(i).Item(txtReserva)))
 
             Next
             generaFraPDF(numFra, 0, textoserie)

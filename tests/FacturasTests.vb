@@ -103,9 +103,11 @@ Public Class FacturasTests
                                     fila(3) = True
                                 Next
                                 a.cmdOk.PerformClick()
+                                ' Su otro botón, oculto, lee las mismas columnas.
+                                Dispara(a.btnAgrupa, "OnClick")
                                 f.Close()
                             End Sub)
-        Assert.Equal(New String() {"No se pueden facturar agrupadamente, reservas del distintos CIF"}, Mensajes.ToArray())
+        Assert.Equal(New String() {"No se pueden facturar agrupadamente, reservas del distintos CIF", "No se pueden facturar agrupadamente, reservas del distintos CIF"}, Mensajes.ToArray())
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM CabFras"))
         Assert.False(Valor("SELECT Facturada FROM Reservas WHERE ID=5"))
     End Sub
