@@ -117,7 +117,7 @@ Public Class frmdoc
                 Else
                     ' A quote that is not found yet is started as a new one with today's date and
                     ' the given series and number. Its header row is only written once a customer
-                    ' is chosen.
+                    ' is chosen or the header is saved.
                     borraFicha(Me)
                     Me.txtFecha.Text = Today.ToShortDateString
                     Me.txtSerie.Text = Me.SerieAMostrar
@@ -219,6 +219,13 @@ Public Class frmdoc
         If ret Then
             criterio = "SELECT * FROM CabFras WHERE NUMERO='" & textoSQL(txtNFac.Text) & "' AND TEXTOSERIE='" & textoSQL(Me.SerieAMostrar) & "' AND TIPODOC=" & CStr(Me.tipoDoc)
             actualiza(criterio)
+            ' A new quote whose customer box was never left has no header row yet: it is added
+            ' here, and the quote counter advanced, as that box would have done.
+            If dbDataSet.Tables(0).Rows.Count = 0 And Me.tipoDoc = 1 Then
+                Ejecomand("INSERT INTO CabFras (Numero, TextoSerie, TipoDoc) VALUES (?, ?, ?)", txtNFac.Text, Me.SerieAMostrar, Me.tipoDoc)
+                incNumOferta()
+                actualiza(criterio)
+            End If
             With dbDataSet.Tables(0)
                 ' Rows(0) must exist, so the header row has to be in the database before this
                 ' runs.
@@ -253,6 +260,13 @@ Public Class frmdoc
         If ret Then
             criterio = "SELECT * FROM CabFras WHERE NUMERO='" & textoSQL(txtNFac.Text) & "' AND TEXTOSERIE='" & textoSQL(Me.SerieAMostrar) & "' AND TIPODOC=" & CStr(Me.tipoDoc)
             actualiza(criterio)
+            ' A new quote whose customer box was never left has no header row yet: it is added
+            ' here, and the quote counter advanced, as that box would have done.
+            If dbDataSet.Tables(0).Rows.Count = 0 And Me.tipoDoc = 1 Then
+                Ejecomand("INSERT INTO CabFras (Numero, TextoSerie, TipoDoc) VALUES (?, ?, ?)", txtNFac.Text, Me.SerieAMostrar, Me.tipoDoc)
+                incNumOferta()
+                actualiza(criterio)
+            End If
             With dbDataSet.Tables(0)
                 .Rows(0).Item("CIFHuesped") = txtcif.Text
                 .Rows(0).Item("fecha") = CDate(txtFecha.Text)
@@ -289,8 +303,9 @@ Public Class frmdoc
             Dim nuevoRegistro As DataRow
             criterio = "SELECT * FROM CabFras where (numero='" & textoSQL(Me.DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
             actualiza(criterio)
-            ' For a quote, the header row is created the first time a customer is set, and the
-            ' quote counter is advanced only then, so it is advanced once per new quote.
+            ' For a quote, the header row is created the first time a customer is set (or the
+            ' header is saved), and the quote counter is advanced only then, so it is advanced
+            ' once per new quote.
             If dbDataSet.Tables(0).Rows.Count = 0 Then
                 nuevoRegistro = dbDataSet.Tables(0).NewRow
                 nuevoRegistro.Item("Numero") = DatoAMostrar
@@ -678,8 +693,8 @@ Public Class frmdoc
         Dim claseSerie As frmSerie
         criterio = "SELECT * FROM CabFras where (numero='" & textoSQL(Me.DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
         actualiza(criterio)
-        ' A quote has no header row until a customer has been entered or searched, so one with no
-        ' header row cannot be invoiced.
+        ' A quote has no header row until a customer has been entered or searched or the header
+        ' saved, so one with no header row cannot be invoiced.
         If dbDataSet.Tables(0).Rows.Count = 0 Then
             MessageBox.Show("La Oferta no se ha guardado", "Atencion", MessageBoxButtons.OK)
         Else

@@ -90,6 +90,16 @@ Public Class FacturasTests
         Assert.Equal("Cena", Valor("SELECT Descripcion FROM LinFras WHERE NumFra=1 AND TextoSerie='A' AND TipoDoc=0"))
         actualiza("SELECT Importe, IVA, ImporteIVAincl FROM CabFras WHERE Numero=1 AND TextoSerie='A' AND TipoDoc=0")
         Assert.Equal(New Object() {40.0, 4.0, 44.0}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        ' Otras dos nuevas con solo el nombre escrito: las guardan el PDF y Aceptar.
+        p = Proforma("5") : p.txtNombre.Text = "Ana" : Dispara(p.txtNombre, "OnValidated")
+        p.cmdAdd.PerformClick()
+        p.Close()
+        p = Proforma("6") : p.txtNombre.Text = "Eva" : Dispara(p.txtNombre, "OnValidated")
+        p.cmdOk.PerformClick()
+        actualiza("SELECT Numero, NomHuesped FROM CabFras WHERE TipoDoc=1 ORDER BY Numero")
+        Assert.Equal(New Object() {5L, "Ana"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        Assert.Equal(New Object() {6L, "Eva"}, dbDataSet.Tables(0).Rows(1).ItemArray)
+        Assert.Equal(7L, Valor("SELECT numOfertas FROM Contadores"))
     End Sub
 
     <Fact>
