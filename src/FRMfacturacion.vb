@@ -138,6 +138,7 @@ Public Class frmfacturacion
         tipoLista = 6
         DatoBusqueda = ""
         busca.ShowDialog()
+        busca.Dispose()
 
         If Len(DatoBusqueda) > 0 Then
             criterio = "Select * from FormaPago where codigo='" & Replace(DatoBusqueda, "'", "''") & "'"
