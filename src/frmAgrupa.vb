@@ -148,9 +148,9 @@ Public Class frmAgrupa
         End If
     End Sub
     ''' <summary>
-    ''' Adds the extra-charge lines of one reservation to the invoice already stamped on it. It adds
-    ''' to importe, ImpIVA and NumTotalFilas, and writes the invoice header, or adds this stay to its
-    ''' totals when an earlier stay of the group has written it.
+    ''' Adds the extra-charge lines of one reservation to the invoice already stamped on it. It sets
+    ''' importe to this stay's amount, adds to ImpIVA and NumTotalFilas, and writes the invoice
+    ''' header, or adds this stay to its totals when an earlier stay of the group has written it.
     ''' </summary>
     Function GeneraFacturaAgrupada(ByVal reserva As String)
         Dim dsTotReserva, dsTmp1 As DataSet
@@ -326,9 +326,9 @@ Public Class frmAgrupa
             ' One invoice number serves all ticked stays.
             numFra = CStr(buscaNumFactura)
 
-            ' importe, ImpIVA and NumTotalFilas are form-wide running totals that
-            ' GeneraFacturaAgrupada adds to, so they are reset once per invoice, not once per
-            ' stay.
+            ' ImpIVA and NumTotalFilas are form-wide running totals that GeneraFacturaAgrupada
+            ' adds to, so they are reset once per invoice, not once per stay; importe holds one
+            ' stay's amount, which it adds to the header's.
             importe = 0
             ImpIVA = 0
             NumTotalFilas = 0
