@@ -113,7 +113,7 @@ Public Class frmAgrupa
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
         flag = False
-        dv.Table = ds.Tables(0)
+        If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         criterio = txtAgrupar & "=TRUE"
         dv.RowFilter = criterio
         If dv.Count > 1 Then
@@ -303,7 +303,7 @@ Public Class frmAgrupa
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
         flag = False
-        dv.Table = ds.Tables(0)
+        If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         ' The grid columns are named after the language-table captions, so the filter and lookups
         ' use those captions, not fixed names.
         criterio = txtAgrupar & "=TRUE"

@@ -105,6 +105,11 @@ Public Class FacturasTests
     <Fact>
     Public Sub EstanciasDeDosClientesNoSeFacturanJuntas()
         Arranca()
+        ' Sin estancias, nada que facturar.
+        Abre(New frmAgrupa, Sub(f)
+                                DirectCast(f, frmAgrupa).cmdOk.PerformClick()
+                                f.Close()
+                            End Sub)
         Ejecomand("INSERT INTO Reservas (ID, NumHab, FechaIn, FechaOut, IDCliente, Factura) VALUES (5, 101, ?, ?, 'A', '-'), (6, 102, ?, ?, 'B', '-')", _
                   Today.AddDays(-1), Today.AddDays(1), Today, Today.AddDays(2))
         Abre(New frmAgrupa, Sub(f)
@@ -117,7 +122,7 @@ Public Class FacturasTests
                                 Dispara(a.btnAgrupa, "OnClick")
                                 f.Close()
                             End Sub)
-        Assert.Equal(New String() {"No se pueden facturar agrupadamente, reservas del distintos CIF", "No se pueden facturar agrupadamente, reservas del distintos CIF"}, Mensajes.ToArray())
+        Assert.Equal(New String() {"No hay reservas para facturar", "No se pueden facturar agrupadamente, reservas del distintos CIF", "No se pueden facturar agrupadamente, reservas del distintos CIF"}, Mensajes.ToArray())
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM CabFras"))
         Assert.False(Valor("SELECT Facturada FROM Reservas WHERE ID=5"))
     End Sub
