@@ -106,21 +106,20 @@ Public Class frmAgrupa
         dg1.TableStyles.Add(ts1)
     End Sub
     ''' <summary>
-    ''' Looks up columns by fixed names, which match only when the captions loaded in cargadatos
-    ''' equal them.
+    ''' Looks up columns by the captions loaded in cargadatos, as cmdOk_Click does.
     ''' </summary>
     Private Sub btnAgrupa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgrupa.Click
         Dim dv As New DataView, flag As Boolean, i As Short
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
         flag = False
-        dv.Table = ds.Tables(0)
-        criterio = "Agrupar=TRUE"
+        If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
+        criterio = txtAgrupar & "=TRUE"
         dv.RowFilter = criterio
         If dv.Count > 1 Then
-            cif = dv(0).Item("cif")
+            cif = dv(0).Item(txtDNI)
             For i = 0 To dv.Count - 1
-                If dv(i).Item("CIF") <> cif Then
+                If dv(i).Item(txtDNI) <> cif Then
                     MessageBox.Show("No se pueden facturar agrupadamente, reservas del distintos CIF", "Atencion", MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -137,9 +136,9 @@ Public Class frmAgrupa
             For i = 0 To dv.Count - 1
                 ' Same order as in cmdOk_Click: stamp the reservation first, since
                 ' GeneraFacturaAgrupada takes the invoice number and series from it.
-                criterio = "UPDATE reservas SET facturada=TRUE, factura=" & numFra & ",textoserie='" & Replace(textoserie, "'", "''") & "', numSerie=" & CStr(tiposerie) & " WHERE ID=" & dv(i).Item("RESERVA")
+                criterio = "UPDATE reservas SET facturada=TRUE, factura=" & numFra & ",textoserie='" & Replace(textoserie, "'", "''") & "', numSerie=" & CStr(tiposerie) & " WHERE ID=" & dv(i).Item(txtReserva)
                 Ejecomand(criterio)
-                GeneraFacturaAgrupada((dv(i).Item("reserva")))
+                GeneraFacturaAgrupada((dv(i).Item(txtReserva)))
 
             Next
             generaFraPDF(numFra, 0, textoserie)
@@ -149,9 +148,9 @@ Public Class frmAgrupa
         End If
     End Sub
     ''' <summary>
-    ''' Adds the extra-charge lines of one reservation to the invoice already stamped on it. It adds
-    ''' to importe, ImpIVA and NumTotalFilas, and writes the invoice header, or adds this stay to its
-    ''' totals when an earlier stay of the group has written it.
+    ''' Adds the extra-charge lines of one reservation to the invoice already stamped on it. It sets
+    ''' importe to this stay's amount, adds to ImpIVA and NumTotalFilas, and writes the invoice
+    ''' header, or adds this stay to its totals when an earlier stay of the group has written it.
     ''' </summary>
     Function GeneraFacturaAgrupada(ByVal reserva As String)
         Dim dsTotReserva, dsTmp1 As DataSet
@@ -304,7 +303,7 @@ Public Class frmAgrupa
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
         flag = False
-        dv.Table = ds.Tables(0)
+        If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         ' The grid columns are named after the language-table captions, so the filter and lookups
         ' use those captions, not fixed names.
         criterio = txtAgrupar & "=TRUE"
@@ -327,9 +326,9 @@ Public Class frmAgrupa
             ' One invoice number serves all ticked stays.
             numFra = CStr(buscaNumFactura)
 
-            ' importe, ImpIVA and NumTotalFilas are form-wide running totals that
-            ' GeneraFacturaAgrupada adds to, so they are reset once per invoice, not once per
-            ' stay.
+            ' ImpIVA and NumTotalFilas are form-wide running totals that GeneraFacturaAgrupada
+            ' adds to, so they are reset once per invoice, not once per stay; importe holds one
+            ' stay's amount, which it adds to the header's.
             importe = 0
             ImpIVA = 0
             NumTotalFilas = 0

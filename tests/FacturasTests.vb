@@ -90,11 +90,26 @@ Public Class FacturasTests
         Assert.Equal("Cena", Valor("SELECT Descripcion FROM LinFras WHERE NumFra=1 AND TextoSerie='A' AND TipoDoc=0"))
         actualiza("SELECT Importe, IVA, ImporteIVAincl FROM CabFras WHERE Numero=1 AND TextoSerie='A' AND TipoDoc=0")
         Assert.Equal(New Object() {40.0, 4.0, 44.0}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        ' Otras dos nuevas con solo el nombre escrito: las guardan el PDF y Aceptar.
+        p = Proforma("5") : p.txtNombre.Text = "Ana" : Dispara(p.txtNombre, "OnValidated")
+        p.cmdAdd.PerformClick()
+        p.Close()
+        p = Proforma("6") : p.txtNombre.Text = "Eva" : Dispara(p.txtNombre, "OnValidated")
+        p.cmdOk.PerformClick()
+        actualiza("SELECT Numero, NomHuesped FROM CabFras WHERE TipoDoc=1 ORDER BY Numero")
+        Assert.Equal(New Object() {5L, "Ana"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        Assert.Equal(New Object() {6L, "Eva"}, dbDataSet.Tables(0).Rows(1).ItemArray)
+        Assert.Equal(7L, Valor("SELECT numOfertas FROM Contadores"))
     End Sub
 
     <Fact>
     Public Sub EstanciasDeDosClientesNoSeFacturanJuntas()
         Arranca()
+        ' Sin estancias, nada que facturar.
+        Abre(New frmAgrupa, Sub(f)
+                                DirectCast(f, frmAgrupa).cmdOk.PerformClick()
+                                f.Close()
+                            End Sub)
         Ejecomand("INSERT INTO Reservas (ID, NumHab, FechaIn, FechaOut, IDCliente, Factura) VALUES (5, 101, ?, ?, 'A', '-'), (6, 102, ?, ?, 'B', '-')", _
                   Today.AddDays(-1), Today.AddDays(1), Today, Today.AddDays(2))
         Abre(New frmAgrupa, Sub(f)
@@ -103,9 +118,11 @@ Public Class FacturasTests
                                     fila(3) = True
                                 Next
                                 a.cmdOk.PerformClick()
+                                ' Su otro botón, oculto, lee las mismas columnas.
+                                Dispara(a.btnAgrupa, "OnClick")
                                 f.Close()
                             End Sub)
-        Assert.Equal(New String() {"No se pueden facturar agrupadamente, reservas del distintos CIF"}, Mensajes.ToArray())
+        Assert.Equal(New String() {"No hay reservas para facturar", "No se pueden facturar agrupadamente, reservas del distintos CIF", "No se pueden facturar agrupadamente, reservas del distintos CIF"}, Mensajes.ToArray())
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM CabFras"))
         Assert.False(Valor("SELECT Facturada FROM Reservas WHERE ID=5"))
     End Sub
