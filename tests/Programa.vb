@@ -80,6 +80,7 @@ Public Module Programa
                     f.Close()
                 End Sub)
         boton.PerformClick()
+        lanzaFallo()
     End Sub
 
     ''' <summary>What the user does on a control: "OnClick", "OnValidated", "OnLostFocus"...</summary>
@@ -114,6 +115,11 @@ Public Module Programa
     Public Sub Abre(ByVal frm As Form, ByVal accion As Action(Of Form))
         AlAbrir(accion)
         frm.ShowDialog()
+        lanzaFallo()
+    End Sub
+
+    ''' <summary>A failure while a dialog was worked fails the test.</summary>
+    Private Sub lanzaFallo()
         If fallo IsNot Nothing Then
             Dim ex As Exception = fallo
             fallo = Nothing
