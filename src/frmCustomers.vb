@@ -157,7 +157,7 @@ Public Class frmCustomers
 
             ' tipocli is read back as an index into cmbTipoCli, which was filled from TipoCli in
             ' query order just above.
-            cmbTipoCli.Text = cmbTipoCli.Items.Item(dbDataSet.Tables(0).Rows(0).Item("tipocli"))
+            cmbTipoCli.SelectedIndex = dbDataSet.Tables(0).Rows(0).Item("tipocli")
         Else      'no hay clientes en la ficha....así que bienvenidos...
             ' With no guests on file, search is disabled and the form shows a default entry with
             ' ID 1 and CIF "CONTADO".
@@ -341,7 +341,7 @@ Public Class frmCustomers
             txtMovil.Text = dbDataSet.Tables(0).Rows(0).Item("movil")
             txtEmail.Text = dbDataSet.Tables(0).Rows(0).Item("email")
             txtObservaciones.Text = dbDataSet.Tables(0).Rows(0).Item("observaciones")
-            cmbTipoCli.Text = cmbTipoCli.Items.Item(dbDataSet.Tables(0).Rows(0).Item("tipocli"))
+            cmbTipoCli.SelectedIndex = dbDataSet.Tables(0).Rows(0).Item("tipocli")
             '22/07/2008
             cmdTipoDoc.Text = xTable.Rows(0).Item("tipodoc")
             txtapellidos2.Text = xTable.Rows(0).Item("apellidos2") 'guardamos el apellido 2
@@ -409,7 +409,7 @@ Public Class frmCustomers
         dv.Table = dsINEProv.Tables(1)
         ' The name matches as shown or upper-cased. With no match, both the province code and the
         ' community become "-".
-        criterio = "(NOM_PROVINCIA_ISLA='" & cmbProv.Text & "') or (NOM_PROVINCIA_ISLA='" & UCase(cmbProv.Text) & "')"
+        criterio = "(NOM_PROVINCIA_ISLA='" & Replace(cmbProv.Text, "'", "''") & "') or (NOM_PROVINCIA_ISLA='" & UCase(Replace(cmbProv.Text, "'", "''")) & "')"
         dv.RowFilter = criterio
         If dv.Count > 0 Then
             txtCodProv.Text = dv.Item(0).Item("ID_PROVINCIA_ISLA")
@@ -432,7 +432,7 @@ Public Class frmCustomers
         dv.Table = dsINEPais.Tables(1)
         ' The country name matches as shown or upper-cased. With no match, the country code
         ' becomes "-".
-        criterio = "(Nom_PAIS='" & cmbpais.Text & "') or (Nom_PAIS='" & UCase(cmbpais.Text) & "')"
+        criterio = "(Nom_PAIS='" & Replace(cmbpais.Text, "'", "''") & "') or (Nom_PAIS='" & UCase(Replace(cmbpais.Text, "'", "''")) & "')"
         dv.RowFilter = criterio
         If dv.Count > 0 Then
             txtCodPais.Text = dv.Item(0).Item("ID_PAIS")

@@ -124,16 +124,20 @@ Public Class ComercialTests
             c.txtNombre.Text = "Jon"
             c.txtApellidos.Text = "Smith"
             c.rbMujer.Checked = True
+            ' Un país y una provincia de la lista con apóstrofo.
+            c.cmbpais.Items.Add("CÔTE D'IVOIRE") : c.cmbpais.Text = "CÔTE D'IVOIRE"
+            c.cmbProv.Items.Add("L'ALACANTÍ") : c.cmbProv.Text = "L'ALACANTÍ"
+            Dispara(c.cmbpais, "OnValidated") : Dispara(c.cmbProv, "OnValidated")
             c.cmdOk.PerformClick()
             c.txtNombre.Text = "John"
             c.cmdOk.PerformClick()
         End Sub)
         Assert.Equal("1", id)
         Assert.Equal(New String() {Texto(272), Texto(272)}, Mensajes.ToArray())
-        actualiza("SELECT ID, CIF, TipoDoc, Nombre, Apellidos, Sexo, TipoCli, FechaNacimiento FROM Clientes")
+        actualiza("SELECT ID, CIF, TipoDoc, Nombre, Apellidos, Sexo, TipoCli, FechaNacimiento, Estado, CodPais FROM Clientes")
         Assert.Equal(1, dbDataSet.Tables(0).Rows.Count)
         ' Sin fecha de nacimiento se guarda el 1 de enero de 1900.
-        Assert.Equal(New Object() {1L, "X1234567L", "Pasaporte", "John", "Smith", "F", 0L, "19000101"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        Assert.Equal(New Object() {1L, "X1234567L", "Pasaporte", "John", "Smith", "F", 0L, "19000101", "CÔTE D'IVOIRE", "-"}, dbDataSet.Tables(0).Rows(0).ItemArray)
     End Sub
 
     <Fact>
@@ -175,7 +179,8 @@ Public Class ComercialTests
     <Fact>
     Public Sub UnClienteBuscadoSinProvinciaNiPaisNoTomaLosDelQueSeVeiaAntes()
         Dim f1 As Form1 = Gestion()
-        Ejecomand("INSERT INTO Clientes (ID, CIF, Nombre, Apellidos, Provincia, Estado) VALUES (1, '11111111H', 'Ana', 'García', 'MADRID', 'ESPAÑA'), (2, 'X2222222B', 'John', 'Smith', '-', '-')")
+        ' Guardados sin tipo de cliente.
+        Ejecomand("INSERT INTO Clientes (ID, CIF, Nombre, Apellidos, Provincia, Estado, TipoCli) VALUES (1, '11111111H', 'Ana', 'García', 'MADRID', 'ESPAÑA', -1), (2, 'X2222222B', 'John', 'Smith', '-', '-', -1)")
         Dim vistos As String = ""
         Pulsa(f1.btnCardex, Sub(f)
             Dim c As frmCustomers = DirectCast(f, frmCustomers)
@@ -189,7 +194,7 @@ Public Class ComercialTests
             c.cmdOk.PerformClick()
         End Sub)
         Assert.Equal("MADRID/ESPAÑA John/", vistos)
-        Assert.Equal("/", Valor("SELECT Provincia || '/' || Estado FROM Clientes WHERE ID=2"))
+        Assert.Equal("/-1", Valor("SELECT Provincia || '/' || Estado || TipoCli FROM Clientes WHERE ID=2"))
     End Sub
 
     <Fact>
