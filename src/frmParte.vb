@@ -254,7 +254,7 @@ Public Class frmParte
             tablaCli.Item("tipocli") = 0
             tablaCli.Item("EMAIL") = "-"
             tablaCli.Item("observaciones") = "-"
-            tablaCli.Item("tipodoc") = "DNI"
+            tablaCli.Item("tipodoc") = Me.cmdTipoDoc.Text
             tablaCli.Item("FechaExpedicion") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
             tablaCli.Item("provincia") = novacia(cmbProv.Text)
             tablaCli.Item("nacionalidad") = novacia(Me.txtNacionalidad.Text)
@@ -290,8 +290,9 @@ Public Class frmParte
 
     End Sub
     ''' <summary>
-    ''' Clears the form for the next guest. txtID returns to "0" so the next save inserts, and the
-    ''' labels turned red by validation go back to black.
+    ''' Clears the form for the next guest. txtID returns to "0" so the next save inserts, the fields
+    ''' locked for a sent guest are enabled again, and the labels turned red by validation go back
+    ''' to black.
     ''' </summary>
     Sub limpiaCampos()
         txtID.Text = "0"
@@ -307,7 +308,19 @@ Public Class frmParte
         txtFechaExp.Text = ""
         txtFechaNac.Text = ""
         txtCIF.Text = ""
-        cmdTipoDoc.SelectedItem = 0
+        cmdTipoDoc.SelectedIndex = 0
+        txtFechaIn.Enabled = True
+        txtCIF.Enabled = True
+        txtFechaExp.Enabled = True
+        txtApellidos.Enabled = True
+        txtapellidos2.Enabled = True
+        txtNombre.Enabled = True
+        txtFechaNac.Enabled = True
+        cmbPais.Enabled = True
+        rbHombre.Enabled = True
+        rbMujer.Enabled = True
+        cmbPaisRes.Enabled = True
+        cmbProv.Enabled = True
         lblReserva.ForeColor = Color.Black
         lblFechaIn.ForeColor = Color.Black
         lblFechaExp.ForeColor = Color.Black
@@ -419,6 +432,18 @@ Public Class frmParte
             Me.txtFechaNac.Text = Today()
             Me.txtFechaExp.Text = Today()
             Me.txtID.Text = "0"
+            Me.txtFechaIn.Enabled = True
+            Me.txtCIF.Enabled = True
+            Me.txtFechaExp.Enabled = True
+            Me.txtApellidos.Enabled = True
+            Me.txtapellidos2.Enabled = True
+            Me.txtNombre.Enabled = True
+            Me.txtFechaNac.Enabled = True
+            Me.cmbPais.Enabled = True
+            Me.rbHombre.Enabled = True
+            Me.rbMujer.Enabled = True
+            Me.cmbPaisRes.Enabled = True
+            Me.cmbProv.Enabled = True
         End If
     End Sub
     ''' <summary>
@@ -593,7 +618,11 @@ Public Class frmParte
             cmbPais.Text = dbDataSet.Tables(0).Rows(0).Item("pais")
             Me.txtFechaExp.Text = convierteTxtFecha(dbDataSet.Tables(0).Rows(0).Item("FechaExp"))
             txtFechaNac.Text = convierteTxtFecha(dbDataSet.Tables(0).Rows(0).Item("FechaNac"))
-            Me.txtNacionalidad.Text = dbDataSet.Tables(0).Rows(0).Item("Nacionalidad")
+            If Not IsDBNull(tabla.Rows(0).Item("Nacionalidad")) Then
+                Me.txtNacionalidad.Text = tabla.Rows(0).Item("Nacionalidad")
+            Else
+                Me.txtNacionalidad.Text = "-"
+            End If
             Me.cmdTipoDoc.Text = dbDataSet.Tables(0).Rows(0).Item("tipodoc")
             If dbDataSet.Tables(0).Rows(0).Item("sexo") = "M" Then
                 rbHombre.Checked = True
@@ -673,8 +702,8 @@ Public Class frmParte
 
         viewProv = New DataView
         viewProv.Table = dsINEProv.Tables(1)
-        criterio = "(NOM_PROVINCIA_ISLA=" & "'" & cmbProv.Text & "')" & _
-                         " or (NOM_PROVINCIA_ISLA=" & "'" & UCase(cmbProv.Text) & "')"
+        criterio = "(NOM_PROVINCIA_ISLA=" & "'" & Replace(cmbProv.Text, "'", "''") & "')" & _
+                         " or (NOM_PROVINCIA_ISLA=" & "'" & UCase(Replace(cmbProv.Text, "'", "''")) & "')"
 
         viewProv.RowFilter = criterio
         If viewProv.Count > 0 Then
@@ -695,8 +724,8 @@ Public Class frmParte
 
         viewpais = New DataView
         viewpais.Table = dsINEPais.Tables(1)
-        criterio = "(Nom_PAIS=" & "'" & cmbPaisRes.Text & "')" & _
-                         " or (Nom_PAIS=" & "'" & UCase(cmbPaisRes.Text) & "')"
+        criterio = "(Nom_PAIS=" & "'" & Replace(cmbPaisRes.Text, "'", "''") & "')" & _
+                         " or (Nom_PAIS=" & "'" & UCase(Replace(cmbPaisRes.Text, "'", "''")) & "')"
 
 
         viewpais.RowFilter = criterio

@@ -60,27 +60,42 @@ Public Class PoliciaTests
                    p.txtFechaNac.Text = New Date(1970, 2, 1).ToShortDateString
                    p.cmdOk.PerformClick()
                End Sub)
+        ' Ya enviados a la policía.
+        Ejecomand("UPDATE PartesViajeros SET Enviado=1")
         Partes(Sub(p)
                    vistos.Add(p.txtNombre.Text & p.cmbProv.Text)
                    p.btnAdelante.PerformClick()
                    vistos.Add(p.txtNombre.Text & p.cmbProv.Text)
+                   ' Un país y una provincia de la lista con apóstrofo.
+                   p.cmbPaisRes.Items.Add("CÔTE D'IVOIRE") : p.cmbPaisRes.Text = "CÔTE D'IVOIRE"
+                   p.cmbProv.Items.Add("L'ALACANTÍ") : p.cmbProv.Text = "L'ALACANTÍ"
+                   Dispara(p.cmbPaisRes, "OnValidated") : Dispara(p.cmbProv, "OnValidated")
+                   vistos.Add(p.txtPaisCode.Text & p.txtCodProv.Text)
                    p.btnAtras.PerformClick()
                    vistos.Add(p.txtNombre.Text & p.cmbProv.Text)
+                   ' El siguiente viajero, tras guardar uno ya enviado o pasar de uno ya enviado, se puede escribir.
+                   p.cmdOk.PerformClick()
+                   vistos.Add(p.lblNum.Text & p.txtNombre.Enabled & p.cmbProv.Enabled)
+                   p.btnAtras.PerformClick() : p.btnAdelante.PerformClick() : p.btnAdelante.PerformClick()
+                   vistos.Add(p.lblNum.Text & p.txtNombre.Enabled & p.cmbProv.Enabled)
                    p.Close()
                End Sub)
 
-        Assert.Equal(New String() {"2", "JuanMADRID", "Anne", "JuanMADRID"}, vistos.ToArray())
+        Assert.Equal(New String() {"2", "JuanMADRID", "Anne", "--", "JuanMADRID", "2TrueTrue", "3TrueTrue"}, vistos.ToArray())
         actualiza("SELECT NumDocEsp, NumDocExt, Sexo, FechaNac, Provincia FROM PartesViajeros WHERE Reserva=5 ORDER BY id")
         Assert.Equal(New Object() {"12345678Z", " ", "M", ConvierteFecha(Today), "MADRID"}, dbDataSet.Tables(0).Rows(0).ItemArray)
         Assert.Equal(New Object() {" ", "X1234567L", "F", "19700201", "-"}, dbDataSet.Tables(0).Rows(1).ItemArray)
         ' El viajero nuevo queda como cliente.
-        Assert.Equal("Smith", Valor("SELECT Apellidos FROM Clientes WHERE CIF='X1234567L'"))
+        Assert.Equal("Smith Pasaporte", Valor("SELECT Apellidos || ' ' || TipoDoc FROM Clientes WHERE CIF='X1234567L'"))
     End Sub
 
     <Fact>
     Public Sub UnDNIConOtraLetraOSinNombreNoSeGuarda()
         Arranca()
         Reserva(1)
+        ' Un parte anterior del mismo DNI, sin nacionalidad.
+        Ejecomand("INSERT INTO PartesViajeros (Reserva, FechaIn, TipoDoc, NumDocEsp, FechaExp, Nombre, PrimerApellido, SegundoApellido, Sexo, FechaNac, Pais, Nacionalidad, Enviado) VALUES " & _
+                  "(4, '20261201', 'DNI', '12345678Z', '20200101', 'Juan', 'Pérez', 'Ruiz', 'M', '19800505', 'ESPAÑA', NULL, 1)")
         Dim marca As Drawing.Color
         Partes(Sub(p)
                    p.txtNacionalidad.Text = "ESPAÑOLA"
@@ -93,7 +108,7 @@ Public Class PoliciaTests
                End Sub)
         Assert.Equal(New String() {Texto(264)}, Mensajes.ToArray())
         Assert.Equal(Drawing.Color.Red, marca)
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM PartesViajeros"))
+        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM PartesViajeros WHERE Reserva=5"))
     End Sub
 
     <Fact>
