@@ -194,7 +194,7 @@ Partial Public Class frmPartesPolicia
                 For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
                     'comprobamos que los campos obligatorios no esten vacios
 
-                    If UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) = "ESPAÑA" Then
+                    If UCase(dbDataSet.Tables(0).Rows(iii).Item("pais") & "") = "ESPAÑA" Then
                         ' When the upper-cased country is exactly ESPAÑA the Spanish document must
                         ' have 7 to 11 characters; any other country, ESPANA included, needs a
                         ' foreign document of 7 to 14.
@@ -258,66 +258,69 @@ Partial Public Class frmPartesPolicia
                     ' StreamWriter replaces any file already at this path, and names repeat once
                     ' the register number wraps.
                     man_Archivo = New StreamWriter(BDDESTINO)
-                    ' The header is record type 1 and ends with the count held in txtNumReg; each
-                    ' guest below is a type 2 record.
-                    Dim sal As String = "1|" & NomUsuario & puntero & nombreEstablecimiento & puntero & ConvierteFecha(Today) & puntero & ConvierteHora(Now) & puntero & txtNumReg.Text
-                    man_Archivo.WriteLine(sal)
-
-                    For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
-
-                        sal = "2|"
-
-                        ' ESPAÑA fills the first document field and leaves the second empty; other
-                        ' countries leave the first empty, so every record keeps the same field
-                        ' positions.
-                        If UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) = "ESPAÑA" Then
-                            sal &= dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp") & puntero & puntero
-                        Else
-                            sal &= puntero & dbDataSet.Tables(0).Rows(iii).Item("NumDocExt") & puntero
-                        End If
-
-                        Select Case UCase(dbDataSet.Tables(0).Rows(iii).Item("tipodoc"))
-                            Case "DNI"
-                                sal &= "D" & puntero
-                            Case "PASAPORTE"
-                                sal &= "P" & puntero
-                            Case "DOC.IDENTIDAD"
-                                sal &= "I" & puntero
-                            Case "P.CONDUCIR"
-                                sal &= "C" & puntero
-                            Case "P.RESIDENCIA ESP"
-                                sal &= "N" & puntero
-                            Case "P.RESIDENCIA UE"
-                                sal &= "X" & puntero
-                        End Select
-
-                        sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaExp") & puntero
-
-                        sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) & puntero 'En el apellido 1 acepta 30 letras+1 de puntero
-                        ' A second surname of one character or less is written as an empty field.
-                        If Len(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) > 1 Then
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) & puntero
-                        Else
-                            sal &= puntero
-                        End If
-                        sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) & puntero
-
-                        sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("sexo")) & puntero
-
-                        sal &= dbDataSet.Tables(0).Rows(iii).Item("fechaNac") & puntero
-
-                        sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) & puntero
-
-                        sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaIn")
-
-                        ' Accents are stripped only after the line is built, so ESPAÑA is written
-                        ' as ESPANA while the comparisons above still see the Ñ.
-                        sal = QuitaAcentos(sal)
+                    Try
+                        ' The header is record type 1 and ends with the count held in txtNumReg; each
+                        ' guest below is a type 2 record.
+                        Dim sal As String = "1|" & NomUsuario & puntero & nombreEstablecimiento & puntero & ConvierteFecha(Today) & puntero & ConvierteHora(Now) & puntero & txtNumReg.Text
                         man_Archivo.WriteLine(sal)
 
-                    Next
-                    man_Archivo.Flush()
-                    man_Archivo.Close()
+                        For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
+
+                            sal = "2|"
+
+                            ' ESPAÑA fills the first document field and leaves the second empty; other
+                            ' countries leave the first empty, so every record keeps the same field
+                            ' positions.
+                            If UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) = "ESPAÑA" Then
+                                sal &= dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp") & puntero & puntero
+                            Else
+                                sal &= puntero & dbDataSet.Tables(0).Rows(iii).Item("NumDocExt") & puntero
+                            End If
+
+                            Select Case UCase(dbDataSet.Tables(0).Rows(iii).Item("tipodoc"))
+                                Case "DNI"
+                                    sal &= "D" & puntero
+                                Case "PASAPORTE"
+                                    sal &= "P" & puntero
+                                Case "DOC.IDENTIDAD"
+                                    sal &= "I" & puntero
+                                Case "P.CONDUCIR"
+                                    sal &= "C" & puntero
+                                Case "P.RESIDENCIA ESP"
+                                    sal &= "N" & puntero
+                                Case "P.RESIDENCIA UE"
+                                    sal &= "X" & puntero
+                            End Select
+
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaExp") & puntero
+
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) & puntero 'En el apellido 1 acepta 30 letras+1 de puntero
+                            ' A second surname of one character or less is written as an empty field.
+                            If Len(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) > 1 Then
+                                sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) & puntero
+                            Else
+                                sal &= puntero
+                            End If
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) & puntero
+
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("sexo")) & puntero
+
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("fechaNac") & puntero
+
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) & puntero
+
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaIn")
+
+                            ' Accents are stripped only after the line is built, so ESPAÑA is written
+                            ' as ESPANA while the comparisons above still see the Ñ.
+                            sal = QuitaAcentos(sal)
+                            man_Archivo.WriteLine(sal)
+
+                        Next
+                        man_Archivo.Flush()
+                    Finally
+                        man_Archivo.Close()
+                    End Try
 
 
                     ' CFGPolicia is read again because dbDataSet now holds the guest rows; storing

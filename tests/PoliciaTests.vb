@@ -180,6 +180,7 @@ Public Class PoliciaTests
         Dim destino As String = Carpeta()
         Ejecomand("UPDATE CFGPolicia SET rutaFicheros=?, usuario='H290000001', emailEnvio='hotel@example.com', ultimoRegistro=999", destino)
         Ejecomand("UPDATE PartesViajeros SET NumDocExt='X12' WHERE Nombre='Anne'")
+        Ejecomand("UPDATE PartesViajeros SET Pais=NULL WHERE Nombre='Juan'")
         Abre(New frmPartesPolicia, Sub(f)
                                        DirectCast(f, frmPartesPolicia).Button1.PerformClick()
                                        f.Close()
@@ -189,6 +190,7 @@ Public Class PoliciaTests
         Assert.Equal(2L, Valor("SELECT COUNT(*) FROM PartesViajeros WHERE Enviado=0"))
 
         Ejecomand("UPDATE PartesViajeros SET NumDocExt='X1234567L' WHERE Nombre='Anne'")
+        Ejecomand("UPDATE PartesViajeros SET Pais='ESPAÑA' WHERE Nombre='Juan'")
         Abre(New frmPartesPolicia, Sub(f)
                                        DirectCast(f, frmPartesPolicia).Button1.PerformClick()
                                        f.Close()
