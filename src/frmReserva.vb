@@ -1134,7 +1134,7 @@ Public Class frmReserva
         Dim todoOk As Boolean
         todoOk = True
 
-        If Len(Me.lblNumHab.Text) < 2 Then todoOk = False : GoTo salir
+        If Len(Me.cmbNumHab.Text) = 0 Then todoOk = False : GoTo salir
         If Len(Me.txtFechaReserva.Text) < 3 Then todoOk = False : GoTo salir
         If Len(Me.txtFechaIn.Text) < 3 Then todoOk = False : GoTo salir
         If Len(Me.txtFechaOut.Text) < 3 Then todoOk = False : GoTo salir

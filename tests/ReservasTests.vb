@@ -268,16 +268,17 @@ Public Class ReservasTests
     End Sub
 
     <Fact>
-    Public Sub UnaReservaNuevaSinRegimenOEnNochesOcupadasNoSeGuardaPeroSiLaQueSaleCuandoEntraOtra()
+    Public Sub UnaReservaNuevaSinHabitacionNiRegimenOEnNochesOcupadasNoSeGuardaPeroSiLaQueSaleCuandoEntraOtra()
         Prepara()
         Estancia(5, 101, Today.AddDays(10), 3)
+        Nueva("", Today.AddDays(5), 3, "AD")
         Nueva("101", Today.AddDays(5), 3, "")
         Nueva("101", Today.AddDays(8), 3, "AD")
-        Assert.Equal(New String() {Texto(102), Texto(110)}, Mensajes.ToArray())
+        Assert.Equal(New String() {Texto(102), Texto(102), Texto(110)}, Mensajes.ToArray())
         Assert.Equal(1L, Valor("SELECT COUNT(*) FROM Reservas"))
         ' Sale el día que entra la 5: esa noche no la ocupa.
         Nueva("101", Today.AddDays(5), 5, "AD")
-        Assert.Equal(2, Mensajes.Count)
+        Assert.Equal(3, Mensajes.Count)
         Assert.Equal(5L, Valor("SELECT COUNT(*) FROM DiasReservados WHERE NumReserva<>5"))
     End Sub
 
