@@ -425,6 +425,16 @@ Public Class frmReserva
                 MessageBox.Show(lanDs.Tables(0).Rows(102).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
                 Exit Sub
             End If
+            '   Con un número que ya tiene otra reserva no se guardan días ni cliente; el contador pasa al siguiente
+            criterio = "SELECT * FROM Reservas WHERE ID=?"
+            actualiza(criterio, CLng(lblReserva.Text))
+            If dbDataSet.Tables(0).Rows.Count > 0 Then
+                incNumReserva()
+                MessageBox.Show(lanDs.Tables(0).Rows(109).Item(idioma), lanDs.Tables(0).Rows(8).Item(idioma), MessageBoxButtons.OK)
+                Me.Hide()
+                Me.Close()
+                Exit Sub
+            End If
             If rellenaDiasReservados(cmbNumHab.Text, CDate(txtFechaIn.Text), CShort(txtEstancia.Text), CLng(lblReserva.Text), cbRegimen.Text) Then
                 '   Miro si ese cliente existe, sino crearlo
                 If Not Me.ClienteEncontrado Then
