@@ -1261,7 +1261,7 @@ salir:
         Dim ColeccionDV As New DataView
         ColeccionDV.Table = dsINEPais.Tables(1)
 
-        criterio = "(Nom_PAIS='" & Me.cmbPais.Text & "') or (Nom_PAIS='" & UCase(Me.cmbPais.Text) & "')"
+        criterio = "(Nom_PAIS='" & VB.Replace(Me.cmbPais.Text, "'", "''") & "') or (Nom_PAIS='" & UCase(VB.Replace(Me.cmbPais.Text, "'", "''")) & "')"
         ColeccionDV.RowFilter = criterio
         If ColeccionDV.Count > 0 Then
             Me.txtCodPais.Text = ColeccionDV.Item(0).Item("ID_PAIS")
@@ -1273,7 +1273,7 @@ salir:
         Dim ColeccionDV As New DataView
         ColeccionDV.Table = dsINEProv.Tables(1)
 
-        criterio = "(NOM_PROVINCIA_ISLA='" & Me.cmbProv.Text & "') or (NOM_PROVINCIA_ISLA='" & UCase(Me.cmbProv.Text) & "')"
+        criterio = "(NOM_PROVINCIA_ISLA='" & VB.Replace(Me.cmbProv.Text, "'", "''") & "') or (NOM_PROVINCIA_ISLA='" & UCase(VB.Replace(Me.cmbProv.Text, "'", "''")) & "')"
         ColeccionDV.RowFilter = criterio
         If ColeccionDV.Count > 0 Then
             Me.txtCodProv.Text = ColeccionDV.Item(0).Item("ID_PROVINCIA_ISLA")
