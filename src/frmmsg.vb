@@ -60,8 +60,9 @@ Public Class frmmsg
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
         ' Jet reads a #...# date literal month first whatever the locale, so day 5 of month 3 must
-        ' be sent as 03/05/yy.
-        Dim fecha As String = Format(Today, "MM/dd/yy")
+        ' be sent as 03/05/yy; the slashes are escaped, or the locale's date separator would
+        ' replace them.
+        Dim fecha As String = Format(Today, "MM\/dd\/yy")
         ' A booking counts as current when check-in ≤ today ≤ check-out, both ends inclusive.
         criterio = "SELECT reservas.id, reservas.NumHab, clientes.nombre, clientes.apellidos FROM reservas, clientes " & _
                 "WHERE ((reservas.Fechain<=#" & fecha & "#)and(reservas.Fechaout>=#" & fecha & "#)and " & _
@@ -126,7 +127,7 @@ Public Class frmmsg
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim fecha As String = Format(Today, "MM/dd/yy")
+        Dim fecha As String = Format(Today, "MM\/dd\/yy")
         If txtNumero.Text = "" Then Exit Sub
         criterio = "SELECT * FROM reservas " & _
                 "WHERE (numhab='" & Replace(txtNumero.Text, "'", "''") & "' and fechain<=#" & fecha & "# and fechaout >=#" & fecha & "#)"

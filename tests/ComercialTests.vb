@@ -222,15 +222,28 @@ Public Class ComercialTests
 
     <Fact>
     Public Sub UnMensajeParaLaHabitacionSeLeeEnSuReserva()
-        Dim nombre As String = "", leido As String = ""
-        Pulsa(Estancia().btnMsg, Sub(f)
-            Dim m As frmmsg = DirectCast(f, frmmsg)
-            m.txtNumero.Text = "101"
-            m.Button1.PerformClick()
-            nombre = m.txtNombre.Text & " " & m.txtApellidos.Text
-            m.txtMsg.Text = "Llame a recepción"
-            m.cmdOk.PerformClick()
-        End Sub)
+        Dim nombre As String = "", elegida As String = "", leido As String = ""
+        Dim principal As Form1 = Estancia()
+        ' En un sistema que separa las fechas con puntos.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Pulsa(principal.btnMsg, Sub(f)
+                Dim m As frmmsg = DirectCast(f, frmmsg)
+                ' La estancia de hoy se elige en la lista.
+                AlAbrir(Sub(l) DirectCast(l, frmListaDatos).cmdOk.PerformClick())
+                m.cmdBuscar.PerformClick()
+                elegida = m.txtNumero.Text & " " & m.lblReserva.Text
+                m.txtNumero.Text = "101"
+                m.Button1.PerformClick()
+                nombre = m.txtNombre.Text & " " & m.txtApellidos.Text
+                m.txtMsg.Text = "Llame a recepción"
+                m.cmdOk.PerformClick()
+            End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal("101 5", elegida)
         Assert.Equal("Ana García", nombre)
         ' La reserva abierta como la abre el planning en un día ocupado.
         NuevaReserva = False
