@@ -55,7 +55,8 @@ Public Class frmmsg
     End Sub
 
     Private Sub txtNumero_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNumero.TextChanged
-
+        ' Another room needs its own booking looked up before OK saves.
+        lblReserva.Text = ""
     End Sub
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
