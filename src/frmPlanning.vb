@@ -62,8 +62,9 @@ Public Class frmPlanning
                 listado.Fecha = FechaReserva
                 listado.Habitacion = HabitacionSelec
                 If Not texto.BackColor.ToArgb = Color.Green.ToArgb Then
-                    ' Date literals between # are read month-first, hence the MM/dd/yy format.
-                    criterio = "SELECT * FROM DiasReservados WHERE Habitacion='" & habitacion.Replace("'", "''") & "' AND diareservado=#" & Format(FechaReserva, "MM/dd/yy") & "#"
+                    ' Date literals between # are read month-first, hence the MM/dd/yy format; its
+                    ' slashes are escaped, or the locale's date separator would replace them.
+                    criterio = "SELECT * FROM DiasReservados WHERE Habitacion='" & habitacion.Replace("'", "''") & "' AND diareservado=#" & Format(FechaReserva, "MM\/dd\/yy") & "#"
                     actualizaTmp(criterio)
                     ' With more than one booking on this room and day, the list is shown without
                     ' its add button. Otherwise the single booking is opened.
@@ -208,7 +209,7 @@ Public Class frmPlanning
                 reservas(reg).Width = 25
                 reservas(reg).Location = New Point(60 + col * 25, 85 + 25 * (reg Mod HabxPag))
                 Dim dFecha As Date = col + 1 & "/" & numMes & "/" & anio
-                Dim sFecha As String = Format(dFecha, "MM/dd/yy")
+                Dim sFecha As String = Format(dFecha, "MM\/dd\/yy")
                 criterio = "Habitacion='" & colHab.Text & "' and diaReservado=#" & sFecha & "#"
                 vistaReservas.RowFilter = criterio
                 ' When several bookings cover the same day, the highest booking number decides the
@@ -273,8 +274,8 @@ Public Class frmPlanning
         ' Last day of the month. For example, 01/02/2024 plus one month minus one day gives
         ' 29/02/2024.
         fecha_fin = fecha_Ini.AddMonths(1).AddDays(-1)
-        sFecha_ini = Format(fecha_Ini, "MM/dd/yy")
-        sfecha_fin = Format(fecha_fin, "MM/dd/yy")
+        sFecha_ini = Format(fecha_Ini, "MM\/dd\/yy")
+        sfecha_fin = Format(fecha_fin, "MM\/dd\/yy")
         criterio = "SELECT * FROM DiasReservados WHERE (diareservado>=#" & sFecha_ini & "# and diareservado<=#" & sfecha_fin & "#)"
         actualiza(criterio)
         cargaDias = dbDataSet

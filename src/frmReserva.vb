@@ -587,8 +587,8 @@ Public Class frmReserva
         dias = DateDiff(DateInterval.Day, CDate(f), CDate(ffinal))
 
 
-        finicio = VB.Format(f, "MM/dd/yy")
-        destino = VB.Format(ffinal, "MM/dd/yy")
+        finicio = VB.Format(f, "MM\/dd\/yy")
+        destino = VB.Format(ffinal, "MM\/dd\/yy")
 
         'Formato correcto para la consulta de selected date
 
@@ -642,8 +642,8 @@ Public Class frmReserva
         Dim destino As String
 
 
-        finicio = VB.Format(f, "MM/dd/yy")
-        destino = VB.Format(ffinal, "MM/dd/yy")
+        finicio = VB.Format(f, "MM\/dd\/yy")
+        destino = VB.Format(ffinal, "MM\/dd\/yy")
 
         'Formato correcto para la consulta de selected date
         criterio = "DELETE * FROM DiasReservados WHERE (diareservado>=#" & finicio & "# and diareservado<=#" & destino & "#) and habitacion='" & habitacion & "' and NumReserva=" & reserva & " AND estado=1"
@@ -1333,7 +1333,7 @@ salir:
         End If
         criterio = "UPDATE diasreservados SET Estado=0 WHERE numreserva=" & Me.lblReserva.Text
         Ejecomand(criterio)
-        criterio = "UPDATE Habitacion SET Estado=3, ultimocambio=#" & VB.Format(Today, "MM/dd/yyyy") & "# WHERE numero='" & cmbNumHab.Text & "'"
+        criterio = "UPDATE Habitacion SET Estado=3, ultimocambio=#" & VB.Format(Today, "MM\/dd\/yyyy") & "# WHERE numero='" & cmbNumHab.Text & "'"
         Ejecomand(criterio)
         Me.Hide()
         Me.Close()

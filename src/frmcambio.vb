@@ -93,13 +93,13 @@ Public Class frmcambio
         ' Column 0 of the selected grid row holds the target room number.
         habitacion = Me.dgCambio.Item(Me.dgCambio.CurrentCell.RowNumber, 0)
         If MessageBox.Show(lanDs.Tables(0).Rows(237).Item(idioma) & ControlChars.Lf & ControlChars.Cr & Me.txtNumHab.Text & " ->" & habitacion, lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
-            fechaCambio = Format(Today, "MM/dd/yy")
-            fechaFin = Format(fechaOriginalFin, "MM/dd/yy")
+            fechaCambio = Format(Today, "MM\/dd\/yy")
+            fechaFin = Format(fechaOriginalFin, "MM\/dd\/yy")
             ' A stay that has not started yet moves from its original first day and is not flagged
             ' as a room change. Once it has started, it moves from today and the change is
             ' recorded.
             If fechaOriginalInicio > Today Then
-                fechaCambio = Format(fechaOriginalInicio, "MM/dd/yy")
+                fechaCambio = Format(fechaOriginalInicio, "MM\/dd\/yy")
 
             Else
                 hablocal = True
@@ -107,7 +107,7 @@ Public Class frmcambio
             criterio = "UPDATE Reservas SET NumHab='" & Comillas(habitacion) & "' WHERE ID=" & Val(Me.txtReserva.Text)
             Ejecomand(criterio)
             If hablocal = True Then
-                criterio = "UPDATE reservas SET cambioHab=TRUE, HabAnterior='" & Comillas(Me.txtNumHab.Text) & "', fechacambio=#" & Format(Today, "MM/dd/yy") & "# WHERE ID=" & Val(Me.txtReserva.Text)
+                criterio = "UPDATE reservas SET cambioHab=TRUE, HabAnterior='" & Comillas(Me.txtNumHab.Text) & "', fechacambio=#" & Format(Today, "MM\/dd\/yy") & "# WHERE ID=" & Val(Me.txtReserva.Text)
                 Ejecomand(criterio)
             End If
             ' Only the days from fechaCambio to the end that are still on the old room move, so

@@ -75,6 +75,17 @@ Public Class ReservasTests
         Next
     End Function
 
+    ''' <summary>Lo que hace accion, en un sistema que separa las fechas con puntos.</summary>
+    Private Shared Sub ConPuntos(ByVal accion As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            accion()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UnDiaLibreDelPlanningSeReservaYSeVeTrasVolverAArrancar()
         Dim principal As Form1 = Prepara()
@@ -89,7 +100,7 @@ Public Class ReservasTests
                     ocupada = Casilla(p, "101", Today.Day).BackColor
                     p.Close()
                 End Sub)
-        principal.btnPlanning.PerformClick()
+        ConPuntos(Sub() principal.btnPlanning.PerformClick())
         Assert.Equal(Drawing.Color.GreenYellow.ToArgb, libre.ToArgb)
         Assert.NotEqual(Drawing.Color.GreenYellow.ToArgb, ocupada.ToArgb)
 
@@ -244,7 +255,7 @@ Public Class ReservasTests
                     Dispara(Casilla(p, "101", Today.Day), "OnClick")
                     p.Close()
                 End Sub)
-        principal.btnReserva.PerformClick()
+        ConPuntos(Sub() principal.btnReserva.PerformClick())
         Assert.Equal(Texto(204), Mensajes(0))
         actualiza("SELECT NumHab, CambioHab, HabAnterior FROM Reservas WHERE ID=5")
         Assert.Equal(New Object() {102L, True, 101L}, dbDataSet.Tables(0).Rows(0).ItemArray)
