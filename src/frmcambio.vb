@@ -90,6 +90,8 @@ Public Class frmcambio
         Dim fechaFin As String
         Dim habitacion As String
         Dim hablocal As Boolean = False
+        ' With no free room listed there is no row to take.
+        If Me.dgCambio.VisibleRowCount = 0 Then Exit Sub
         ' Column 0 of the selected grid row holds the target room number.
         habitacion = Me.dgCambio.Item(Me.dgCambio.CurrentCell.RowNumber, 0)
         If MessageBox.Show(lanDs.Tables(0).Rows(237).Item(idioma) & ControlChars.Lf & ControlChars.Cr & Me.txtNumHab.Text & " ->" & habitacion, lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then

@@ -67,7 +67,7 @@ Public Class ReglasTests
     End Sub
 
     <Fact>
-    Public Sub ElCambioDeHabitacionOfreceLaQueEntraElDiaDeSalidaYLaLiberadaPeroNoLaOcupada()
+    Public Sub ElCambioDeHabitacionOfreceLaQueEntraElDiaDeSalidaYLaLiberadaPeroNoLaOcupadaYSinNingunaNoCambia()
         Arranca()
         Ejecomand("INSERT INTO Habitacion (Numero, TipoHab) VALUES (101, 1), (102, 1), (103, 1), (104, 1)")
         ' La reserva 5 ocupa la 101 de ayer a pasado mañana: quedan las noches de hoy y mañana.
@@ -87,6 +87,14 @@ Public Class ReglasTests
                          f.Close()
                      End Sub)
         Assert.Equal(New String() {"102", "103"}, ofrecidas.ToArray())
+        ' Con la 102 y la 103 ocupadas hoy no queda ninguna: Aceptar no cambia nada.
+        Ejecomand("INSERT INTO DiasReservados (Habitacion, DiaReservado, NumReserva, Estado) VALUES (102, ?, 9, 1), (103, ?, 9, 1)", Today, Today)
+        cambio = New frmcambio
+        borraFicha(cambio)
+        cambio.txtReserva.Text = "5"
+        cambio.txtNumHab.Text = "101"
+        Abre(cambio, Sub(f) DirectCast(f, frmcambio).cmdOk.PerformClick())
+        Assert.Equal(101L, Valor("SELECT NumHab FROM Reservas WHERE ID=5"))
     End Sub
 
     <Fact>
