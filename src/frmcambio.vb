@@ -49,6 +49,7 @@ Public Class frmcambio
                 MessageBox.Show(lanDs.Tables(0).Rows(182).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
                 Me.Close()
                 Me.Hide()
+                Exit Sub
             End If
 
             fechaIn = Today.ToShortDateString
