@@ -125,9 +125,10 @@ Public Class frmPlanning
                 nom = Mid(nom, 1, 3)
             End If
             ' Every day label, room label and day cell is named with the "HAB" prefix, so this
-            ' clears the whole previous grid.
+            ' clears the whole previous grid; disposing a control also removes it, and frees its
+            ' window.
             If nom = "HAB" Then
-                Me.Controls.Remove(Controls(i - 1))
+                Me.Controls(i - 1).Dispose()
                 i = i - 1
             End If
         End While

@@ -142,13 +142,15 @@ Public Class ReservasTests
         For n As Integer = 111 To 120
             Ejecomand("INSERT INTO Habitacion (Numero, TipoHab) VALUES (?, 1)", n)
         Next
-        Dim segunda As String = "", otraMas As Boolean, mes As String = "", anio As String = ""
+        Dim segunda As String = "", otraMas As Boolean, mes As String = "", anio As String = "", liberada As Boolean
         AlAbrir(Sub(f)
                     Dim p As frmPlanning = DirectCast(f, frmPlanning)
                     p.cmdAdd.PerformClick()
                     segunda = Habitaciones(p) : otraMas = p.cmdAdd.Enabled
+                    ' La casilla que se quita al pasar de mes deja su ventana.
+                    Dim casilla1 As Control = Casilla(p, "111", 1)
                     p.btnAdelante.PerformClick()
-                    mes = p.txtMes.Text : anio = p.txtNumAnio.Text
+                    mes = p.txtMes.Text : anio = p.txtNumAnio.Text : liberada = casilla1.IsDisposed
                     p.Close()
                 End Sub)
         principal.btnPlanning.PerformClick()
@@ -156,6 +158,7 @@ Public Class ReservasTests
         Assert.False(otraMas)
         Assert.Equal(nombreMes(Today.AddMonths(1).Month), mes)
         Assert.Equal(CStr(Today.AddMonths(1).Year), anio)
+        Assert.True(liberada)
     End Sub
 
     ''' <summary>
