@@ -48,9 +48,8 @@ Public Class frmPlanning
             Dim ficha As New frmReserva
             borraFicha(ficha)
             HabitacionSelec = habitacion
-            ' The string is day/month/year, and the conversion follows the current culture's date
-            ' order.
-            FechaReserva = CType(dia & "/" & txtNumMes.Text & "/" & txtNumAnio.Text, Date)
+            ' The day clicked, in the month and year shown, whatever the culture's date order.
+            FechaReserva = DateSerial(txtNumAnio.Text, txtNumMes.Text, dia)
             ' GreenYellow marks a day with no booking, so a click there starts a new booking on
             ' that date.
             If texto.BackColor.ToArgb = Color.GreenYellow.ToArgb Then
@@ -89,7 +88,7 @@ Public Class frmPlanning
             End If
             Dim formCambio As New frmcambio
             borraFicha(formCambio)
-            FechaReserva = CType(dia & "/" & txtNumMes.Text & "/" & txtNumAnio.Text, Date)
+            FechaReserva = DateSerial(txtNumAnio.Text, txtNumMes.Text, dia)
             formCambio.txtReserva.Text = buscarReserva(FechaReserva, habitacion)
             formCambio.txtNumHab.Text = habitacion
             formCambio.ShowDialog()
@@ -209,7 +208,7 @@ Public Class frmPlanning
                 reservas(reg).Text = ""
                 reservas(reg).Width = 25
                 reservas(reg).Location = New Point(60 + col * 25, 85 + 25 * (reg Mod HabxPag))
-                Dim dFecha As Date = col + 1 & "/" & numMes & "/" & anio
+                Dim dFecha As Date = DateSerial(anio, numMes, col + 1)
                 Dim sFecha As String = Format(dFecha, "MM\/dd\/yy")
                 criterio = "Habitacion='" & colHab.Text & "' and diaReservado=#" & sFecha & "#"
                 vistaReservas.RowFilter = criterio
@@ -271,7 +270,7 @@ Public Class frmPlanning
         Dim fecha_Ini As Date
         Dim sFecha_ini As String
         Dim sfecha_fin As String
-        fecha_Ini = CDate("01/" & numMes & "/" & anio)
+        fecha_Ini = DateSerial(anio, numMes, 1)
         ' Last day of the month. For example, 01/02/2024 plus one month minus one day gives
         ' 29/02/2024.
         fecha_fin = fecha_Ini.AddMonths(1).AddDays(-1)

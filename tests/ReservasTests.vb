@@ -75,10 +75,13 @@ Public Class ReservasTests
         Next
     End Function
 
-    ''' <summary>Lo que hace accion, en un sistema que separa las fechas con puntos.</summary>
-    Private Shared Sub ConPuntos(ByVal accion As Action)
+    ''' <summary>
+    ''' Lo que hace accion, en un sistema con esa cultura: de-DE separa las fechas con puntos,
+    ''' en-US pone el mes delante.
+    ''' </summary>
+    Private Shared Sub EnCultura(ByVal nombre As String, ByVal accion As Action)
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(nombre)
         Try
             accion()
         Finally
@@ -100,7 +103,7 @@ Public Class ReservasTests
                     ocupada = Casilla(p, "101", Today.Day).BackColor
                     p.Close()
                 End Sub)
-        ConPuntos(Sub() principal.btnPlanning.PerformClick())
+        EnCultura("de-DE", Sub() principal.btnPlanning.PerformClick())
         Assert.Equal(Drawing.Color.GreenYellow.ToArgb, libre.ToArgb)
         Assert.NotEqual(Drawing.Color.GreenYellow.ToArgb, ocupada.ToArgb)
 
@@ -153,7 +156,7 @@ Public Class ReservasTests
                     mes = p.txtMes.Text : anio = p.txtNumAnio.Text : liberada = casilla1.IsDisposed
                     p.Close()
                 End Sub)
-        principal.btnPlanning.PerformClick()
+        EnCultura("en-US", Sub() principal.btnPlanning.PerformClick())
         Assert.Equal("111 112 113 114 115 116 117 118 119 120 ", segunda)
         Assert.False(otraMas)
         Assert.Equal(nombreMes(Today.AddMonths(1).Month), mes)
@@ -258,7 +261,7 @@ Public Class ReservasTests
                     Dispara(Casilla(p, "101", Today.Day), "OnClick")
                     p.Close()
                 End Sub)
-        ConPuntos(Sub() principal.btnReserva.PerformClick())
+        EnCultura("de-DE", Sub() principal.btnReserva.PerformClick())
         Assert.Equal(Texto(204), Mensajes(0))
         actualiza("SELECT NumHab, CambioHab, HabAnterior FROM Reservas WHERE ID=5")
         Assert.Equal(New Object() {102L, True, 101L}, dbDataSet.Tables(0).Rows(0).ItemArray)
