@@ -48,9 +48,8 @@ Public Class frmPlanning
             Dim ficha As New frmReserva
             borraFicha(ficha)
             HabitacionSelec = habitacion
-            ' The string is day/month/year, and the conversion follows the current culture's date
-            ' order.
-            FechaReserva = CType(dia & "/" & txtNumMes.Text & "/" & txtNumAnio.Text, Date)
+            ' The day clicked, in the month and year shown, whatever the culture's date order.
+            FechaReserva = DateSerial(txtNumAnio.Text, txtNumMes.Text, dia)
             ' GreenYellow marks a day with no booking, so a click there starts a new booking on
             ' that date.
             If texto.BackColor.ToArgb = Color.GreenYellow.ToArgb Then
@@ -62,8 +61,9 @@ Public Class frmPlanning
                 listado.Fecha = FechaReserva
                 listado.Habitacion = HabitacionSelec
                 If Not texto.BackColor.ToArgb = Color.Green.ToArgb Then
-                    ' Date literals between # are read month-first, hence the MM/dd/yy format.
-                    criterio = "SELECT * FROM DiasReservados WHERE Habitacion='" & habitacion.Replace("'", "''") & "' AND diareservado=#" & Format(FechaReserva, "MM/dd/yy") & "#"
+                    ' Date literals between # are read month-first, hence the MM/dd/yy format; its
+                    ' slashes are escaped, or the locale's date separator would replace them.
+                    criterio = "SELECT * FROM DiasReservados WHERE Habitacion='" & habitacion.Replace("'", "''") & "' AND diareservado=#" & Format(FechaReserva, "MM\/dd\/yy") & "#"
                     actualizaTmp(criterio)
                     ' With more than one booking on this room and day, the list is shown without
                     ' its add button. Otherwise the single booking is opened.
@@ -88,7 +88,7 @@ Public Class frmPlanning
             End If
             Dim formCambio As New frmcambio
             borraFicha(formCambio)
-            FechaReserva = CType(dia & "/" & txtNumMes.Text & "/" & txtNumAnio.Text, Date)
+            FechaReserva = DateSerial(txtNumAnio.Text, txtNumMes.Text, dia)
             formCambio.txtReserva.Text = buscarReserva(FechaReserva, habitacion)
             formCambio.txtNumHab.Text = habitacion
             formCambio.ShowDialog()
@@ -124,9 +124,10 @@ Public Class frmPlanning
                 nom = Mid(nom, 1, 3)
             End If
             ' Every day label, room label and day cell is named with the "HAB" prefix, so this
-            ' clears the whole previous grid.
+            ' clears the whole previous grid; disposing a control also removes it, and frees its
+            ' window.
             If nom = "HAB" Then
-                Me.Controls.Remove(Controls(i - 1))
+                Me.Controls(i - 1).Dispose()
                 i = i - 1
             End If
         End While
@@ -207,8 +208,8 @@ Public Class frmPlanning
                 reservas(reg).Text = ""
                 reservas(reg).Width = 25
                 reservas(reg).Location = New Point(60 + col * 25, 85 + 25 * (reg Mod HabxPag))
-                Dim dFecha As Date = col + 1 & "/" & numMes & "/" & anio
-                Dim sFecha As String = Format(dFecha, "MM/dd/yy")
+                Dim dFecha As Date = DateSerial(anio, numMes, col + 1)
+                Dim sFecha As String = Format(dFecha, "MM\/dd\/yy")
                 criterio = "Habitacion='" & colHab.Text & "' and diaReservado=#" & sFecha & "#"
                 vistaReservas.RowFilter = criterio
                 ' When several bookings cover the same day, the highest booking number decides the
@@ -269,12 +270,12 @@ Public Class frmPlanning
         Dim fecha_Ini As Date
         Dim sFecha_ini As String
         Dim sfecha_fin As String
-        fecha_Ini = CDate("01/" & numMes & "/" & anio)
+        fecha_Ini = DateSerial(anio, numMes, 1)
         ' Last day of the month. For example, 01/02/2024 plus one month minus one day gives
         ' 29/02/2024.
         fecha_fin = fecha_Ini.AddMonths(1).AddDays(-1)
-        sFecha_ini = Format(fecha_Ini, "MM/dd/yy")
-        sfecha_fin = Format(fecha_fin, "MM/dd/yy")
+        sFecha_ini = Format(fecha_Ini, "MM\/dd\/yy")
+        sfecha_fin = Format(fecha_fin, "MM\/dd\/yy")
         criterio = "SELECT * FROM DiasReservados WHERE (diareservado>=#" & sFecha_ini & "# and diareservado<=#" & sfecha_fin & "#)"
         actualiza(criterio)
         cargaDias = dbDataSet

@@ -425,6 +425,16 @@ Public Class frmReserva
                 MessageBox.Show(lanDs.Tables(0).Rows(102).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
                 Exit Sub
             End If
+            '   Con un número que ya tiene otra reserva no se guardan días ni cliente; el contador pasa al siguiente
+            criterio = "SELECT * FROM Reservas WHERE ID=?"
+            actualiza(criterio, CLng(lblReserva.Text))
+            If dbDataSet.Tables(0).Rows.Count > 0 Then
+                incNumReserva()
+                MessageBox.Show(lanDs.Tables(0).Rows(109).Item(idioma), lanDs.Tables(0).Rows(8).Item(idioma), MessageBoxButtons.OK)
+                Me.Hide()
+                Me.Close()
+                Exit Sub
+            End If
             If rellenaDiasReservados(cmbNumHab.Text, CDate(txtFechaIn.Text), CShort(txtEstancia.Text), CLng(lblReserva.Text), cbRegimen.Text) Then
                 '   Miro si ese cliente existe, sino crearlo
                 If Not Me.ClienteEncontrado Then
@@ -577,8 +587,8 @@ Public Class frmReserva
         dias = DateDiff(DateInterval.Day, CDate(f), CDate(ffinal))
 
 
-        finicio = VB.Format(f, "MM/dd/yy")
-        destino = VB.Format(ffinal, "MM/dd/yy")
+        finicio = VB.Format(f, "MM\/dd\/yy")
+        destino = VB.Format(ffinal, "MM\/dd\/yy")
 
         'Formato correcto para la consulta de selected date
 
@@ -632,8 +642,8 @@ Public Class frmReserva
         Dim destino As String
 
 
-        finicio = VB.Format(f, "MM/dd/yy")
-        destino = VB.Format(ffinal, "MM/dd/yy")
+        finicio = VB.Format(f, "MM\/dd\/yy")
+        destino = VB.Format(ffinal, "MM\/dd\/yy")
 
         'Formato correcto para la consulta de selected date
         criterio = "DELETE * FROM DiasReservados WHERE (diareservado>=#" & finicio & "# and diareservado<=#" & destino & "#) and habitacion='" & habitacion & "' and NumReserva=" & reserva & " AND estado=1"
@@ -1134,7 +1144,7 @@ Public Class frmReserva
         Dim todoOk As Boolean
         todoOk = True
 
-        If Len(Me.lblNumHab.Text) < 2 Then todoOk = False : GoTo salir
+        If Len(Me.cmbNumHab.Text) = 0 Then todoOk = False : GoTo salir
         If Len(Me.txtFechaReserva.Text) < 3 Then todoOk = False : GoTo salir
         If Len(Me.txtFechaIn.Text) < 3 Then todoOk = False : GoTo salir
         If Len(Me.txtFechaOut.Text) < 3 Then todoOk = False : GoTo salir
@@ -1251,7 +1261,7 @@ salir:
         Dim ColeccionDV As New DataView
         ColeccionDV.Table = dsINEPais.Tables(1)
 
-        criterio = "(Nom_PAIS='" & Me.cmbPais.Text & "') or (Nom_PAIS='" & UCase(Me.cmbPais.Text) & "')"
+        criterio = "(Nom_PAIS='" & VB.Replace(Me.cmbPais.Text, "'", "''") & "') or (Nom_PAIS='" & UCase(VB.Replace(Me.cmbPais.Text, "'", "''")) & "')"
         ColeccionDV.RowFilter = criterio
         If ColeccionDV.Count > 0 Then
             Me.txtCodPais.Text = ColeccionDV.Item(0).Item("ID_PAIS")
@@ -1263,7 +1273,7 @@ salir:
         Dim ColeccionDV As New DataView
         ColeccionDV.Table = dsINEProv.Tables(1)
 
-        criterio = "(NOM_PROVINCIA_ISLA='" & Me.cmbProv.Text & "') or (NOM_PROVINCIA_ISLA='" & UCase(Me.cmbProv.Text) & "')"
+        criterio = "(NOM_PROVINCIA_ISLA='" & VB.Replace(Me.cmbProv.Text, "'", "''") & "') or (NOM_PROVINCIA_ISLA='" & UCase(VB.Replace(Me.cmbProv.Text, "'", "''")) & "')"
         ColeccionDV.RowFilter = criterio
         If ColeccionDV.Count > 0 Then
             Me.txtCodProv.Text = ColeccionDV.Item(0).Item("ID_PROVINCIA_ISLA")
@@ -1323,7 +1333,7 @@ salir:
         End If
         criterio = "UPDATE diasreservados SET Estado=0 WHERE numreserva=" & Me.lblReserva.Text
         Ejecomand(criterio)
-        criterio = "UPDATE Habitacion SET Estado=3, ultimocambio=#" & VB.Format(Today, "MM/dd/yyyy") & "# WHERE numero='" & cmbNumHab.Text & "'"
+        criterio = "UPDATE Habitacion SET Estado=3, ultimocambio=#" & VB.Format(Today, "MM\/dd\/yyyy") & "# WHERE numero='" & cmbNumHab.Text & "'"
         Ejecomand(criterio)
         Me.Hide()
         Me.Close()

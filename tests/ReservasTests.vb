@@ -75,6 +75,20 @@ Public Class ReservasTests
         Next
     End Function
 
+    ''' <summary>
+    ''' Lo que hace accion, en un sistema con esa cultura: de-DE separa las fechas con puntos,
+    ''' en-US pone el mes delante.
+    ''' </summary>
+    Private Shared Sub EnCultura(ByVal nombre As String, ByVal accion As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(nombre)
+        Try
+            accion()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UnDiaLibreDelPlanningSeReservaYSeVeTrasVolverAArrancar()
         Dim principal As Form1 = Prepara()
@@ -89,7 +103,7 @@ Public Class ReservasTests
                     ocupada = Casilla(p, "101", Today.Day).BackColor
                     p.Close()
                 End Sub)
-        principal.btnPlanning.PerformClick()
+        EnCultura("de-DE", Sub() principal.btnPlanning.PerformClick())
         Assert.Equal(Drawing.Color.GreenYellow.ToArgb, libre.ToArgb)
         Assert.NotEqual(Drawing.Color.GreenYellow.ToArgb, ocupada.ToArgb)
 
@@ -131,20 +145,23 @@ Public Class ReservasTests
         For n As Integer = 111 To 120
             Ejecomand("INSERT INTO Habitacion (Numero, TipoHab) VALUES (?, 1)", n)
         Next
-        Dim segunda As String = "", otraMas As Boolean, mes As String = "", anio As String = ""
+        Dim segunda As String = "", otraMas As Boolean, mes As String = "", anio As String = "", liberada As Boolean
         AlAbrir(Sub(f)
                     Dim p As frmPlanning = DirectCast(f, frmPlanning)
                     p.cmdAdd.PerformClick()
                     segunda = Habitaciones(p) : otraMas = p.cmdAdd.Enabled
+                    ' La casilla que se quita al pasar de mes deja su ventana.
+                    Dim casilla1 As Control = Casilla(p, "111", 1)
                     p.btnAdelante.PerformClick()
-                    mes = p.txtMes.Text : anio = p.txtNumAnio.Text
+                    mes = p.txtMes.Text : anio = p.txtNumAnio.Text : liberada = casilla1.IsDisposed
                     p.Close()
                 End Sub)
-        principal.btnPlanning.PerformClick()
+        EnCultura("en-US", Sub() principal.btnPlanning.PerformClick())
         Assert.Equal("111 112 113 114 115 116 117 118 119 120 ", segunda)
         Assert.False(otraMas)
         Assert.Equal(nombreMes(Today.AddMonths(1).Month), mes)
         Assert.Equal(CStr(Today.AddMonths(1).Year), anio)
+        Assert.True(liberada)
     End Sub
 
     ''' <summary>
@@ -244,7 +261,7 @@ Public Class ReservasTests
                     Dispara(Casilla(p, "101", Today.Day), "OnClick")
                     p.Close()
                 End Sub)
-        principal.btnReserva.PerformClick()
+        EnCultura("de-DE", Sub() principal.btnReserva.PerformClick())
         Assert.Equal(Texto(204), Mensajes(0))
         actualiza("SELECT NumHab, CambioHab, HabAnterior FROM Reservas WHERE ID=5")
         Assert.Equal(New Object() {102L, True, 101L}, dbDataSet.Tables(0).Rows(0).ItemArray)
@@ -268,16 +285,17 @@ Public Class ReservasTests
     End Sub
 
     <Fact>
-    Public Sub UnaReservaNuevaSinRegimenOEnNochesOcupadasNoSeGuardaPeroSiLaQueSaleCuandoEntraOtra()
+    Public Sub UnaReservaNuevaSinHabitacionNiRegimenOEnNochesOcupadasNoSeGuardaPeroSiLaQueSaleCuandoEntraOtra()
         Prepara()
         Estancia(5, 101, Today.AddDays(10), 3)
+        Nueva("", Today.AddDays(5), 3, "AD")
         Nueva("101", Today.AddDays(5), 3, "")
         Nueva("101", Today.AddDays(8), 3, "AD")
-        Assert.Equal(New String() {Texto(102), Texto(110)}, Mensajes.ToArray())
+        Assert.Equal(New String() {Texto(102), Texto(102), Texto(110)}, Mensajes.ToArray())
         Assert.Equal(1L, Valor("SELECT COUNT(*) FROM Reservas"))
         ' Sale el día que entra la 5: esa noche no la ocupa.
         Nueva("101", Today.AddDays(5), 5, "AD")
-        Assert.Equal(2, Mensajes.Count)
+        Assert.Equal(3, Mensajes.Count)
         Assert.Equal(5L, Valor("SELECT COUNT(*) FROM DiasReservados WHERE NumReserva<>5"))
     End Sub
 
