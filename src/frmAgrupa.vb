@@ -34,8 +34,8 @@ Public Class frmAgrupa
         txtAgrupar = lanDs.Tables(0).Rows(260).Item(idioma)
 
         ' Jet date literals between # are read month first, hence MM/dd/yy whatever the desktop
-        ' culture.
-        Dim hoy As String = Format(Today, "MM/dd/yy")
+        ' culture; the slashes are escaped, or the culture's date separator would replace them.
+        Dim hoy As String = Format(Today, "MM\/dd\/yy")
         Dim i As Short
         Dim myrow As DataRow
         ' Lists stays that cover today and are not yet invoiced. Billing sets facturada, so a

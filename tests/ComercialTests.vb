@@ -234,10 +234,7 @@ Public Class ComercialTests
         Dim nombre As String = "", elegida As String = "", leido As String = ""
         Dim principal As Form1 = Estancia()
         ' En un sistema que separa las fechas con puntos.
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            Pulsa(principal.btnMsg, Sub(f)
+        EnCultura("de-DE", Sub() Pulsa(principal.btnMsg, Sub(f)
                 Dim m As frmmsg = DirectCast(f, frmmsg)
                 ' La estancia de hoy se elige en la lista.
                 AlAbrir(Sub(l) DirectCast(l, frmListaDatos).cmdOk.PerformClick())
@@ -248,10 +245,7 @@ Public Class ComercialTests
                 nombre = m.txtNombre.Text & " " & m.txtApellidos.Text
                 m.txtMsg.Text = "Llame a recepción"
                 m.cmdOk.PerformClick()
-            End Sub)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
+            End Sub))
         Assert.Equal("101 5", elegida)
         Assert.Equal("Ana García", nombre)
         ' La reserva abierta como la abre el planning en un día ocupado.

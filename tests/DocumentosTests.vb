@@ -149,7 +149,8 @@ Public Class DocumentosTests
         Dim r1 As Long = Reserva("101", Today.AddDays(-1), 3, "12345678Z", "Directo")
         Dim r2 As Long = Reserva("102", Today.AddDays(-2), 4, "12345678Z", "Directo")
         Dim f As New frmAgrupa
-        f.Show()
+        ' En un sistema que separa las fechas con puntos la lista es la misma.
+        EnCultura("de-DE", AddressOf f.Show)
         For Each fila As DataRow In CType(f.dg1.DataSource, DataTable).Rows
             fila(3) = True
         Next

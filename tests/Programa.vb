@@ -127,6 +127,20 @@ Public Module Programa
         End If
     End Sub
 
+    ''' <summary>
+    ''' Lo que hace accion, en un sistema con esa cultura: de-DE separa las fechas con puntos,
+    ''' en-US pone el mes delante.
+    ''' </summary>
+    Public Sub EnCultura(ByVal nombre As String, ByVal accion As Action)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(nombre)
+        Try
+            accion()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
     Private Sub reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles reloj.Tick
         Dim abiertos As New List(Of Form)
         For Each f As Form In Application.OpenForms

@@ -75,20 +75,6 @@ Public Class ReservasTests
         Next
     End Function
 
-    ''' <summary>
-    ''' Lo que hace accion, en un sistema con esa cultura: de-DE separa las fechas con puntos,
-    ''' en-US pone el mes delante.
-    ''' </summary>
-    Private Shared Sub EnCultura(ByVal nombre As String, ByVal accion As Action)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(nombre)
-        Try
-            accion()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
-    End Sub
-
     <Fact>
     Public Sub UnDiaLibreDelPlanningSeReservaYSeVeTrasVolverAArrancar()
         Dim principal As Form1 = Prepara()
