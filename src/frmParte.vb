@@ -416,6 +416,8 @@ Public Class frmParte
             tabla = Nothing
 
         Else
+            ' The fields locked for a sent guest are enabled again.
+            limpiaCampos()
             Me.cmdTipoDoc.Text = cmdTipoDoc.Items(0)
             Me.cmdTipoDoc.Text = "DNI"
             Me.txtNacionalidad.Text = "-"
@@ -432,18 +434,6 @@ Public Class frmParte
             Me.txtFechaNac.Text = Today()
             Me.txtFechaExp.Text = Today()
             Me.txtID.Text = "0"
-            Me.txtFechaIn.Enabled = True
-            Me.txtCIF.Enabled = True
-            Me.txtFechaExp.Enabled = True
-            Me.txtApellidos.Enabled = True
-            Me.txtapellidos2.Enabled = True
-            Me.txtNombre.Enabled = True
-            Me.txtFechaNac.Enabled = True
-            Me.cmbPais.Enabled = True
-            Me.rbHombre.Enabled = True
-            Me.rbMujer.Enabled = True
-            Me.cmbPaisRes.Enabled = True
-            Me.cmbProv.Enabled = True
         End If
     End Sub
     ''' <summary>

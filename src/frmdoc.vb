@@ -219,13 +219,7 @@ Public Class frmdoc
         If ret Then
             criterio = "SELECT * FROM CabFras WHERE NUMERO='" & textoSQL(txtNFac.Text) & "' AND TEXTOSERIE='" & textoSQL(Me.SerieAMostrar) & "' AND TIPODOC=" & CStr(Me.tipoDoc)
             actualiza(criterio)
-            ' A new quote whose customer box was never left has no header row yet: it is added
-            ' here, and the quote counter advanced, as that box would have done.
-            If dbDataSet.Tables(0).Rows.Count = 0 And Me.tipoDoc = 1 Then
-                Ejecomand("INSERT INTO CabFras (Numero, TextoSerie, TipoDoc) VALUES (?, ?, ?)", txtNFac.Text, Me.SerieAMostrar, Me.tipoDoc)
-                incNumOferta()
-                actualiza(criterio)
-            End If
+            creaCabeceraOferta()
             With dbDataSet.Tables(0)
                 ' Rows(0) must exist, so the header row has to be in the database before this
                 ' runs.
@@ -260,13 +254,7 @@ Public Class frmdoc
         If ret Then
             criterio = "SELECT * FROM CabFras WHERE NUMERO='" & textoSQL(txtNFac.Text) & "' AND TEXTOSERIE='" & textoSQL(Me.SerieAMostrar) & "' AND TIPODOC=" & CStr(Me.tipoDoc)
             actualiza(criterio)
-            ' A new quote whose customer box was never left has no header row yet: it is added
-            ' here, and the quote counter advanced, as that box would have done.
-            If dbDataSet.Tables(0).Rows.Count = 0 And Me.tipoDoc = 1 Then
-                Ejecomand("INSERT INTO CabFras (Numero, TextoSerie, TipoDoc) VALUES (?, ?, ?)", txtNFac.Text, Me.SerieAMostrar, Me.tipoDoc)
-                incNumOferta()
-                actualiza(criterio)
-            End If
+            creaCabeceraOferta()
             With dbDataSet.Tables(0)
                 .Rows(0).Item("CIFHuesped") = txtcif.Text
                 .Rows(0).Item("fecha") = CDate(txtFecha.Text)
@@ -282,6 +270,17 @@ Public Class frmdoc
             Me.Close()
         End If
 
+    End Sub
+    ''' <summary>
+    ''' A new quote whose customer box was never left has no header row in the result of criterio
+    ''' yet: it is added, and the quote counter advanced, as that box would have done.
+    ''' </summary>
+    Private Sub creaCabeceraOferta()
+        If dbDataSet.Tables(0).Rows.Count = 0 And Me.tipoDoc = 1 Then
+            Ejecomand("INSERT INTO CabFras (Numero, TextoSerie, TipoDoc) VALUES (?, ?, ?)", txtNFac.Text, Me.SerieAMostrar, Me.tipoDoc)
+            incNumOferta()
+            actualiza(criterio)
+        End If
     End Sub
     ''' <summary>
     ''' Looks up a customer from the list dialog. The dialog leaves a ";"-separated value whose
