@@ -63,8 +63,9 @@ salir:
 				' A result of 0 means no reservation was found, and the list is left as it
 				' was.
 				If rsv <> 0 Then
-					' An invoiced stay takes no charges, as its reservation's Cargos button says.
-					If leeTabla("SELECT Facturada FROM Reservas WHERE ID=?", rsv).Rows(0).Item(0) Then
+					' An invoiced stay takes no charges, as its reservation's Cargos button says. A
+					' booking not yet saved has no row, and takes charges as before.
+					If leeTabla("SELECT ID FROM Reservas WHERE ID=? AND Facturada", rsv).Rows.Count > 0 Then
 						MessageBox.Show(lanDs.Tables(0).Rows(113).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
 						Exit Sub
 					End If

@@ -436,8 +436,8 @@ Public Class frmReserva
                 Exit Sub
             End If
             If rellenaDiasReservados(cmbNumHab.Text, CDate(txtFechaIn.Text), CShort(txtEstancia.Text), CLng(lblReserva.Text), cbRegimen.Text) Then
-                '   Miro si ese cliente existe, sino crearlo
-                If Not Me.ClienteEncontrado Then
+                '   Miro si ese cliente existe, sino crearlo; los partes de viajeros pueden haberlo creado ya
+                If Not buscocliente(txtCIF.Text, 2, False) Then
                     Call crearCliente(0)
                 End If
                 incNumReserva()
@@ -1115,9 +1115,10 @@ Public Class frmReserva
         nClie.Item("Movil") = novacia(txtMovil.Text)
         nClie.Item("tipocli") = cmbTipoCli.SelectedIndex
         nClie.Item("EMAIL") = novacia(txtEmail.Text)
-        nClie.Item("observaciones") = novacia(txtObservaciones.Text)
-        ' Lo que la ficha de la reserva no muestra solo se pone al cliente nuevo.
+        ' Lo que la ficha de la reserva no muestra solo se pone al cliente nuevo; el cuadro de
+        ' observaciones muestra las de la reserva.
         If tipo = 0 Then
+            nClie.Item("observaciones") = novacia(txtObservaciones.Text)
             nClie.Item("tipodoc") = "DNI"
             nClie.Item("FechaExpedicion") = ConvierteFecha(Today)
         End If

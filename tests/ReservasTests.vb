@@ -111,6 +111,8 @@ Public Class ReservasTests
         Assert.Equal(Today.AddDays(3), CDate(salida))
         Assert.Equal("12345678Z", cif)
         Assert.Equal(3L, Valor("SELECT COUNT(*) FROM DiasReservados WHERE NumReserva=1 AND Habitacion=101"))
+        ' El cliente ya estaba en la base de datos y no se repite.
+        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM Clientes"))
     End Sub
 
     <Fact>
@@ -157,7 +159,7 @@ Public Class ReservasTests
     <Fact>
     Public Sub UnaReservaCambiaDeNochesSinRehacerASuCliente()
         Prepara()
-        Ejecomand("UPDATE Clientes SET TipoDoc='Pasaporte', FechaNacimiento='19800505', Nacionalidad='ESPAÑOLA', Sexo='F'")
+        Ejecomand("UPDATE Clientes SET TipoDoc='Pasaporte', FechaNacimiento='19800505', Nacionalidad='ESPAÑOLA', Sexo='F', Observaciones='Alérgico'")
         Estancia(5, 101, Today.AddDays(10), 3)
         Dim f As frmReserva = Ficha(5, "101")
         f.txtEstancia.Text = "5"
@@ -170,8 +172,8 @@ Public Class ReservasTests
         f = Ficha(5, "101")
         f.txtTlf.Text = "600111222"
         f.Button3.PerformClick()
-        actualiza("SELECT Telefono, TipoDoc, FechaNacimiento, Nacionalidad, Sexo FROM Clientes")
-        Assert.Equal(New Object() {"600111222", "Pasaporte", "19800505", "ESPAÑOLA", "F"}, dbDataSet.Tables(0).Rows(0).ItemArray)
+        actualiza("SELECT Telefono, TipoDoc, FechaNacimiento, Nacionalidad, Sexo, Observaciones FROM Clientes")
+        Assert.Equal(New Object() {"600111222", "Pasaporte", "19800505", "ESPAÑOLA", "F", "Alérgico"}, dbDataSet.Tables(0).Rows(0).ItemArray)
     End Sub
 
     <Fact>
@@ -186,6 +188,21 @@ Public Class ReservasTests
     <Fact>
     Public Sub LosCargosDeLaReservaSeApuntanEnSuHabitacion()
         Prepara()
+        ' Una reserva aún sin guardar también abre sus cargos.
+        Dim abiertos As Boolean
+        NuevaReserva = True
+        HabitacionSelec = "101"
+        Dim nueva As New frmReserva
+        borraFicha(nueva)
+        nueva.txtFechaIn.Text = Today.ToShortDateString
+        nueva.Show()
+        AlAbrir(Sub(f)
+                    abiertos = DirectCast(f, frmCargos).txtCodigo.Enabled
+                    f.Close()
+                End Sub)
+        nueva.Button1.PerformClick()
+        nueva.Close()
+        Assert.True(abiertos)
         Estancia(5, 101, Today.AddDays(-1), 3)
         AlAbrir(Sub(f)
                     Dim c As frmCargos = DirectCast(f, frmCargos)
