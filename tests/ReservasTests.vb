@@ -38,14 +38,19 @@ Public Class ReservasTests
         Ficha.Show()
     End Function
 
-    ''' <summary>Una reserva nueva, como la abre el planning en un día libre, y Aceptar.</summary>
-    Private Sub Nueva(ByVal hab As String, ByVal entrada As Date, ByVal noches As Integer, ByVal regimen As String)
+    ''' <summary>Una reserva nueva, como la abre el planning en un día libre.</summary>
+    Private Shared Function Abierta(ByVal hab As String, ByVal entrada As Date) As frmReserva
         NuevaReserva = True
         HabitacionSelec = hab
-        Dim f As New frmReserva
-        borraFicha(f)
-        f.txtFechaIn.Text = entrada.ToShortDateString
-        f.Show()
+        Abierta = New frmReserva
+        borraFicha(Abierta)
+        Abierta.txtFechaIn.Text = entrada.ToShortDateString
+        Abierta.Show()
+    End Function
+
+    ''' <summary>Una reserva nueva y Aceptar.</summary>
+    Private Sub Nueva(ByVal hab As String, ByVal entrada As Date, ByVal noches As Integer, ByVal regimen As String)
+        Dim f As frmReserva = Abierta(hab, entrada)
         Rellena(f, noches, regimen)
         f.Button3.PerformClick()
     End Sub
@@ -190,12 +195,7 @@ Public Class ReservasTests
         Prepara()
         ' Una reserva aún sin guardar también abre sus cargos.
         Dim abiertos As Boolean
-        NuevaReserva = True
-        HabitacionSelec = "101"
-        Dim nueva As New frmReserva
-        borraFicha(nueva)
-        nueva.txtFechaIn.Text = Today.ToShortDateString
-        nueva.Show()
+        Dim nueva As frmReserva = Abierta("101", Today)
         AlAbrir(Sub(f)
                     abiertos = DirectCast(f, frmCargos).txtCodigo.Enabled
                     f.Close()
