@@ -280,7 +280,7 @@ Public Class frmReserva
 
 
                 ' Determino si hay emails en ese registro
-                criterio = "SELECT * FROM Mensajes WHERE reserva='" & CStr(Me.lblReserva.Text) & "'"
+                criterio = "SELECT * FROM Mensajes WHERE reserva='" & Me.lblReserva.Text & "'"
                 actualiza(criterio)
                 If dbDataSet.Tables(0).Rows.Count > 0 Then
                     btnMail.Enabled = True
@@ -584,7 +584,7 @@ Public Class frmReserva
             f = CDate(Me.txtFechaCambio.Text)
         End If
 
-        dias = DateDiff(DateInterval.Day, CDate(f), CDate(ffinal))
+        dias = DateDiff(DateInterval.Day, f, ffinal)
 
 
         finicio = VB.Format(f, "MM\/dd\/yy")
@@ -605,7 +605,7 @@ Public Class frmReserva
         For j = 0 To dias - 1
             rDias = ds.Tables(0).NewRow
             rDias.Item("Habitacion") = habitacion
-            rDias.Item("diaReservado") = CDate(f).AddDays(j)
+            rDias.Item("diaReservado") = f.AddDays(j)
             rDias.Item("NumReserva") = reserva
             rDias.Item("Regimen") = Regimen
             rDias.Item("estado") = 1
@@ -718,7 +718,7 @@ Public Class frmReserva
                 numFactura = CStr(buscaNumFactura)
 
 
-                criterio = "SELECT * FROM reservas where id=" & CStr(lblReserva.Text)
+                criterio = "SELECT * FROM reservas where id=" & lblReserva.Text
                 actualiza(criterio)
 
                 rsv = dbDataSet.Tables(0).NewRow
@@ -753,7 +753,7 @@ Public Class frmReserva
 
             Else
                 'Si ya esta facturada la reimprimimos.
-                generaFraPDF((Me.txtFra.Text), 0, Me.txtSerie.Text)
+                generaFraPDF(Me.txtFra.Text, 0, Me.txtSerie.Text)
 
             End If
         Else
@@ -770,7 +770,7 @@ Public Class frmReserva
                 numFactura = CStr(buscaNumFactura)
                 numAlbaran = CStr(buscaNumAlbaran)
 
-                criterio = "SELECT * FROM reservas where id=" & CStr(lblReserva.Text)
+                criterio = "SELECT * FROM reservas where id=" & lblReserva.Text
                 actualiza(criterio)
                 codContrato = buscaCodContrato(dbDataSet.Tables(0).Rows(0).Item("contrato"))
 
@@ -797,7 +797,7 @@ Public Class frmReserva
 
             Else
                 'Si ya esta facturada la reimprimimos.
-                generaFraPDF((Me.txtFra.Text), 0, Me.txtSerie.Text)
+                generaFraPDF(Me.txtFra.Text, 0, Me.txtSerie.Text)
 
             End If
 
@@ -1033,7 +1033,7 @@ Public Class frmReserva
 
         If Not completa And contador > 0 Then
             'Guardo el nuevo número de factura para que no se vuelva a hacer
-            criterio = "SELECT * FROM reservas where id=" & CStr(Me.lblReserva.Text)
+            criterio = "SELECT * FROM reservas where id=" & Me.lblReserva.Text
             actualiza(criterio)
             row = dbDataSet.Tables(0).Rows(0)
             row.Item("factura") = Me.numFactura
