@@ -352,7 +352,6 @@ Public Class frmReserva
     End Sub
 
     Public Function buscocliente(ByVal numero As String, ByVal tipo As Short, Optional ByVal rellenar As Boolean = True) As Boolean
-        Dim rr As DataTable
 
         If tipo = 1 Then
             criterio = "Select * from clientes where id=" & numero
@@ -365,7 +364,6 @@ Public Class frmReserva
         If dsTmp.Tables(0).Rows.Count Then
 
             If rellenar Then
-                rr = dsTmp.Tables(0)
 
                 txtCIF.Text = dsTmp.Tables(0).Rows(0).Item("cif")
                 txtNombre.Text = dsTmp.Tables(0).Rows(0).Item("nombre")
@@ -407,7 +405,6 @@ Public Class frmReserva
 
                 Me.cmbTipoCli.Text = cmbTipoCli.Items(dsTmp.Tables(0).Rows(0).Item("tipocli"))
                 txtDto.Text = buscaDtoPorTipo(cmbTipoCli.Text)
-                rr = Nothing
             End If
             buscocliente = True
         Else
@@ -441,8 +438,7 @@ Public Class frmReserva
                     Call crearCliente(0)
                 End If
                 incNumReserva()
-                Dim rec As Long = CLng(Me.lblReserva.Text)
-                criterio = "SELECT * FROM Reservas WHERE ID=" & CStr(rec)
+                criterio = "SELECT * FROM Reservas WHERE ID=" & CLng(Me.lblReserva.Text)
                 actualiza(criterio)
                 If dbDataSet.Tables(0).Rows.Count > 0 Then
                     MessageBox.Show(lanDs.Tables(0).Rows(109).Item(idioma), lanDs.Tables(0).Rows(8).Item(idioma), MessageBoxButtons.OK)
@@ -515,8 +511,7 @@ Public Class frmReserva
             '   pongo los nuevos dias
             If rellenaDiasReservados(cmbNumHab.Text, CDate(txtFechaIn.Text), CShort(txtEstancia.Text), CLng(lblReserva.Text), cbRegimen.Text) Then
                 '   Resto de datos
-                Dim rec As Long = CLng(Me.lblReserva.Text)
-                criterio = "SELECT * FROM Reservas WHERE ID=" & CStr(rec)
+                criterio = "SELECT * FROM Reservas WHERE ID=" & CLng(Me.lblReserva.Text)
                 actualiza(criterio)
 
                 Dim rsv As DataRow
