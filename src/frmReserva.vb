@@ -128,16 +128,16 @@ Public Class frmReserva
     End Sub
 
     Public Sub cargaDatos()
-        Dim numPai, tipClie1, i, ii As Short
+        Dim nHab, tipClie1, i, ii As Short
         Dim recReserva As Long
-        Dim precio As Double
+        Dim descuento As Double
         Dim obs As String
         Me.btnCard.Enabled = xgesthotel
 
         criterio = "SELECT * FROM HABITACION"
         actualiza(criterio)
-        For numPai = 0 To dbDataSet.Tables(0).Rows.Count - 1
-            cmbNumHab.Items.Add(dbDataSet.Tables(0).Rows(numPai).Item("Numero"))
+        For nHab = 0 To dbDataSet.Tables(0).Rows.Count - 1
+            cmbNumHab.Items.Add(dbDataSet.Tables(0).Rows(nHab).Item("Numero"))
         Next
         cmbNumHab.Text = HabitacionSelec
         criterio = "SELECT * FROM TIPOCLI"
@@ -252,11 +252,11 @@ Public Class frmReserva
                     chkFacturado.Checked = False
                 End If
                 obs = CStr(dbDataSet.Tables(0).Rows(0).Item("Observaciones"))
-                precio = CDbl(dbDataSet.Tables(0).Rows(0).Item("Descuento"))
+                descuento = CDbl(dbDataSet.Tables(0).Rows(0).Item("Descuento"))
                 If buscocliente(txtCIF.Text, 2, True) Then
                 End If
                 txtObservaciones.Text = obs
-                txtDto.Text = precio
+                txtDto.Text = descuento
                 ' Guarda de la variables por si se modifican
                 Me.fechaInTmp = txtFechaIn.Text
                 Me.fechaOutTmp = txtFechaOut.Text
@@ -691,7 +691,7 @@ Public Class frmReserva
     Private Sub cmdFactura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFactura.Click
         Dim frmSerie As New frmSerie
         Dim rsv As DataRow
-        Dim btnFra As String
+        Dim textoSerie As String
 
         Dim codContrato As String
 
@@ -709,7 +709,7 @@ Public Class frmReserva
                     '   no ha seleccionado nada
                     Exit Sub
                 End If
-                btnFra = buscaSerie()
+                textoSerie = buscaSerie()
                 numFactura = CStr(buscaNumFactura)
 
 
@@ -731,7 +731,7 @@ Public Class frmReserva
                 rsv.Item("NumNinos") = dbDataSet.Tables(0).Rows(0).Item("NumNinos")
                 rsv.Item("regimen") = dbDataSet.Tables(0).Rows(0).Item("regimen")
                 rsv.Item("contrato") = dbDataSet.Tables(0).Rows(0).Item("Contrato")
-                rsv.Item("textoserie") = btnFra
+                rsv.Item("textoserie") = textoSerie
                 rsv.Item("NumSerie") = tipoSerie
                 'guardo el resto de campos sin modificar y la factura y que está facturada
                 guardar_datos(rsv, ruta, "SELECT * FROM Reservas where id=" & Me.lblReserva.Text, "MODIFICA")
@@ -740,7 +740,7 @@ Public Class frmReserva
                 Me.chkFacturado.Checked = True
                 ' Actualizo el número de factura
                 Me.txtFra.Text = numFactura
-                Me.txtSerie.Text = btnFra
+                Me.txtSerie.Text = textoSerie
 
 
                 'Generamos todas las líneas de la factura necesarias
@@ -761,7 +761,7 @@ Public Class frmReserva
                     '   no ha seleccionado nada
                     Exit Sub
                 End If
-                btnFra = buscaSerie()
+                textoSerie = buscaSerie()
                 numFactura = CStr(buscaNumFactura)
                 numAlbaran = CStr(buscaNumAlbaran)
 
@@ -773,7 +773,7 @@ Public Class frmReserva
                 rsv.Item("facturada") = True
                 rsv.Item("factura") = codContrato
                 rsv.Item("albaran") = Me.numAlbaran
-                rsv.Item("textoserie") = btnFra
+                rsv.Item("textoserie") = textoSerie
                 rsv.Item("NumSerie") = tipoSerie
 
                 'guardo el resto de campos sin modificar y la factura y que está facturada
@@ -784,7 +784,7 @@ Public Class frmReserva
                 ' Actualizo el número de factura
                 Me.txtFra.Text = codContrato
                 Me.txtAlb.Text = Me.numAlbaran
-                Me.txtSerie.Text = btnFra
+                Me.txtSerie.Text = textoSerie
 
 
                 'Generamos todas las líneas de la factura necesarias
@@ -827,7 +827,7 @@ Public Class frmReserva
         Dim dias As Short
         Dim ivaGen As Double
         Dim numLi As Short
-        Dim common As String
+        Dim cifCliente As String
         Dim ds, dsAlb As DataSet
         Dim importeIVA As Double
         Dim sNom, sApe As String
@@ -853,13 +853,13 @@ Public Class frmReserva
 
         Dim hab As String
         hab = dbDataSet.Tables(0).Rows(0).Item("NumHab")
-        common = dbDataSet.Tables(0).Rows(0).Item("idcliente")
+        cifCliente = dbDataSet.Tables(0).Rows(0).Item("idcliente")
         descuento = CDbl(dbDataSet.Tables(0).Rows(0).Item("descuento"))
         dias = DateDiff(DateInterval.Day, CDate(dbDataSet.Tables(0).Rows(0).Item("fechain")), CDate(dbDataSet.Tables(0).Rows(0).Item("fechaout")))
 
-        Dim guardarSerie As String
+        Dim textoSerie As String
         Dim NumSerie As Short
-        guardarSerie = CStr(dbDataSet.Tables(0).Rows(0).Item("textoserie"))
+        textoSerie = CStr(dbDataSet.Tables(0).Rows(0).Item("textoserie"))
         NumSerie = CShort(dbDataSet.Tables(0).Rows(0).Item("numSerie"))
 
 
@@ -873,9 +873,9 @@ Public Class frmReserva
 
         NumTotalFilas = 0
         If Not completa Then
-            precio = calculaPrecioHab(dsAlb, hab, dias, CDate(dbDataSet.Tables(0).Rows(0).Item("fechain")), quienPaga, dbDataSet.Tables(0).Rows(0).Item("Regimen"), Me.numAlbaran, completa, guardarSerie)
+            precio = calculaPrecioHab(dsAlb, hab, dias, CDate(dbDataSet.Tables(0).Rows(0).Item("fechain")), quienPaga, dbDataSet.Tables(0).Rows(0).Item("Regimen"), Me.numAlbaran, completa, textoSerie)
         Else
-            precio = calculaPrecioHab(ds, hab, dias, CDate(dbDataSet.Tables(0).Rows(0).Item("fechain")), quienPaga, dbDataSet.Tables(0).Rows(0).Item("Regimen"), Me.numFactura, completa, guardarSerie)
+            precio = calculaPrecioHab(ds, hab, dias, CDate(dbDataSet.Tables(0).Rows(0).Item("fechain")), quienPaga, dbDataSet.Tables(0).Rows(0).Item("Regimen"), Me.numFactura, completa, textoSerie)
         End If
         'calculo el iva
         If NumSerie = 0 Then
@@ -887,7 +887,7 @@ Public Class frmReserva
         End If
 
         'Calculo los datos del cliente para rellenar la factura o albarán
-        criterio = "SELECT * FROM clientes where CIF='" & VB.Replace(common, "'", "''") & "'"
+        criterio = "SELECT * FROM clientes where CIF='" & VB.Replace(cifCliente, "'", "''") & "'"
         actualiza(criterio)
 
         sNom = dbDataSet.Tables(0).Rows(0).Item("Nombre")
@@ -928,7 +928,7 @@ Public Class frmReserva
             row = ds.Tables(0).NewRow
             numLi = numLi + 10
             row.Item("NumFra") = Me.numFactura
-            row.Item("textoserie") = guardarSerie
+            row.Item("textoserie") = textoSerie
             row.Item("numserie") = NumSerie
             row.Item("tipodoc") = 0
             row.Item("Numlinea") = numLi
@@ -967,7 +967,7 @@ Public Class frmReserva
             row = dbDataSet.Tables(0).NewRow
             row.Item("Numero") = Me.numAlbaran
             row.Item("Fecha") = Today.ToShortDateString
-            row.Item("CIFhuesped") = common
+            row.Item("CIFhuesped") = cifCliente
             row.Item("NomHuesped") = sNom & " " & sApe
             row.Item("dirhuesped") = sDir
             row.Item("pobHuesped") = sPob
@@ -983,7 +983,7 @@ Public Class frmReserva
             ' incremento el contador de albaranes  
             incNumAlb()
             'Imprimimos el albarán.
-            generaFraPDF(Me.numAlbaran, 1, guardarSerie)
+            generaFraPDF(Me.numAlbaran, 1, textoSerie)
         End If
 
 
@@ -996,11 +996,11 @@ Public Class frmReserva
 
             row = dbDataSet.Tables(0).NewRow
             row.Item("Numero") = Me.numFactura
-            row.Item("textoserie") = guardarSerie
+            row.Item("textoserie") = textoSerie
             row.Item("TipoDoc") = 0
             row.Item("numserie") = NumSerie
             row.Item("Fecha") = Today.ToShortDateString
-            row.Item("CIFhuesped") = common
+            row.Item("CIFhuesped") = cifCliente
             row.Item("NomHuesped") = sNom & " " & sApe
             row.Item("dirhuesped") = sDir
             row.Item("pobHuesped") = sPob
@@ -1021,7 +1021,7 @@ Public Class frmReserva
             ' incremento el contador de facturas  
             incNumFra()
             ' imprimo la factura
-            generaFraPDF(Me.numFactura, 0, guardarSerie)
+            generaFraPDF(Me.numFactura, 0, textoSerie)
 
 
         End If
@@ -1221,19 +1221,19 @@ salir:
 
     Private Sub btnCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCard.Click
         Dim pInter As InterGH.clsPrincipal
-        Dim iAtar As Short
+        Dim res As Short
         If Not NuevaReserva Then
             pInter = New InterGH.clsPrincipal()
             '   Damos la orden al Visor de gestión hotelera para llamar
             '   al módulo de grabación de tarjetas
             '   en este caso no pedimos ninguna respuesta
-            iAtar = pInter.InterGH_TarjetaUsuario( _
+            res = pInter.InterGH_TarjetaUsuario( _
                     Val(cmbNumHab.Text), _
                     ConvierteFecha(CDate(txtFechaIn.Text)), _
                    "1200", _
                     ConvierteFecha(CDate(txtFechaOut.Text)), _
                     "1200")
-            Select Case iAtar
+            Select Case res
                 Case 0, 2
                     MessageBox.Show(lanDs.Tables(0).Rows(251).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
                 Case 1
