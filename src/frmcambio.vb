@@ -90,7 +90,7 @@ Public Class frmcambio
         Dim fechaCambio As String
         Dim fechaFin As String
         Dim habitacion As String
-        Dim hablocal As Boolean = False
+        Dim cambioHab As Boolean = False
         ' With no free room listed there is no row to take.
         If Me.dgCambio.VisibleRowCount = 0 Then Exit Sub
         ' Column 0 of the selected grid row holds the target room number.
@@ -105,11 +105,11 @@ Public Class frmcambio
                 fechaCambio = Format(fechaOriginalInicio, "MM\/dd\/yy")
 
             Else
-                hablocal = True
+                cambioHab = True
             End If
             criterio = "UPDATE Reservas SET NumHab='" & Comillas(habitacion) & "' WHERE ID=" & Val(Me.txtReserva.Text)
             Ejecomand(criterio)
-            If hablocal = True Then
+            If cambioHab = True Then
                 criterio = "UPDATE reservas SET cambioHab=TRUE, HabAnterior='" & Comillas(Me.txtNumHab.Text) & "', fechacambio=#" & Format(Today, "MM\/dd\/yy") & "# WHERE ID=" & Val(Me.txtReserva.Text)
                 Ejecomand(criterio)
             End If
