@@ -72,7 +72,6 @@ Public Class frmAgrupa
     Public Sub cfgLista(ByVal tabla As String)
         Dim myCol As DataGridTextBoxColumn
         Dim ts1 As New DataGridTableStyle
-        Dim i As Short
         ts1.MappingName = tabla
         ts1.RowHeadersVisible = False
         ts1.ColumnHeadersVisible = False
@@ -154,17 +153,12 @@ Public Class frmAgrupa
     ''' </summary>
     Function GeneraFacturaAgrupada(ByVal reserva As String)
         Dim dsTotReserva, dsTmp1 As DataSet
-        Dim i As Short, precio As Double
-        Dim concepto As String, observaciones As String
-        Dim SitIva As String, CodContrato As String
+        Dim i As Short
+        Dim CodContrato As String
         Dim Habitacion As String
         Dim myrow As DataRow
-        Dim reintegro As Double, importeiva As Double
-        Dim sqlInsert As String
-        Dim TotalLinea As Double
+        Dim importeiva As Double
         Dim Fecha As Date
-        Dim TipoRes As String
-        Dim TipoOcupacionHab As String
         Dim NumLineasDet As Short
 
         criterio = "SELECT * FROM RESERVAS WHERE ID=" & reserva
@@ -174,8 +168,8 @@ Public Class frmAgrupa
 
         Dim numfra, TextoSerieR, idCliente, NomHuesped, ApeHuesped As String
         Dim DirHuesped, pobHuesped, cpHuesped, estHuesped, telHuesped As String
-        Dim InvitaEmp, regimen As String, tipoRes1 As String
-        Dim NumInvitados As Short, SerieR As Short, dto As Double, PresupuestoNum As Boolean
+        Dim regimen As String
+        Dim SerieR As Short, dto As Double
         Dim DiasTotReserva As Short
 
 
