@@ -108,10 +108,9 @@ Public Class frmAgrupa
     ''' Looks up columns by the captions loaded in cargadatos, as cmdOk_Click does.
     ''' </summary>
     Private Sub btnAgrupa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgrupa.Click
-        Dim dv As New DataView, flag As Boolean, i As Short
+        Dim dv As New DataView, i As Short
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
-        flag = False
         If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         criterio = txtAgrupar & "=TRUE"
         dv.RowFilter = criterio
@@ -159,7 +158,6 @@ Public Class frmAgrupa
         Dim myrow As DataRow
         Dim importeiva As Double
         Dim Fecha As Date
-        Dim NumLineasDet As Short
 
         criterio = "SELECT * FROM RESERVAS WHERE ID=" & reserva
         actualiza(criterio)
@@ -214,11 +212,9 @@ Public Class frmAgrupa
         dsTotReserva = dbDataSet.Copy
         'Recorremos la linea de las reservas que se hayan hecho a cuesta
 
-        NumLineasDet = 0
         criterio = "SELECT * FROM lineasCargo WHERE reserva=" & reserva
         actualizaTmp(criterio)
         For i = 0 To dsTmp.Tables(0).Rows.Count - 1
-            NumLineasDet = NumLineasDet + 1
             myrow = dsTotReserva.Tables(0).NewRow
             ' Line numbers go up by 10 and keep counting across all stays of the invoice, e.g. 10
             ' and 20 for the first stay, then 30 for the next.
@@ -293,10 +289,9 @@ Public Class frmAgrupa
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
-        Dim dv As New DataView, flag As Boolean, i As Short
+        Dim dv As New DataView, i As Short
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
-        flag = False
         If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         ' The grid columns are named after the language-table captions, so the filter and lookups
         ' use those captions, not fixed names.
