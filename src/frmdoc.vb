@@ -152,51 +152,51 @@ Public Class frmdoc
     ''' </summary>
     Sub cfgLista(ByVal tabla As String)
         Dim TableStyle1 As New DataGridTableStyle
-        Dim Ares As DataGridTextBoxColumn
+        Dim columna As DataGridTextBoxColumn
         TableStyle1.MappingName = tabla
         ' Headers are hidden, so the HeaderText values only matter if this is turned on. The
         ' "0.00" format shows 181.5 as 181.50.
         TableStyle1.ColumnHeadersVisible = False
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Descripcion"
-        Ares.HeaderText = lanDs.Tables(0).Rows(123).Item(idioma)   '"Descripción"
-        Ares.Width = 300
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Cantidad"
-        Ares.HeaderText = lanDs.Tables(0).Rows(88).Item(idioma)   '"Cantidad"
-        Ares.Width = 60
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Precio"
-        Ares.HeaderText = lanDs.Tables(0).Rows(89).Item(idioma)   '"Precio"
-        Ares.Width = 50
-        Ares.Format = "0.00"
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Importe"
-        Ares.HeaderText = lanDs.Tables(0).Rows(71).Item(idioma)
-        Ares.Width = 70
-        Ares.Format = "0.00"
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "IVA"
-        Ares.HeaderText = lanDs.Tables(0).Rows(124).Item(idioma)   '" % "
-        Ares.Width = 40
-        Ares.Format = "0.00"
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "importeIVA"
-        Ares.HeaderText = lanDs.Tables(0).Rows(125).Item(idioma)
-        Ares.Width = 70
-        Ares.Format = "0.00"
-        Ares.ReadOnly = True
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Numlinea"
-        Ares.HeaderText = "L"
-        Ares.Width = 10
-        TableStyle1.GridColumnStyles.Add(Ares)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Descripcion"
+        columna.HeaderText = lanDs.Tables(0).Rows(123).Item(idioma)   '"Descripción"
+        columna.Width = 300
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Cantidad"
+        columna.HeaderText = lanDs.Tables(0).Rows(88).Item(idioma)   '"Cantidad"
+        columna.Width = 60
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Precio"
+        columna.HeaderText = lanDs.Tables(0).Rows(89).Item(idioma)   '"Precio"
+        columna.Width = 50
+        columna.Format = "0.00"
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Importe"
+        columna.HeaderText = lanDs.Tables(0).Rows(71).Item(idioma)
+        columna.Width = 70
+        columna.Format = "0.00"
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "IVA"
+        columna.HeaderText = lanDs.Tables(0).Rows(124).Item(idioma)   '" % "
+        columna.Width = 40
+        columna.Format = "0.00"
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "importeIVA"
+        columna.HeaderText = lanDs.Tables(0).Rows(125).Item(idioma)
+        columna.Width = 70
+        columna.Format = "0.00"
+        columna.ReadOnly = True
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Numlinea"
+        columna.HeaderText = "L"
+        columna.Width = 10
+        TableStyle1.GridColumnStyles.Add(columna)
         ' The configurada flag keeps this style from being added to the grid more than once while
         ' the form is open.
         DGLineas.TableStyles.Add(TableStyle1)
