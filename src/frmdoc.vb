@@ -688,7 +688,7 @@ Public Class frmdoc
     Private Sub btnFacturar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFacturar.Click
         'levanta una ventana donde eligen la serie a asignar a la factura
         Dim numFactura As String
-        Dim serie, SQLfra As String
+        Dim serie As String
         Dim claseSerie As frmSerie
         criterio = "SELECT * FROM CabFras where (numero='" & textoSQL(Me.DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
         actualiza(criterio)
@@ -713,11 +713,9 @@ Public Class frmdoc
             ' The header is renumbered before the lines. Both statements match on the quote's old
             ' number, series and type and give them the same new number and series with type 0, so
             ' the lines stay tied to their header.
-            SQLfra = "UPDATE CabFras SET Numero=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numero='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
-            criterio = SQLfra
+            criterio = "UPDATE CabFras SET Numero=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numero='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
             Ejecomand(criterio)
-            SQLfra = "UPDATE LinFras SET NumFra=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numfra='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
-            criterio = SQLfra
+            criterio = "UPDATE LinFras SET NumFra=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numfra='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
             Ejecomand(criterio)
             ' Runs only after both updates, so the invoice counter is advanced once for each quote
             ' turned into an invoice.
