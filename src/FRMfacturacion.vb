@@ -143,13 +143,13 @@ Public Class frmfacturacion
         If Len(DatoBusqueda) > 0 Then
             criterio = "Select * from FormaPago where codigo='" & Replace(DatoBusqueda, "'", "''") & "'"
             actualizaTmp(criterio)
-            Dim mydata1 As System.Data.DataTable
-            mydata1 = dsTmp.Tables(0)
+            Dim formaPago As System.Data.DataTable
+            formaPago = dsTmp.Tables(0)
             ' Assumes the chosen code exists in FormaPago, because Rows(0) is read without a count
             ' check.
-            txtFormaPago.Text = mydata1.Rows(0).Item("codigo")
-            lblDes.Text = mydata1.Rows(0).Item("Descripcion")
-            mydata1 = Nothing
+            txtFormaPago.Text = formaPago.Rows(0).Item("codigo")
+            lblDes.Text = formaPago.Rows(0).Item("Descripcion")
+            formaPago = Nothing
         End If
     End Sub
 
