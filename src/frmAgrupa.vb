@@ -151,7 +151,7 @@ Public Class frmAgrupa
     ''' header, or adds this stay to its totals when an earlier stay of the group has written it.
     ''' </summary>
     Function GeneraFacturaAgrupada(ByVal reserva As String)
-        Dim dsTotReserva, dsTmp1 As DataSet
+        Dim dsTotReserva, dsLineasHab As DataSet
         Dim i As Short
         Dim CodContrato As String
         Dim Habitacion As String
@@ -186,8 +186,8 @@ Public Class frmAgrupa
         criterio = "SELECT * FROM LinFras WHERE Numfra='" & numfra & "'"
         actualiza(criterio)
         ' Clone gives the LinFras structure with no rows.
-        dsTmp1 = dbDataSet.Clone
-        importe = calculaPrecioHab(dsTmp1, Habitacion, DiasTotReserva, Fecha, codContrato, regimen, numfra, True, TextoSerieR)
+        dsLineasHab = dbDataSet.Clone
+        importe = calculaPrecioHab(dsLineasHab, Habitacion, DiasTotReserva, Fecha, codContrato, regimen, numfra, True, TextoSerieR)
         ' Series 0 adds VAT at the configured general rate on the room amount, so 200 at 10 gives
         ' 20. Other series add no VAT.
         If SerieR = 0 Then
