@@ -10,7 +10,7 @@ Public Class frmfacturacion
 
     Private Sub frmProducts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not compruebaPermisos(5) Then
-            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
             Close()
             Me.Hide()
         Else
@@ -143,13 +143,13 @@ Public Class frmfacturacion
         If Len(DatoBusqueda) > 0 Then
             criterio = "Select * from FormaPago where codigo='" & Replace(DatoBusqueda, "'", "''") & "'"
             actualizaTmp(criterio)
-            Dim mydata1 As System.Data.DataTable
-            mydata1 = dsTmp.Tables(0)
+            Dim formaPago As System.Data.DataTable
+            formaPago = dsTmp.Tables(0)
             ' Assumes the chosen code exists in FormaPago, because Rows(0) is read without a count
             ' check.
-            txtFormaPago.Text = mydata1.Rows(0).Item("codigo")
-            lblDes.Text = mydata1.Rows(0).Item("Descripcion")
-            mydata1 = Nothing
+            txtFormaPago.Text = formaPago.Rows(0).Item("codigo")
+            lblDes.Text = formaPago.Rows(0).Item("Descripcion")
+            formaPago = Nothing
         End If
     End Sub
 

@@ -72,7 +72,6 @@ Public Class frmAgrupa
     Public Sub cfgLista(ByVal tabla As String)
         Dim myCol As DataGridTextBoxColumn
         Dim ts1 As New DataGridTableStyle
-        Dim i As Short
         ts1.MappingName = tabla
         ts1.RowHeadersVisible = False
         ts1.ColumnHeadersVisible = False
@@ -109,10 +108,9 @@ Public Class frmAgrupa
     ''' Looks up columns by the captions loaded in cargadatos, as cmdOk_Click does.
     ''' </summary>
     Private Sub btnAgrupa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgrupa.Click
-        Dim dv As New DataView, flag As Boolean, i As Short
+        Dim dv As New DataView, i As Short
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
-        flag = False
         If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         criterio = txtAgrupar & "=TRUE"
         dv.RowFilter = criterio
@@ -153,19 +151,13 @@ Public Class frmAgrupa
     ''' header, or adds this stay to its totals when an earlier stay of the group has written it.
     ''' </summary>
     Function GeneraFacturaAgrupada(ByVal reserva As String)
-        Dim dsTotReserva, dsTmp1 As DataSet
-        Dim i As Short, precio As Double
-        Dim concepto As String, observaciones As String
-        Dim SitIva As String, CodContrato As String
+        Dim dsTotReserva, dsLineasHab As DataSet
+        Dim i As Short
+        Dim CodContrato As String
         Dim Habitacion As String
         Dim myrow As DataRow
-        Dim reintegro As Double, importeiva As Double
-        Dim sqlInsert As String
-        Dim TotalLinea As Double
+        Dim importeiva As Double
         Dim Fecha As Date
-        Dim TipoRes As String
-        Dim TipoOcupacionHab As String
-        Dim NumLineasDet As Short
 
         criterio = "SELECT * FROM RESERVAS WHERE ID=" & reserva
         actualiza(criterio)
@@ -174,8 +166,8 @@ Public Class frmAgrupa
 
         Dim numfra, TextoSerieR, idCliente, NomHuesped, ApeHuesped As String
         Dim DirHuesped, pobHuesped, cpHuesped, estHuesped, telHuesped As String
-        Dim InvitaEmp, regimen As String, tipoRes1 As String
-        Dim NumInvitados As Short, SerieR As Short, dto As Double, PresupuestoNum As Boolean
+        Dim regimen As String
+        Dim SerieR As Short, dto As Double
         Dim DiasTotReserva As Short
 
 
@@ -194,8 +186,8 @@ Public Class frmAgrupa
         criterio = "SELECT * FROM LinFras WHERE Numfra='" & numfra & "'"
         actualiza(criterio)
         ' Clone gives the LinFras structure with no rows.
-        dsTmp1 = dbDataSet.Clone
-        importe = calculaPrecioHab(dsTmp1, Habitacion, DiasTotReserva, Fecha, codContrato, regimen, numfra, True, TextoSerieR)
+        dsLineasHab = dbDataSet.Clone
+        importe = calculaPrecioHab(dsLineasHab, Habitacion, DiasTotReserva, Fecha, codContrato, regimen, numfra, True, TextoSerieR)
         ' Series 0 adds VAT at the configured general rate on the room amount, so 200 at 10 gives
         ' 20. Other series add no VAT.
         If SerieR = 0 Then
@@ -220,11 +212,9 @@ Public Class frmAgrupa
         dsTotReserva = dbDataSet.Copy
         'Recorremos la linea de las reservas que se hayan hecho a cuesta
 
-        NumLineasDet = 0
         criterio = "SELECT * FROM lineasCargo WHERE reserva=" & reserva
         actualizaTmp(criterio)
         For i = 0 To dsTmp.Tables(0).Rows.Count - 1
-            NumLineasDet = NumLineasDet + 1
             myrow = dsTotReserva.Tables(0).NewRow
             ' Line numbers go up by 10 and keep counting across all stays of the invoice, e.g. 10
             ' and 20 for the first stay, then 30 for the next.
@@ -299,10 +289,9 @@ Public Class frmAgrupa
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
-        Dim dv As New DataView, flag As Boolean, i As Short
+        Dim dv As New DataView, i As Short
         Dim cif As String, serie As frmSerie
         Dim numFra, textoserie As String
-        flag = False
         If ds.Tables.Count > 0 Then dv.Table = ds.Tables(0)
         ' The grid columns are named after the language-table captions, so the filter and lookups
         ' use those captions, not fixed names.

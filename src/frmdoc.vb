@@ -152,51 +152,51 @@ Public Class frmdoc
     ''' </summary>
     Sub cfgLista(ByVal tabla As String)
         Dim TableStyle1 As New DataGridTableStyle
-        Dim Ares As DataGridTextBoxColumn
+        Dim columna As DataGridTextBoxColumn
         TableStyle1.MappingName = tabla
         ' Headers are hidden, so the HeaderText values only matter if this is turned on. The
         ' "0.00" format shows 181.5 as 181.50.
         TableStyle1.ColumnHeadersVisible = False
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Descripcion"
-        Ares.HeaderText = lanDs.Tables(0).Rows(123).Item(idioma)   '"Descripción"
-        Ares.Width = 300
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Cantidad"
-        Ares.HeaderText = lanDs.Tables(0).Rows(88).Item(idioma)   '"Cantidad"
-        Ares.Width = 60
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Precio"
-        Ares.HeaderText = lanDs.Tables(0).Rows(89).Item(idioma)   '"Precio"
-        Ares.Width = 50
-        Ares.Format = "0.00"
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Importe"
-        Ares.HeaderText = lanDs.Tables(0).Rows(71).Item(idioma)
-        Ares.Width = 70
-        Ares.Format = "0.00"
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "IVA"
-        Ares.HeaderText = lanDs.Tables(0).Rows(124).Item(idioma)   '" % "
-        Ares.Width = 40
-        Ares.Format = "0.00"
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "importeIVA"
-        Ares.HeaderText = lanDs.Tables(0).Rows(125).Item(idioma)
-        Ares.Width = 70
-        Ares.Format = "0.00"
-        Ares.ReadOnly = True
-        TableStyle1.GridColumnStyles.Add(Ares)
-        Ares = New DataGridTextBoxColumn
-        Ares.MappingName = "Numlinea"
-        Ares.HeaderText = "L"
-        Ares.Width = 10
-        TableStyle1.GridColumnStyles.Add(Ares)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Descripcion"
+        columna.HeaderText = lanDs.Tables(0).Rows(123).Item(idioma)   '"Descripción"
+        columna.Width = 300
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Cantidad"
+        columna.HeaderText = lanDs.Tables(0).Rows(88).Item(idioma)   '"Cantidad"
+        columna.Width = 60
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Precio"
+        columna.HeaderText = lanDs.Tables(0).Rows(89).Item(idioma)   '"Precio"
+        columna.Width = 50
+        columna.Format = "0.00"
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Importe"
+        columna.HeaderText = lanDs.Tables(0).Rows(71).Item(idioma)
+        columna.Width = 70
+        columna.Format = "0.00"
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "IVA"
+        columna.HeaderText = lanDs.Tables(0).Rows(124).Item(idioma)   '" % "
+        columna.Width = 40
+        columna.Format = "0.00"
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "importeIVA"
+        columna.HeaderText = lanDs.Tables(0).Rows(125).Item(idioma)
+        columna.Width = 70
+        columna.Format = "0.00"
+        columna.ReadOnly = True
+        TableStyle1.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        columna.MappingName = "Numlinea"
+        columna.HeaderText = "L"
+        columna.Width = 10
+        TableStyle1.GridColumnStyles.Add(columna)
         ' The configurada flag keeps this style from being added to the grid more than once while
         ' the form is open.
         DGLineas.TableStyles.Add(TableStyle1)
@@ -287,12 +287,12 @@ Public Class frmdoc
     ''' second field is the CIF used for the search.
     ''' </summary>
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
-        Dim Form1 As frmListaTipo
+        Dim busca As frmListaTipo
         Dim arrayDatos() As String
-        Form1 = New frmListaTipo
+        busca = New frmListaTipo
         tipoLista = 4
         DatoBusqueda = ""
-        Form1.ShowDialog()
+        busca.ShowDialog()
         If Len(DatoBusqueda) > 0 Then
             arrayDatos = Split(DatoBusqueda, ";")
             Me.ClienteEncontrado = buscocliente(arrayDatos(1), 2)
@@ -445,11 +445,11 @@ Public Class frmdoc
     Private cabModificada As Boolean = False
     Dim ClienteEncontrado As Boolean = False
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim Form1 As frmListaTipo
-        Form1 = New frmListaTipo
+        Dim busca As frmListaTipo
+        busca = New frmListaTipo
         tipoLista = 5  'listado de cargos
         DatoBusqueda = ""
-        Form1.ShowDialog()
+        busca.ShowDialog()
         If Len(DatoBusqueda) > 0 Then
             If buscoProducto(DatoBusqueda, 1) Then
 
@@ -688,7 +688,7 @@ Public Class frmdoc
     Private Sub btnFacturar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFacturar.Click
         'levanta una ventana donde eligen la serie a asignar a la factura
         Dim numFactura As String
-        Dim serie, SQLfra As String
+        Dim serie As String
         Dim claseSerie As frmSerie
         criterio = "SELECT * FROM CabFras where (numero='" & textoSQL(Me.DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
         actualiza(criterio)
@@ -713,11 +713,9 @@ Public Class frmdoc
             ' The header is renumbered before the lines. Both statements match on the quote's old
             ' number, series and type and give them the same new number and series with type 0, so
             ' the lines stay tied to their header.
-            SQLfra = "UPDATE CabFras SET Numero=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numero='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
-            criterio = SQLfra
+            criterio = "UPDATE CabFras SET Numero=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numero='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
             Ejecomand(criterio)
-            SQLfra = "UPDATE LinFras SET NumFra=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numfra='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
-            criterio = SQLfra
+            criterio = "UPDATE LinFras SET NumFra=" & numFactura & ", textoserie='" & textoSQL(serie) & "', numserie=0, tipodoc=0 WHERE (numfra='" & textoSQL(DatoAMostrar) & "' and textoserie='" & textoSQL(Me.SerieAMostrar) & "' and tipodoc=" & CStr(Me.tipoDoc) & ")"
             Ejecomand(criterio)
             ' Runs only after both updates, so the invoice counter is advanced once for each quote
             ' turned into an invoice.
