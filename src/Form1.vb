@@ -680,10 +680,6 @@ Public Class Form1
         If GestHotel.ExisteGH() Then
             MessageBox.Show(GestHotel.rutaBDGH)
             Dim frmgh As New InterGH.clsPrincipal
-            Dim fecha1 As String
-            Dim hora1 As String
-            Dim fecha2 As String
-            Dim hora2 As String
             MessageBox.Show(frmgh.InterGH_TarjetaUsuario(101, "20100616", "1200", "20100620", "1200", 0, 0, "0", "111111111", 1, 1, Nothing, Nothing, Nothing, Nothing))
         End If
 
