@@ -596,7 +596,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim dsTmp As New DataSet
-        Dim i, f, n As Short
+        Dim n As Short
         Dim dvTmp As New DataView
         Dim dvPartes As New DataView
         Dim dvFras As New DataView
@@ -608,8 +608,6 @@ Public Class Form1
         actualiza(criterio)
 
         n = 0
-        f = 0
-        i = 0
         dsTmp = dbDataSet.Copy
         dvTmp.Table = dsTmp.Tables(0)
 
