@@ -1,4 +1,3 @@
-Imports Scripting.FileSystemObject
 Public Class frmParte
     Inherits System.Windows.Forms.Form
     Public numAdultos As Int16
