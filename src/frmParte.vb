@@ -155,8 +155,8 @@ Public Class frmParte
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        Dim tablaD As DataRow
-        Dim tablaCli As DataRow
+        Dim filaParte As DataRow
+        Dim filaCliente As DataRow
 
 
 
@@ -168,45 +168,45 @@ Public Class frmParte
 
         If CompruebaCamposParte() = False Then Exit Sub
 
-        tablaD = dbDataSet.Tables(0).NewRow
-        tablaD.Item("RESERVA") = Me.txtReserva.Text
-        tablaD.Item("FechaIn") = ConvierteFecha(CDate(Me.txtFechaIn.Text))
-        tablaD.Item("Pais") = UCase(cmbPais.Text)
+        filaParte = dbDataSet.Tables(0).NewRow
+        filaParte.Item("RESERVA") = Me.txtReserva.Text
+        filaParte.Item("FechaIn") = ConvierteFecha(CDate(Me.txtFechaIn.Text))
+        filaParte.Item("Pais") = UCase(cmbPais.Text)
         ' The document number goes into one of two columns by country. The unused column gets a
         ' single space.
         If UCase(cmbPais.Text) = "ESPAÑA" Then
-            tablaD.Item("NumDocEsp") = Me.txtCIF.Text
-            tablaD.Item("NumDocExT") = " "
+            filaParte.Item("NumDocEsp") = Me.txtCIF.Text
+            filaParte.Item("NumDocExT") = " "
         Else
-            tablaD.Item("NumDocExt") = Me.txtCIF.Text
-            tablaD.Item("NumDocEsp") = " "
+            filaParte.Item("NumDocExt") = Me.txtCIF.Text
+            filaParte.Item("NumDocEsp") = " "
         End If
-        tablaD.Item("TipoDoc") = Me.cmdTipoDoc.Text
-        tablaD.Item("FechaExp") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
-        tablaD.Item("primerApellido") = txtApellidos.Text
-        tablaD.Item("segundoApellido") = novacia(Me.txtapellidos2.Text)
-        tablaD.Item("nombre") = txtNombre.Text
+        filaParte.Item("TipoDoc") = Me.cmdTipoDoc.Text
+        filaParte.Item("FechaExp") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
+        filaParte.Item("primerApellido") = txtApellidos.Text
+        filaParte.Item("segundoApellido") = novacia(Me.txtapellidos2.Text)
+        filaParte.Item("nombre") = txtNombre.Text
         If rbHombre.Checked = True Then
-            tablaD.Item("sexo") = "M"
+            filaParte.Item("sexo") = "M"
         Else
-            tablaD.Item("SEXO") = "F"
+            filaParte.Item("SEXO") = "F"
         End If
-        tablaD.Item("FechaNac") = ConvierteFecha(CDate(Me.txtFechaNac.Text))
-        tablaD.Item("Fichero") = "-"
-        tablaD.Item("NumReg") = "-"
-        tablaD.Item("Enviado") = False
-        tablaD.Item("Nacionalidad") = Me.txtNacionalidad.Text
-        tablaD.Item("Comunidad") = novacia(Me.txtCom.Text)
-        tablaD.Item("codprovincia") = novacia(Me.txtCodProv.Text)
-        tablaD.Item("Provincia") = novacia(cmbProv.Text)
-        tablaD.Item("CodPais") = novacia(txtPaisCode.Text)
-        tablaD.Item("PaisRes") = novacia(cmbPaisRes.Text)
+        filaParte.Item("FechaNac") = ConvierteFecha(CDate(Me.txtFechaNac.Text))
+        filaParte.Item("Fichero") = "-"
+        filaParte.Item("NumReg") = "-"
+        filaParte.Item("Enviado") = False
+        filaParte.Item("Nacionalidad") = Me.txtNacionalidad.Text
+        filaParte.Item("Comunidad") = novacia(Me.txtCom.Text)
+        filaParte.Item("codprovincia") = novacia(Me.txtCodProv.Text)
+        filaParte.Item("Provincia") = novacia(cmbProv.Text)
+        filaParte.Item("CodPais") = novacia(txtPaisCode.Text)
+        filaParte.Item("PaisRes") = novacia(cmbPaisRes.Text)
         ' A non-zero txtID updates that row by id; "0" appends a new row.
         If Me.txtID.Text <> "0" Then
-            guardar_datos(tablaD, ruta, "SELECT * FROM PartesViajeros WHERE id=" & Me.txtID.Text, "MODIFICA")
+            guardar_datos(filaParte, ruta, "SELECT * FROM PartesViajeros WHERE id=" & Me.txtID.Text, "MODIFICA")
         Else
 
-            guardar_datos(tablaD, ruta, "SELECT * FROM PartesViajeros", "NUEVO")
+            guardar_datos(filaParte, ruta, "SELECT * FROM PartesViajeros", "NUEVO")
 
         End If
 
@@ -214,60 +214,60 @@ Public Class frmParte
         criterio = "SELECT * FROM CLIENTES where CIF='" & Replace(Me.txtCIF.Text, "'", "''") & "'"
         actualiza(criterio)
         If dbDataSet.Tables(0).Rows.Count > 0 Then
-            tablaCli = dbDataSet.Tables(0).Rows(0)
-            tablaCli.Item("Nombre") = Me.txtNombre.Text
-            tablaCli.Item("Apellidos") = novacia(Me.txtApellidos.Text)
-            tablaCli.Item("apellidos2") = novacia(Me.txtapellidos2.Text)
-            tablaCli.Item("Estado") = novacia(cmbPais.Text)
-            tablaCli.Item("tipodoc") = Me.cmdTipoDoc.Text
-            tablaCli.Item("FechaExpedicion") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
-            tablaCli.Item("nacionalidad") = novacia(Me.txtNacionalidad.Text)
-            tablaCli.Item("FechaNacimiento") = ConvierteFecha(CDate(Me.txtFechaNac.Text))
+            filaCliente = dbDataSet.Tables(0).Rows(0)
+            filaCliente.Item("Nombre") = Me.txtNombre.Text
+            filaCliente.Item("Apellidos") = novacia(Me.txtApellidos.Text)
+            filaCliente.Item("apellidos2") = novacia(Me.txtapellidos2.Text)
+            filaCliente.Item("Estado") = novacia(cmbPais.Text)
+            filaCliente.Item("tipodoc") = Me.cmdTipoDoc.Text
+            filaCliente.Item("FechaExpedicion") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
+            filaCliente.Item("nacionalidad") = novacia(Me.txtNacionalidad.Text)
+            filaCliente.Item("FechaNacimiento") = ConvierteFecha(CDate(Me.txtFechaNac.Text))
             If rbHombre.Checked = True Then
-                tablaCli.Item("sexo") = "M"
+                filaCliente.Item("sexo") = "M"
             Else
-                tablaCli.Item("sexo") = "F"
+                filaCliente.Item("sexo") = "F"
             End If
-            tablaCli.Item("comunidad") = novacia(Me.txtCom.Text)
-            tablaCli.Item("CodProvincia") = novacia(txtCodProv.Text)
-            tablaCli.Item("CodPais") = novacia(txtPaisCode.Text)
-            tablaCli.Item("provincia") = novacia(cmbProv.Text)
+            filaCliente.Item("comunidad") = novacia(Me.txtCom.Text)
+            filaCliente.Item("CodProvincia") = novacia(txtCodProv.Text)
+            filaCliente.Item("CodPais") = novacia(txtPaisCode.Text)
+            filaCliente.Item("provincia") = novacia(cmbProv.Text)
 
-            guardar_datos(tablaCli, ruta, "SELECT * FROM CLIENTES WHERE CIF='" & Replace(Me.txtCIF.Text, "'", "''") & "'", "MODIFICA")
+            guardar_datos(filaCliente, ruta, "SELECT * FROM CLIENTES WHERE CIF='" & Replace(Me.txtCIF.Text, "'", "''") & "'", "MODIFICA")
         Else
 
             ' NewRow is taken from the CLIENTES result just queried, so the row has that table's
             ' columns.
-            tablaCli = dbDataSet.Tables(0).NewRow
-            tablaCli.Item("id") = BuscaUltimoCliente()
-            tablaCli.Item("CIF") = Me.txtCIF.Text
-            tablaCli.Item("Nombre") = novacia(Me.txtNombre.Text)
-            tablaCli.Item("Apellidos") = novacia(Me.txtApellidos.Text)
-            tablaCli.Item("apellidos2") = novacia(Me.txtapellidos2.Text)
-            tablaCli.Item("Direccion") = "-"
-            tablaCli.Item("Poblacion") = "-"
-            tablaCli.Item("cp") = "-"
-            tablaCli.Item("Estado") = novacia(cmbPais.Text)
-            tablaCli.Item("telefono") = "-"
-            tablaCli.Item("Movil") = "-"
-            tablaCli.Item("tipocli") = 0
-            tablaCli.Item("EMAIL") = "-"
-            tablaCli.Item("observaciones") = "-"
-            tablaCli.Item("tipodoc") = Me.cmdTipoDoc.Text
-            tablaCli.Item("FechaExpedicion") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
-            tablaCli.Item("provincia") = novacia(cmbProv.Text)
-            tablaCli.Item("nacionalidad") = novacia(Me.txtNacionalidad.Text)
-            tablaCli.Item("FechaNacimiento") = ConvierteFecha(CDate(Me.txtFechaNac.Text))
-            tablaCli.Item("Lugarnacimiento") = "-"
-            tablaCli.Item("comunidad") = novacia(Me.txtCom.Text)
-            tablaCli.Item("CodProvincia") = novacia(txtCodProv.Text)
-            tablaCli.Item("CodPais") = novacia(txtPaisCode.Text)
+            filaCliente = dbDataSet.Tables(0).NewRow
+            filaCliente.Item("id") = BuscaUltimoCliente()
+            filaCliente.Item("CIF") = Me.txtCIF.Text
+            filaCliente.Item("Nombre") = novacia(Me.txtNombre.Text)
+            filaCliente.Item("Apellidos") = novacia(Me.txtApellidos.Text)
+            filaCliente.Item("apellidos2") = novacia(Me.txtapellidos2.Text)
+            filaCliente.Item("Direccion") = "-"
+            filaCliente.Item("Poblacion") = "-"
+            filaCliente.Item("cp") = "-"
+            filaCliente.Item("Estado") = novacia(cmbPais.Text)
+            filaCliente.Item("telefono") = "-"
+            filaCliente.Item("Movil") = "-"
+            filaCliente.Item("tipocli") = 0
+            filaCliente.Item("EMAIL") = "-"
+            filaCliente.Item("observaciones") = "-"
+            filaCliente.Item("tipodoc") = Me.cmdTipoDoc.Text
+            filaCliente.Item("FechaExpedicion") = ConvierteFecha(CDate(Me.txtFechaExp.Text))
+            filaCliente.Item("provincia") = novacia(cmbProv.Text)
+            filaCliente.Item("nacionalidad") = novacia(Me.txtNacionalidad.Text)
+            filaCliente.Item("FechaNacimiento") = ConvierteFecha(CDate(Me.txtFechaNac.Text))
+            filaCliente.Item("Lugarnacimiento") = "-"
+            filaCliente.Item("comunidad") = novacia(Me.txtCom.Text)
+            filaCliente.Item("CodProvincia") = novacia(txtCodProv.Text)
+            filaCliente.Item("CodPais") = novacia(txtPaisCode.Text)
             If rbHombre.Checked = True Then
-                tablaCli.Item("sexo") = "M"
+                filaCliente.Item("sexo") = "M"
             Else
-                tablaCli.Item("sexo") = "F"
+                filaCliente.Item("sexo") = "F"
             End If
-            guardar_datos(tablaCli, ruta, "SELECT * FROM CLIENTES", "NUEVO")
+            guardar_datos(filaCliente, ruta, "SELECT * FROM CLIENTES", "NUEVO")
         End If
 
         If todoOk Then
