@@ -114,7 +114,7 @@ Partial Public Class frmPartesPolicia
             MessageBox.Show("Demo Soft")
         Else
             Dim rutaOrigen, BDDESTINO, BDARCHIVO, NomUsuario As String
-            Dim passarch_Renamed, Servidor As String
+            Dim passarch, Servidor As String
             Dim enviar As Boolean = False
 
             criterio = "SELECT * FROM CFG"
@@ -143,7 +143,7 @@ Partial Public Class frmPartesPolicia
                 Dim emailEnvio As String = dbDataSet.Tables(0).Rows(0).Item("emailenvio")
                 Dim SiguienteReg As String = dbDataSet.Tables(0).Rows(0).Item("Ultimoregistro") + 1
                 NomUsuario = dbDataSet.Tables(0).Rows(0).Item("usuario")
-                passarch_Renamed = dbDataSet.Tables(0).Rows(0).Item("password")
+                passarch = dbDataSet.Tables(0).Rows(0).Item("password")
                 Servidor = dbDataSet.Tables(0).Rows(0).Item("ftp")
                 enviar = dbDataSet.Tables(0).Rows(0).Item("envio")
                 ' The register number runs from 0 to 999: a stored Ultimoregistro of 999 gives
@@ -187,7 +187,7 @@ Partial Public Class frmPartesPolicia
                 Dim man_Archivo As System.IO.StreamWriter
                 ' Starts True and is only ever set False, so one bad field in any guest rejects
                 ' the whole batch and no file is written.
-                Dim novacio_Renamed As Boolean = True
+                Dim novacio As Boolean = True
                 Dim iii As Integer
                 Dim puntero As Char = "|"
                 'movernos por los registros
@@ -199,58 +199,58 @@ Partial Public Class frmPartesPolicia
                         ' have 7 to 11 characters; any other country, ESPANA included, needs a
                         ' foreign document of 7 to 14.
                         If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp")) Then
-                            novacio_Renamed = False
+                            novacio = False
                         Else
                             If (Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp")) > 11 Or Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp")) < 7) Then
-                                novacio_Renamed = False
+                                novacio = False
                             End If
                         End If
                     Else
                         If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("NumDocExt")) Then
-                            novacio_Renamed = False
+                            novacio = False
                         Else
                             If (Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocExt")) > 14 Or Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocExt")) < 7) Then
-                                novacio_Renamed = False
+                                novacio = False
                             End If
                         End If
                     End If
 
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) > 30 Or Len(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) < 2) Then
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                     ' A null second surname rejects the row, while an empty one passes.
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("SegundoApellido")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("SegundoApellido")) > 30) Then 'no es obligtorio
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) > 30 Or Len(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) < 2) Then
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("Pais")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("Pais")) > 21 Or Len(dbDataSet.Tables(0).Rows(iii).Item("Pais")) < 2) Then
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                 Next
                 'necesitamos generar el fichero para evitar errores en la exportaciuon directa a bd con Cr
-                If novacio_Renamed = False Then
+                If novacio = False Then
                     MessageBox.Show("Errores en el fichero")
                     Exit Sub
                 Else
