@@ -189,7 +189,7 @@ Partial Public Class frmPartesPolicia
                 ' the whole batch and no file is written.
                 Dim novacio As Boolean = True
                 Dim iii As Integer
-                Dim puntero As Char = "|"
+                Dim separador As Char = "|"
                 'movernos por los registros
                 For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
                     'comprobamos que los campos obligatorios no esten vacios
@@ -261,7 +261,7 @@ Partial Public Class frmPartesPolicia
                     Try
                         ' The header is record type 1 and ends with the count held in txtNumReg; each
                         ' guest below is a type 2 record.
-                        Dim sal As String = "1|" & NomUsuario & puntero & nombreEstablecimiento & puntero & ConvierteFecha(Today) & puntero & ConvierteHora(Now) & puntero & txtNumReg.Text
+                        Dim sal As String = "1|" & NomUsuario & separador & nombreEstablecimiento & separador & ConvierteFecha(Today) & separador & ConvierteHora(Now) & separador & txtNumReg.Text
                         man_Archivo.WriteLine(sal)
 
                         For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
@@ -272,42 +272,42 @@ Partial Public Class frmPartesPolicia
                             ' countries leave the first empty, so every record keeps the same field
                             ' positions.
                             If UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) = "ESPAÑA" Then
-                                sal &= dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp") & puntero & puntero
+                                sal &= dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp") & separador & separador
                             Else
-                                sal &= puntero & dbDataSet.Tables(0).Rows(iii).Item("NumDocExt") & puntero
+                                sal &= separador & dbDataSet.Tables(0).Rows(iii).Item("NumDocExt") & separador
                             End If
 
                             Select Case UCase(dbDataSet.Tables(0).Rows(iii).Item("tipodoc"))
                                 Case "DNI"
-                                    sal &= "D" & puntero
+                                    sal &= "D" & separador
                                 Case "PASAPORTE"
-                                    sal &= "P" & puntero
+                                    sal &= "P" & separador
                                 Case "DOC.IDENTIDAD"
-                                    sal &= "I" & puntero
+                                    sal &= "I" & separador
                                 Case "P.CONDUCIR"
-                                    sal &= "C" & puntero
+                                    sal &= "C" & separador
                                 Case "P.RESIDENCIA ESP"
-                                    sal &= "N" & puntero
+                                    sal &= "N" & separador
                                 Case "P.RESIDENCIA UE"
-                                    sal &= "X" & puntero
+                                    sal &= "X" & separador
                             End Select
 
-                            sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaExp") & puntero
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaExp") & separador
 
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) & puntero 'En el apellido 1 acepta 30 letras+1 de puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) & separador 'En el apellido 1 acepta 30 letras+1 de separador
                             ' A second surname of one character or less is written as an empty field.
                             If Len(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) > 1 Then
-                                sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) & puntero
+                                sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) & separador
                             Else
-                                sal &= puntero
+                                sal &= separador
                             End If
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) & puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) & separador
 
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("sexo")) & puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("sexo")) & separador
 
-                            sal &= dbDataSet.Tables(0).Rows(iii).Item("fechaNac") & puntero
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("fechaNac") & separador
 
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) & puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) & separador
 
                             sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaIn")
 
