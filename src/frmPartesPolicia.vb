@@ -85,7 +85,7 @@ Partial Public Class frmPartesPolicia
         dbGridStyle.GridColumnStyles.Add(dbGridColumnStyle)
         dbGridColumnStyle = New DataGridTextBoxColumn()
         dbGridColumnStyle.MappingName = "Nombre"
-        dbGridColumnStyle.HeaderText = lanDs.Tables(0).Rows(20).Item(idioma) 'apellido"
+        dbGridColumnStyle.HeaderText = lanDs.Tables(0).Rows(20).Item(idioma) 'nombre"
         dbGridColumnStyle.Width = 100
         dbGridStyle.GridColumnStyles.Add(dbGridColumnStyle)
         dbGridColumnStyle = New DataGridTextBoxColumn()
@@ -371,7 +371,7 @@ Partial Public Class frmPartesPolicia
             posicion = "áàäéèëíìïóòöúùuñÁÀÄÉÈËÍÌÏÓÒÖÚÙÜÑçÇ".IndexOf(a)
             If (posicion > -1) Then
                 'Si es caracter reemplazable se obtiene un caracter 
-                'desde la cadena "aaaeeeiiioooouuunAAAEEEIIIOOOUUUNcC" 
+                'desde la cadena "aaaeeeiiiooouuunAAAEEEIIIOOOUUUNcC" 
                 stb.Append("aaaeeeiiiooouuunAAAEEEIIIOOOUUUNcC".Substring(posicion, 1))
             Else
                 'En caso de no ser reemplazable lo deja como está 
