@@ -596,7 +596,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim dsTmp As New DataSet
-        Dim i, f, n As Short
+        Dim n As Short
         Dim dvTmp As New DataView
         Dim dvPartes As New DataView
         Dim dvFras As New DataView
@@ -608,8 +608,6 @@ Public Class Form1
         actualiza(criterio)
 
         n = 0
-        f = 0
-        i = 0
         dsTmp = dbDataSet.Copy
         dvTmp.Table = dsTmp.Tables(0)
 
@@ -680,10 +678,6 @@ Public Class Form1
         If GestHotel.ExisteGH() Then
             MessageBox.Show(GestHotel.rutaBDGH)
             Dim frmgh As New InterGH.clsPrincipal
-            Dim fecha1 As String
-            Dim hora1 As String
-            Dim fecha2 As String
-            Dim hora2 As String
             MessageBox.Show(frmgh.InterGH_TarjetaUsuario(101, "20100616", "1200", "20100620", "1200", 0, 0, "0", "111111111", 1, 1, Nothing, Nothing, Nothing, Nothing))
         End If
 

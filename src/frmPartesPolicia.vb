@@ -85,7 +85,7 @@ Partial Public Class frmPartesPolicia
         dbGridStyle.GridColumnStyles.Add(dbGridColumnStyle)
         dbGridColumnStyle = New DataGridTextBoxColumn()
         dbGridColumnStyle.MappingName = "Nombre"
-        dbGridColumnStyle.HeaderText = lanDs.Tables(0).Rows(20).Item(idioma) 'apellido"
+        dbGridColumnStyle.HeaderText = lanDs.Tables(0).Rows(20).Item(idioma) 'nombre"
         dbGridColumnStyle.Width = 100
         dbGridStyle.GridColumnStyles.Add(dbGridColumnStyle)
         dbGridColumnStyle = New DataGridTextBoxColumn()
@@ -114,7 +114,7 @@ Partial Public Class frmPartesPolicia
             MessageBox.Show("Demo Soft")
         Else
             Dim rutaOrigen, BDDESTINO, BDARCHIVO, NomUsuario As String
-            Dim passarch_Renamed, Servidor As String
+            Dim passarch, Servidor As String
             Dim enviar As Boolean = False
 
             criterio = "SELECT * FROM CFG"
@@ -143,7 +143,7 @@ Partial Public Class frmPartesPolicia
                 Dim emailEnvio As String = dbDataSet.Tables(0).Rows(0).Item("emailenvio")
                 Dim SiguienteReg As String = dbDataSet.Tables(0).Rows(0).Item("Ultimoregistro") + 1
                 NomUsuario = dbDataSet.Tables(0).Rows(0).Item("usuario")
-                passarch_Renamed = dbDataSet.Tables(0).Rows(0).Item("password")
+                passarch = dbDataSet.Tables(0).Rows(0).Item("password")
                 Servidor = dbDataSet.Tables(0).Rows(0).Item("ftp")
                 enviar = dbDataSet.Tables(0).Rows(0).Item("envio")
                 ' The register number runs from 0 to 999: a stored Ultimoregistro of 999 gives
@@ -187,9 +187,9 @@ Partial Public Class frmPartesPolicia
                 Dim man_Archivo As System.IO.StreamWriter
                 ' Starts True and is only ever set False, so one bad field in any guest rejects
                 ' the whole batch and no file is written.
-                Dim novacio_Renamed As Boolean = True
+                Dim novacio As Boolean = True
                 Dim iii As Integer
-                Dim puntero As Char = "|"
+                Dim separador As Char = "|"
                 'movernos por los registros
                 For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
                     'comprobamos que los campos obligatorios no esten vacios
@@ -199,58 +199,58 @@ Partial Public Class frmPartesPolicia
                         ' have 7 to 11 characters; any other country, ESPANA included, needs a
                         ' foreign document of 7 to 14.
                         If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp")) Then
-                            novacio_Renamed = False
+                            novacio = False
                         Else
                             If (Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp")) > 11 Or Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp")) < 7) Then
-                                novacio_Renamed = False
+                                novacio = False
                             End If
                         End If
                     Else
                         If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("NumDocExt")) Then
-                            novacio_Renamed = False
+                            novacio = False
                         Else
                             If (Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocExt")) > 14 Or Len(dbDataSet.Tables(0).Rows(iii).Item("NumDocExt")) < 7) Then
-                                novacio_Renamed = False
+                                novacio = False
                             End If
                         End If
                     End If
 
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) > 30 Or Len(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) < 2) Then
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                     ' A null second surname rejects the row, while an empty one passes.
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("SegundoApellido")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("SegundoApellido")) > 30) Then 'no es obligtorio
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) > 30 Or Len(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) < 2) Then
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                     If IsDBNull(dbDataSet.Tables(0).Rows(iii).Item("Pais")) Then
-                        novacio_Renamed = False
+                        novacio = False
                     Else
                         If (Len(dbDataSet.Tables(0).Rows(iii).Item("Pais")) > 21 Or Len(dbDataSet.Tables(0).Rows(iii).Item("Pais")) < 2) Then
-                            novacio_Renamed = False
+                            novacio = False
                         End If
                     End If
 
                 Next
                 'necesitamos generar el fichero para evitar errores en la exportaciuon directa a bd con Cr
-                If novacio_Renamed = False Then
+                If novacio = False Then
                     MessageBox.Show("Errores en el fichero")
                     Exit Sub
                 Else
@@ -261,7 +261,7 @@ Partial Public Class frmPartesPolicia
                     Try
                         ' The header is record type 1 and ends with the count held in txtNumReg; each
                         ' guest below is a type 2 record.
-                        Dim sal As String = "1|" & NomUsuario & puntero & nombreEstablecimiento & puntero & ConvierteFecha(Today) & puntero & ConvierteHora(Now) & puntero & txtNumReg.Text
+                        Dim sal As String = "1|" & NomUsuario & separador & nombreEstablecimiento & separador & ConvierteFecha(Today) & separador & ConvierteHora(Now) & separador & txtNumReg.Text
                         man_Archivo.WriteLine(sal)
 
                         For iii = 0 To (dbDataSet.Tables(0).Rows.Count - 1)
@@ -272,42 +272,42 @@ Partial Public Class frmPartesPolicia
                             ' countries leave the first empty, so every record keeps the same field
                             ' positions.
                             If UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) = "ESPAÑA" Then
-                                sal &= dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp") & puntero & puntero
+                                sal &= dbDataSet.Tables(0).Rows(iii).Item("NumDocEsp") & separador & separador
                             Else
-                                sal &= puntero & dbDataSet.Tables(0).Rows(iii).Item("NumDocExt") & puntero
+                                sal &= separador & dbDataSet.Tables(0).Rows(iii).Item("NumDocExt") & separador
                             End If
 
                             Select Case UCase(dbDataSet.Tables(0).Rows(iii).Item("tipodoc"))
                                 Case "DNI"
-                                    sal &= "D" & puntero
+                                    sal &= "D" & separador
                                 Case "PASAPORTE"
-                                    sal &= "P" & puntero
+                                    sal &= "P" & separador
                                 Case "DOC.IDENTIDAD"
-                                    sal &= "I" & puntero
+                                    sal &= "I" & separador
                                 Case "P.CONDUCIR"
-                                    sal &= "C" & puntero
+                                    sal &= "C" & separador
                                 Case "P.RESIDENCIA ESP"
-                                    sal &= "N" & puntero
+                                    sal &= "N" & separador
                                 Case "P.RESIDENCIA UE"
-                                    sal &= "X" & puntero
+                                    sal &= "X" & separador
                             End Select
 
-                            sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaExp") & puntero
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaExp") & separador
 
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) & puntero 'En el apellido 1 acepta 30 letras+1 de puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("PrimerApellido")) & separador 'En el apellido 1 acepta 30 letras+1 de separador
                             ' A second surname of one character or less is written as an empty field.
                             If Len(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) > 1 Then
-                                sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) & puntero
+                                sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("segundoApellido")) & separador
                             Else
-                                sal &= puntero
+                                sal &= separador
                             End If
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) & puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("Nombre")) & separador
 
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("sexo")) & puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("sexo")) & separador
 
-                            sal &= dbDataSet.Tables(0).Rows(iii).Item("fechaNac") & puntero
+                            sal &= dbDataSet.Tables(0).Rows(iii).Item("fechaNac") & separador
 
-                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) & puntero
+                            sal &= UCase(dbDataSet.Tables(0).Rows(iii).Item("pais")) & separador
 
                             sal &= dbDataSet.Tables(0).Rows(iii).Item("FechaIn")
 
@@ -371,7 +371,7 @@ Partial Public Class frmPartesPolicia
             posicion = "áàäéèëíìïóòöúùuñÁÀÄÉÈËÍÌÏÓÒÖÚÙÜÑçÇ".IndexOf(a)
             If (posicion > -1) Then
                 'Si es caracter reemplazable se obtiene un caracter 
-                'desde la cadena "aaaeeeiiioooouuunAAAEEEIIIOOOUUUNcC" 
+                'desde la cadena "aaaeeeiiiooouuunAAAEEEIIIOOOUUUNcC" 
                 stb.Append("aaaeeeiiiooouuunAAAEEEIIIOOOUUUNcC".Substring(posicion, 1))
             Else
                 'En caso de no ser reemplazable lo deja como está 
