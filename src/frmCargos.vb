@@ -281,10 +281,10 @@ salir:
 			recargalista(rsv, txtHab.Text)
 			txtCodigo.Text = ""
 			txtDes.Text = ""
-			txtPrecio.Text = CStr(0)
-			txtQty.Text = CStr(0)
-			txtIVA.Text = CStr(0)
-			txtImporte.Text = CStr(0)
+			txtPrecio.Text = "0"
+			txtQty.Text = "0"
+			txtIVA.Text = "0"
+			txtImporte.Text = "0"
 			' Leaving edit mode makes the next Add append a new line again.
 			modificando = False
 			cmdRemove.Visible = False
@@ -340,10 +340,10 @@ salir:
 		recargalista(rsv, txtHab.Text)
 		txtCodigo.Text = ""
 		txtDes.Text = ""
-		txtPrecio.Text = CStr(0)
-		txtQty.Text = CStr(0)
-		txtIVA.Text = CStr(0)
-		txtImporte.Text = CStr(0)
+		txtPrecio.Text = "0"
+		txtQty.Text = "0"
+		txtIVA.Text = "0"
+		txtImporte.Text = "0"
 		modificando = False
 		cmdRemove.Visible = False
 
