@@ -139,7 +139,7 @@ Public Class frmContrato
         frmLin.txtPrecioBase.Text = "0"
         ' An xID of "0" opens frmAddLinea for a new line. DgLineas_Click passes the row's id and
         ' sets modificando for an edit.
-        frmLin.xID = CStr(0)
+        frmLin.xID = "0"
         frmLin.ShowDialog()
         ' The grid is reloaded after the dialog closes so lines saved in frmAddLinea appear.
         rellenaLineas(txtID.Text)
@@ -155,8 +155,8 @@ Public Class frmContrato
         ' The code field is only editable while creating a contract. Existing codes are kept
         ' read-only, as set in the designer.
         Me.txtID.Enabled = True
-        Me.txtComision.Text = CStr(0)
-        Me.txtSabana.Text = CStr(0)
+        Me.txtComision.Text = "0"
+        Me.txtSabana.Text = "0"
         Me.chkAgrupado.Checked = False
         enlazaLista(DgLineas, New DataTable)
 
@@ -245,7 +245,7 @@ Public Class frmContrato
         ' the user can save again straight away.
         If (CType(txtComision.Text, Decimal) > 0) And chkAgrupado.Checked Then
             MessageBox.Show(lanDs.Tables(0).Rows(181).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
-            txtComision.Text = CStr(0)
+            txtComision.Text = "0"
             txtComision.Focus()
             Return False
 
