@@ -175,7 +175,7 @@ Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.Event
         tecla = buscaUltimo("tipoIVA", "ID")
         ' txtNumero is disabled, so the ID can only be set here or by picking a row in the grid.
         txtNumero.Text = CStr(tecla)
-        Me.txtPorc.Text = CStr(0)
+        Me.txtPorc.Text = "0"
         Me.txtDes.Text = "N"
 
     End Sub
