@@ -108,14 +108,14 @@ Public Class frmCards
             Dim szHoraOut As String = "1200"
             Dim szFechaIn As String = ConvierteFecha(fechaI)
             Dim szHoraIn As String = "1200"
-            Dim Grupo As Short = CShort(0)
-            Dim Regeneracion As Short = CShort(0)
+            Dim Grupo As Short = 0
+            Dim Regeneracion As Short = 0
             Dim PuntoAcceso As String = "0"
             Dim Puertas As String = "11111111"
             ' txtNum_Validated resets non-numeric input to 1, but Val still truncates text such as
             ' "2x" to 2.
             Dim NumTarjetas As Short = Val(txtNum.Text)
-            Dim Tipo As Short = CShort(1)
+            Dim Tipo As Short = 1
             Dim NumSerie As String = Nothing
             Dim Version As String = Nothing
             Dim FechaBateria As String = Nothing
@@ -161,8 +161,8 @@ Public Class frmCards
         End If
         oClass = New InterGH.clsPrincipal
 
-        ' Option Strict Off converts the string "1" to the Short 1.
-        Dim lector As Short = "1"
+        ' The card is read from reader 1.
+        Dim lector As Short = 1
         Dim Tipo As Short
         Dim Regeneracion As Short
         Dim PuntoAcceso As Short
