@@ -120,7 +120,6 @@ Public Class frmCards
             Dim Version As String = Nothing
             Dim FechaBateria As String = Nothing
             Dim Bateria As String = Nothing
-            Dim szNULL As String = Nothing
 
             res = oClass.InterGH_TarjetaUsuario(Habitacion, szFechaIn, szHoraIn, szFechaOut, szHoraOut, _
                                                 Grupo, Regeneracion, PuntoAcceso, Puertas, NumTarjetas, Tipo _
@@ -165,16 +164,12 @@ Public Class frmCards
         Dim lector As Short = 1
         Dim Tipo As Short
         Dim Regeneracion As Short
-        Dim PuntoAcceso As Short
         Dim Numerador As Short
         Dim Habitacion As Short
 
         Dim c15 As String
-        Dim Hora As String
-        Dim Fecha As String 'modificada a string 31 - 10 -07
         Dim Usuario As String 'modificado a string 31 -10 -07
         Dim Serie As String
-        Dim Version As String
         Dim Bateria As String
         Dim FechaBateria As String
 
