@@ -22,7 +22,7 @@ Public Class frmCards
 #Region "Form_Load()"
 
 #Region "Acciones para cargar el formulario"
-    Private Sub frmOriginal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCards_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rellenaIdioma()
         CargaDatos()
     End Sub

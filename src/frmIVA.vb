@@ -13,7 +13,7 @@ Partial Public Class frmIVA
     ''' after every save and delete.
     ''' </summary>
     Dim listaConfigurada As Boolean = False
-Private Sub frmRoom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+Private Sub frmIVA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If compruebaPermisos(1) = False Then
             Dim mens As String = lanDS.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDS.Tables(0).Rows(214).Item(idioma)
