@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports calendario.calendar
 Public Class frmProducts
 
     Public Sub New()
