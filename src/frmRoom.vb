@@ -47,21 +47,21 @@ Public Class frmRoom
     End Sub
 
     Public Sub cargaDatos()
-        Dim Prueba As String
-        Dim pruebaDos As String
+        Dim estado2 As String
+        Dim estado4 As String
         Dim estado1 As String = lanDs.Tables(0).Rows(172).Item(idioma)
-        Prueba = lanDs.Tables(0).Rows(173).Item(idioma)
+        estado2 = lanDs.Tables(0).Rows(173).Item(idioma)
         Dim estado3 As String = lanDs.Tables(0).Rows(280).Item(idioma)
 
 
-        pruebaDos = lanDs.Tables(0).Rows(281).Item(idioma)
+        estado4 = lanDs.Tables(0).Rows(281).Item(idioma)
         ' The items must stay in this order (rows 172, 173, 280, 281) to match the codes decoded
         ' in actualizaLista.
         Me.cmbEstado.Items.Clear()
         Me.cmbEstado.Items.Add(estado1)
-        Me.cmbEstado.Items.Add(Prueba)
+        Me.cmbEstado.Items.Add(estado2)
         Me.cmbEstado.Items.Add(estado3)
-        Me.cmbEstado.Items.Add(pruebaDos)
+        Me.cmbEstado.Items.Add(estado4)
         Me.cmbEstado.Text = Me.cmbEstado.Items.Item(0)
 
         criterio = "SELECT * FROM TipoHab"
