@@ -84,15 +84,15 @@ Public Class frmRoom
         criterio = "SELECT * FROM HABITACION"
         actualiza(criterio)
         If dbDataSet.Tables(0).Rows.Count > 0 Then
-            Dim dsUsuarios As New DataSet
-            dsUsuarios.Tables.Add()
-            dsUsuarios.Tables(0).Columns.Add("No")
-            dsUsuarios.Tables(0).Columns.Add("Estado")
-            dsUsuarios.Tables(0).Columns.Add("TipoHab")
-            dsUsuarios.AcceptChanges()
+            Dim dsHabitaciones As New DataSet
+            dsHabitaciones.Tables.Add()
+            dsHabitaciones.Tables(0).Columns.Add("No")
+            dsHabitaciones.Tables(0).Columns.Add("Estado")
+            dsHabitaciones.Tables(0).Columns.Add("TipoHab")
+            dsHabitaciones.AcceptChanges()
             Dim fila As DataRow
             For contador As Short = 0 To dbDataSet.Tables(0).Rows.Count - 1
-                fila = dsUsuarios.Tables(0).NewRow
+                fila = dsHabitaciones.Tables(0).NewRow
                 fila.Item("no") = dbDataSet.Tables(0).Rows(contador).Item("numero")
                 ' A status outside 0 to 3 matches no case and leaves the cell empty.
                 Select Case dbDataSet.Tables(0).Rows(contador).Item("estado")
@@ -106,20 +106,20 @@ Public Class frmRoom
                         fila.Item("estado") = lanDs.Tables(0).Rows(281).Item(idioma)
                 End Select
                 fila.Item("tipoHab") = buscaTipoHab(dbDataSet.Tables(0).Rows(contador).Item("tipoHab"))
-                dsUsuarios.Tables(0).Rows.Add(fila)
+                dsHabitaciones.Tables(0).Rows.Add(fila)
                 fila.AcceptChanges()
             Next
-            enlazaLista(Me.ListaHab, dsUsuarios.Tables(0))
+            enlazaLista(Me.ListaHab, dsHabitaciones.Tables(0))
             ' Styles are added only once per form. The grid matches a style to its table by
             ' mapping name, so a repeat style for the same name is not added.
             If listaConfigurada = False Then
                 ' A table added with no name gets the default name, and ToString returns that
                 ' name, which the style must map to.
-                cfgLista(dsUsuarios.Tables(0).ToString)
+                cfgLista(dsHabitaciones.Tables(0).ToString)
                 listaConfigurada = True
             End If
-            dsUsuarios.Dispose()
-            dsUsuarios = Nothing
+            dsHabitaciones.Dispose()
+            dsHabitaciones = Nothing
             ' After each reload the editor shows the first room in the grid.
             Me.RellenaHab(ListaHab.Item(0, 0))
         Else
