@@ -252,31 +252,31 @@ salir:
 	End Sub
 
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
-		Dim a As DataRow
+		Dim fila As DataRow
 
 		If Len(txtCodigo.Text) > 0 And Len(txtPrecio.Text) > 0 And Len(txtQty.Text) > 0 And Len(txtImporte.Text) > 0 Then
 			' This loads LINEASCARGO only so that NewRow gets that table's columns.
 			criterio = "SELECT * FROM LINEASCARGO WHERE Reserva=" & rsv
 			actualiza(criterio)
-			a = dbDataSet.Tables(0).NewRow
-			a("reserva") = rsv
-			a("fecha") = CDate(txtFecha.Text)
-			a("habitacion") = txtHab.Text
-			a("cargo") = txtCodigo.Text
-			a("descripcion") = txtDes.Text
-			a("precio") = StrToDouble(txtPrecio.Text)
-			a("iva") = StrToDouble(txtIVA.Text)
-			a("cantidad") = StrToDouble(txtQty.Text)
-			a("importe") = StrToDouble(txtImporte.Text)
+			fila = dbDataSet.Tables(0).NewRow
+			fila("reserva") = rsv
+			fila("fecha") = CDate(txtFecha.Text)
+			fila("habitacion") = txtHab.Text
+			fila("cargo") = txtCodigo.Text
+			fila("descripcion") = txtDes.Text
+			fila("precio") = StrToDouble(txtPrecio.Text)
+			fila("iva") = StrToDouble(txtIVA.Text)
+			fila("cantidad") = StrToDouble(txtQty.Text)
+			fila("importe") = StrToDouble(txtImporte.Text)
 			' When editing, the row keeps the line number read by cargalinea and replaces that
 			' line. Otherwise it is appended as a new line.
 			If modificando = False Then
-				a("linea") = NumLineas + 10
-				guardar_datos(a, ruta, "SELECT * FROM lineascargo", "NUEVO")
+				fila("linea") = NumLineas + 10
+				guardar_datos(fila, ruta, "SELECT * FROM lineascargo", "NUEVO")
 			Else
-				a("linea") = lineaMod
+				fila("linea") = lineaMod
 				criterio = "SELECT * FROM lineascargo WHERE reserva=" & rsv & " and linea=" & lineaMod
-				guardar_datos(a, ruta, criterio, "MODIFICA")
+				guardar_datos(fila, ruta, criterio, "MODIFICA")
 			End If
 			recargalista(rsv, txtHab.Text)
 			txtCodigo.Text = ""
