@@ -166,15 +166,15 @@ End Sub
         End If
     End Sub
 Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim tecla As Short
+        Dim ultimo As Short
         If demo = 1 Then
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
         borraFicha(Me)
-        tecla = buscaUltimo("tipoIVA", "ID")
+        ultimo = buscaUltimo("tipoIVA", "ID")
         ' txtNumero is disabled, so the ID can only be set here or by picking a row in the grid.
-        txtNumero.Text = CStr(tecla)
+        txtNumero.Text = CStr(ultimo)
         Me.txtPorc.Text = "0"
         Me.txtDes.Text = "N"
 
