@@ -89,37 +89,37 @@ End Sub
         End Sub
         Public Sub cfgLista(ByVal tabla As String)
 
-            Dim cfgFecha As DataGridTextBoxColumn
+            Dim columna As DataGridTextBoxColumn
             Dim mStyle As New DataGridTableStyle
             mStyle.MappingName = tabla
             mStyle.ColumnHeadersVisible = False
-            cfgFecha = New DataGridTextBoxColumn
-            With cfgFecha
+            columna = New DataGridTextBoxColumn
+            With columna
                 .MappingName = "ID"
                 .HeaderText = lanDS.Tables(0).Rows(41).Item(idioma)
                 .Alignment = HorizontalAlignment.Left
                 .Width = 25
                 .ReadOnly = True
             End With
-            mStyle.GridColumnStyles.Add(cfgFecha)
-            cfgFecha = New DataGridTextBoxColumn
-            With cfgFecha
+            mStyle.GridColumnStyles.Add(columna)
+            columna = New DataGridTextBoxColumn
+            With columna
                 .MappingName = "%"
                 .HeaderText = lanDS.Tables(0).Rows(42).Item(idioma)
                 .Alignment = HorizontalAlignment.Center
                 .Width = 40
                 .ReadOnly = True
             End With
-            mStyle.GridColumnStyles.Add(cfgFecha)
-            cfgFecha = New DataGridTextBoxColumn
-            With cfgFecha
+            mStyle.GridColumnStyles.Add(columna)
+            columna = New DataGridTextBoxColumn
+            With columna
                 .MappingName = "DES"
                 .HeaderText = lanDS.Tables(0).Rows(34).Item(idioma)
                 .Alignment = HorizontalAlignment.Center
                 .Width = 70
                 .ReadOnly = True
             End With
-            mStyle.GridColumnStyles.Add(cfgFecha)
+            mStyle.GridColumnStyles.Add(columna)
             ListaHab.TableStyles.Add(mStyle)
         End Sub
     Public Sub RellenaIVA(ByVal IdIVA As String)
