@@ -55,13 +55,13 @@ Public Class frmProducts
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
 
-        Dim dato As New frmListaTipo
+        Dim frmLista As New frmListaTipo
 
         tipoLista = 5
         ' Cleared first so that an empty value after the dialog means nothing was chosen.
         DatoBusqueda = ""
-        dato.ShowDialog()
-        dato.Dispose()
+        frmLista.ShowDialog()
+        frmLista.Dispose()
 
         ' si despues de consultar la ventana, hay algo, es que Temas lleno el datobusqueda
         If Len(DatoBusqueda) > 0 Then
