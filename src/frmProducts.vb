@@ -63,7 +63,7 @@ Public Class frmProducts
         frmLista.ShowDialog()
         frmLista.Dispose()
 
-        ' si despues de consultar la ventana, hay algo, es que Temas lleno el datobusqueda
+        ' si despues de consultar la ventana, hay algo, es que frmListaTipo lleno el datobusqueda
         If Len(DatoBusqueda) > 0 Then
 
             ' Val turns a non-numeric search result into 0.
