@@ -379,18 +379,15 @@ Public Class frmCustomers
     End Sub
 
     Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
-        Dim middleName As String
         If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
             'carga el registro actual para ver si existe antes de borrar....
-            middleName = "SELECT  * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
-            criterio = middleName
+            criterio = "SELECT  * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
             actualiza(criterio)
             ' The delete only runs after a select finds a row with this exact ID and CIF.
             ' Afterwards the form reloads through cargaDatos and shows the first remaining guest
             ' or the default entry.
             If dbDataSet.Tables(0).Rows.Count > 0 Then
-                middleName = "DELETE * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
-                criterio = middleName
+                criterio = "DELETE * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
                 borrar_datos(ruta, criterio)
                 cargaDatos()
             End If
