@@ -73,8 +73,8 @@ Public Class frmCustomers
             For contador = 0 To dbDataSet.Tables(0).Rows.Count - 1
                 cmbTipoCli.Items.Add(dbDataSet.Tables(0).Rows(contador).Item("Descripcion"))
             Next contador
-            ' The type list starts on the first TipoCli entry. The code at 720 and 739 also reads
-            ' Items(0), so TipoCli needs at least one row.
+            ' The type list starts on the first TipoCli entry. The default entry below and Button1_Click
+            ' also read Items(0), so TipoCli needs at least one row.
             cmbTipoCli.Text = CStr(cmbTipoCli.Items.Item(0))
         End If
 		
