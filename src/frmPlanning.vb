@@ -145,7 +145,6 @@ Public Class frmPlanning
         If num_reg > HabxPag Then
             num_reg = HabxPag
             cxpag = (num_reg_full - 1) \ HabxPag
-            Dim num_reg_fin As Short = num_reg_full Mod HabxPag
         End If
 
         ' VB array bounds are inclusive, so this holds numDias + 1 labels. Only 0 to numDias - 1
