@@ -358,10 +358,7 @@ Public Class frmPlanning
 
         Dim alzado As Short
 
-        Dim cxpag As Short
-        cxpag = HabxPag - 10
-
-        alzado = 25 * cxpag
+        alzado = 25 * (HabxPag - 10)
 
         Me.Height = Me.Height + alzado
 
