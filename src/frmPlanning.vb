@@ -40,7 +40,7 @@ Public Class frmPlanning
 
         ' Cell names are "HAB" followed by the room number, so everything from the fourth
         ' character on is the room.
-        Dim habitacion As String = Mid(texto.Name.ToString, 4)
+        Dim habitacion As String = Mid(texto.Name, 4)
         ' Each day cell sits at X = 60 + col * 25, so this recovers the day number. For example, X
         ' = 110 gives (110 - 60) / 25 + 1 = 3.
         Dim dia As Short = (texto.Location.X - 60) / 25 + 1
@@ -119,7 +119,7 @@ Public Class frmPlanning
         ' visited. The first 13 controls are never removed.
         Dim i As Short = Me.Controls.Count
         While i > 13
-            Dim nom As String = Me.Controls(i - 1).Name.ToString
+            Dim nom As String = Me.Controls(i - 1).Name
             If Len(nom) > 3 Then
                 nom = Mid(nom, 1, 3)
             End If
