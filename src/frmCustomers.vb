@@ -192,10 +192,10 @@ Public Class frmCustomers
 	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
 		' botón de añadir...
         borraFicha(Me)
-        Dim contador As Short
+        Dim ultimo As Short
         ' The value from BuscaUltimoCliente becomes the ID for the new guest.
-        contador = BuscaUltimoCliente()
-        txtID.Text = contador
+        ultimo = BuscaUltimoCliente()
+        txtID.Text = ultimo
         ' txtCIF is disabled in the designer, so the CIF can only be typed after pressing Add.
         txtCIF.Enabled = True
         rbHombre.Checked = True
