@@ -192,13 +192,13 @@ Public Class frmRoom
     End Sub
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
-        Dim bu As New frmListaTipo
+        Dim frmLista As New frmListaTipo
         tipoLista = 3
         ' Cleared first so that closing the list without a choice leaves it empty and nothing is
         ' loaded.
         DatoBusqueda = ""
-        bu.ShowDialog()
-        bu.Dispose()
+        frmLista.ShowDialog()
+        frmLista.Dispose()
 
         If Len(DatoBusqueda) > 0 Then
             criterio = "Select * from Habitacion where numero='" & Replace(DatoBusqueda, "'", "''") & "'"
