@@ -22,7 +22,7 @@ Public Class frmCards
 #Region "Form_Load()"
 
 #Region "Acciones para cargar el formulario"
-    Private Sub frmOriginal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCards_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rellenaIdioma()
         CargaDatos()
     End Sub
@@ -108,19 +108,18 @@ Public Class frmCards
             Dim szHoraOut As String = "1200"
             Dim szFechaIn As String = ConvierteFecha(fechaI)
             Dim szHoraIn As String = "1200"
-            Dim Grupo As Short = CShort(0)
-            Dim Regeneracion As Short = CShort(0)
+            Dim Grupo As Short = 0
+            Dim Regeneracion As Short = 0
             Dim PuntoAcceso As String = "0"
             Dim Puertas As String = "11111111"
             ' txtNum_Validated resets non-numeric input to 1, but Val still truncates text such as
             ' "2x" to 2.
             Dim NumTarjetas As Short = Val(txtNum.Text)
-            Dim Tipo As Short = CShort(1)
+            Dim Tipo As Short = 1
             Dim NumSerie As String = Nothing
             Dim Version As String = Nothing
             Dim FechaBateria As String = Nothing
             Dim Bateria As String = Nothing
-            Dim szNULL As String = Nothing
 
             res = oClass.InterGH_TarjetaUsuario(Habitacion, szFechaIn, szHoraIn, szFechaOut, szHoraOut, _
                                                 Grupo, Regeneracion, PuntoAcceso, Puertas, NumTarjetas, Tipo _
@@ -161,20 +160,16 @@ Public Class frmCards
         End If
         oClass = New InterGH.clsPrincipal
 
-        ' Option Strict Off converts the string "1" to the Short 1.
-        Dim lector As Short = "1"
+        ' The card is read from reader 1.
+        Dim lector As Short = 1
         Dim Tipo As Short
         Dim Regeneracion As Short
-        Dim PuntoAcceso As Short
         Dim Numerador As Short
         Dim Habitacion As Short
 
         Dim c15 As String
-        Dim Hora As String
-        Dim Fecha As String 'modificada a string 31 - 10 -07
         Dim Usuario As String 'modificado a string 31 -10 -07
         Dim Serie As String
-        Dim Version As String
         Dim Bateria As String
         Dim FechaBateria As String
 

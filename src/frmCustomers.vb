@@ -73,8 +73,8 @@ Public Class frmCustomers
             For contador = 0 To dbDataSet.Tables(0).Rows.Count - 1
                 cmbTipoCli.Items.Add(dbDataSet.Tables(0).Rows(contador).Item("Descripcion"))
             Next contador
-            ' The type list starts on the first TipoCli entry. The code at 720 and 739 also reads
-            ' Items(0), so TipoCli needs at least one row.
+            ' The type list starts on the first TipoCli entry. The default entry below and Button1_Click
+            ' also read Items(0), so TipoCli needs at least one row.
             cmbTipoCli.Text = CStr(cmbTipoCli.Items.Item(0))
         End If
 		
@@ -192,10 +192,10 @@ Public Class frmCustomers
 	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
 		' botón de añadir...
         borraFicha(Me)
-        Dim contador As Short
+        Dim ultimo As Short
         ' The value from BuscaUltimoCliente becomes the ID for the new guest.
-        contador = BuscaUltimoCliente()
-        txtID.Text = contador
+        ultimo = BuscaUltimoCliente()
+        txtID.Text = ultimo
         ' txtCIF is disabled in the designer, so the CIF can only be typed after pressing Add.
         txtCIF.Enabled = True
         rbHombre.Checked = True
@@ -379,18 +379,15 @@ Public Class frmCustomers
     End Sub
 
     Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
-        Dim middleName As String
         If MessageBox.Show(lanDs.Tables(0).Rows(100).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.YesNo) = DialogResult.Yes Then
             'carga el registro actual para ver si existe antes de borrar....
-            middleName = "SELECT  * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
-            criterio = middleName
+            criterio = "SELECT  * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
             actualiza(criterio)
             ' The delete only runs after a select finds a row with this exact ID and CIF.
             ' Afterwards the form reloads through cargaDatos and shows the first remaining guest
             ' or the default entry.
             If dbDataSet.Tables(0).Rows.Count > 0 Then
-                middleName = "DELETE * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
-                criterio = middleName
+                criterio = "DELETE * FROM clientes WHERE (id=" & txtID.Text & " and CIF='" & Replace(txtCIF.Text, "'", "''") & "')"
                 borrar_datos(ruta, criterio)
                 cargaDatos()
             End If

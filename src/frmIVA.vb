@@ -13,7 +13,7 @@ Partial Public Class frmIVA
     ''' after every save and delete.
     ''' </summary>
     Dim listaConfigurada As Boolean = False
-Private Sub frmRoom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+Private Sub frmIVA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If compruebaPermisos(1) = False Then
             Dim mens As String = lanDS.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDS.Tables(0).Rows(214).Item(idioma)
@@ -89,37 +89,37 @@ End Sub
         End Sub
         Public Sub cfgLista(ByVal tabla As String)
 
-            Dim cfgFecha As DataGridTextBoxColumn
+            Dim columna As DataGridTextBoxColumn
             Dim mStyle As New DataGridTableStyle
             mStyle.MappingName = tabla
             mStyle.ColumnHeadersVisible = False
-            cfgFecha = New DataGridTextBoxColumn
-            With cfgFecha
+            columna = New DataGridTextBoxColumn
+            With columna
                 .MappingName = "ID"
                 .HeaderText = lanDS.Tables(0).Rows(41).Item(idioma)
                 .Alignment = HorizontalAlignment.Left
                 .Width = 25
                 .ReadOnly = True
             End With
-            mStyle.GridColumnStyles.Add(cfgFecha)
-            cfgFecha = New DataGridTextBoxColumn
-            With cfgFecha
+            mStyle.GridColumnStyles.Add(columna)
+            columna = New DataGridTextBoxColumn
+            With columna
                 .MappingName = "%"
                 .HeaderText = lanDS.Tables(0).Rows(42).Item(idioma)
                 .Alignment = HorizontalAlignment.Center
                 .Width = 40
                 .ReadOnly = True
             End With
-            mStyle.GridColumnStyles.Add(cfgFecha)
-            cfgFecha = New DataGridTextBoxColumn
-            With cfgFecha
+            mStyle.GridColumnStyles.Add(columna)
+            columna = New DataGridTextBoxColumn
+            With columna
                 .MappingName = "DES"
                 .HeaderText = lanDS.Tables(0).Rows(34).Item(idioma)
                 .Alignment = HorizontalAlignment.Center
                 .Width = 70
                 .ReadOnly = True
             End With
-            mStyle.GridColumnStyles.Add(cfgFecha)
+            mStyle.GridColumnStyles.Add(columna)
             ListaHab.TableStyles.Add(mStyle)
         End Sub
     Public Sub RellenaIVA(ByVal IdIVA As String)
@@ -166,16 +166,16 @@ End Sub
         End If
     End Sub
 Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim tecla As Short
+        Dim ultimo As Short
         If demo = 1 Then
             MessageBox.Show("Demo Soft")
             Exit Sub
         End If
         borraFicha(Me)
-        tecla = buscaUltimo("tipoIVA", "ID")
+        ultimo = buscaUltimo("tipoIVA", "ID")
         ' txtNumero is disabled, so the ID can only be set here or by picking a row in the grid.
-        txtNumero.Text = CStr(tecla)
-        Me.txtPorc.Text = CStr(0)
+        txtNumero.Text = CStr(ultimo)
+        Me.txtPorc.Text = "0"
         Me.txtDes.Text = "N"
 
     End Sub

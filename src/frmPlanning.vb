@@ -40,7 +40,7 @@ Public Class frmPlanning
 
         ' Cell names are "HAB" followed by the room number, so everything from the fourth
         ' character on is the room.
-        Dim habitacion As String = Mid(texto.Name.ToString, 4)
+        Dim habitacion As String = Mid(texto.Name, 4)
         ' Each day cell sits at X = 60 + col * 25, so this recovers the day number. For example, X
         ' = 110 gives (110 - 60) / 25 + 1 = 3.
         Dim dia As Short = (texto.Location.X - 60) / 25 + 1
@@ -119,7 +119,7 @@ Public Class frmPlanning
         ' visited. The first 13 controls are never removed.
         Dim i As Short = Me.Controls.Count
         While i > 13
-            Dim nom As String = Me.Controls(i - 1).Name.ToString
+            Dim nom As String = Me.Controls(i - 1).Name
             If Len(nom) > 3 Then
                 nom = Mid(nom, 1, 3)
             End If
@@ -145,7 +145,6 @@ Public Class frmPlanning
         If num_reg > HabxPag Then
             num_reg = HabxPag
             cxpag = (num_reg_full - 1) \ HabxPag
-            Dim num_reg_fin As Short = num_reg_full Mod HabxPag
         End If
 
         ' VB array bounds are inclusive, so this holds numDias + 1 labels. Only 0 to numDias - 1
@@ -359,10 +358,7 @@ Public Class frmPlanning
 
         Dim alzado As Short
 
-        Dim cxpag As Short
-        cxpag = HabxPag - 10
-
-        alzado = 25 * cxpag
+        alzado = 25 * (HabxPag - 10)
 
         Me.Height = Me.Height + alzado
 

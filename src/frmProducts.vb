@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports calendario.calendar
 Public Class frmProducts
 
     Public Sub New()
@@ -56,15 +55,15 @@ Public Class frmProducts
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
 
-        Dim dato As New frmListaTipo
+        Dim frmLista As New frmListaTipo
 
         tipoLista = 5
         ' Cleared first so that an empty value after the dialog means nothing was chosen.
         DatoBusqueda = ""
-        dato.ShowDialog()
-        dato.Dispose()
+        frmLista.ShowDialog()
+        frmLista.Dispose()
 
-        ' si despues de consultar la ventana, hay algo, es que Temas lleno el datobusqueda
+        ' si despues de consultar la ventana, hay algo, es que frmListaTipo lleno el datobusqueda
         If Len(DatoBusqueda) > 0 Then
 
             ' Val turns a non-numeric search result into 0.

@@ -47,21 +47,21 @@ Public Class frmRoom
     End Sub
 
     Public Sub cargaDatos()
-        Dim Prueba As String
-        Dim pruebaDos As String
+        Dim estado2 As String
+        Dim estado4 As String
         Dim estado1 As String = lanDs.Tables(0).Rows(172).Item(idioma)
-        Prueba = lanDs.Tables(0).Rows(173).Item(idioma)
+        estado2 = lanDs.Tables(0).Rows(173).Item(idioma)
         Dim estado3 As String = lanDs.Tables(0).Rows(280).Item(idioma)
 
 
-        pruebaDos = lanDs.Tables(0).Rows(281).Item(idioma)
+        estado4 = lanDs.Tables(0).Rows(281).Item(idioma)
         ' The items must stay in this order (rows 172, 173, 280, 281) to match the codes decoded
         ' in actualizaLista.
         Me.cmbEstado.Items.Clear()
         Me.cmbEstado.Items.Add(estado1)
-        Me.cmbEstado.Items.Add(Prueba)
+        Me.cmbEstado.Items.Add(estado2)
         Me.cmbEstado.Items.Add(estado3)
-        Me.cmbEstado.Items.Add(pruebaDos)
+        Me.cmbEstado.Items.Add(estado4)
         Me.cmbEstado.Text = Me.cmbEstado.Items.Item(0)
 
         criterio = "SELECT * FROM TipoHab"
@@ -84,15 +84,15 @@ Public Class frmRoom
         criterio = "SELECT * FROM HABITACION"
         actualiza(criterio)
         If dbDataSet.Tables(0).Rows.Count > 0 Then
-            Dim dsUsuarios As New DataSet
-            dsUsuarios.Tables.Add()
-            dsUsuarios.Tables(0).Columns.Add("No")
-            dsUsuarios.Tables(0).Columns.Add("Estado")
-            dsUsuarios.Tables(0).Columns.Add("TipoHab")
-            dsUsuarios.AcceptChanges()
+            Dim dsHabitaciones As New DataSet
+            dsHabitaciones.Tables.Add()
+            dsHabitaciones.Tables(0).Columns.Add("No")
+            dsHabitaciones.Tables(0).Columns.Add("Estado")
+            dsHabitaciones.Tables(0).Columns.Add("TipoHab")
+            dsHabitaciones.AcceptChanges()
             Dim fila As DataRow
             For contador As Short = 0 To dbDataSet.Tables(0).Rows.Count - 1
-                fila = dsUsuarios.Tables(0).NewRow
+                fila = dsHabitaciones.Tables(0).NewRow
                 fila.Item("no") = dbDataSet.Tables(0).Rows(contador).Item("numero")
                 ' A status outside 0 to 3 matches no case and leaves the cell empty.
                 Select Case dbDataSet.Tables(0).Rows(contador).Item("estado")
@@ -106,20 +106,20 @@ Public Class frmRoom
                         fila.Item("estado") = lanDs.Tables(0).Rows(281).Item(idioma)
                 End Select
                 fila.Item("tipoHab") = buscaTipoHab(dbDataSet.Tables(0).Rows(contador).Item("tipoHab"))
-                dsUsuarios.Tables(0).Rows.Add(fila)
+                dsHabitaciones.Tables(0).Rows.Add(fila)
                 fila.AcceptChanges()
             Next
-            enlazaLista(Me.ListaHab, dsUsuarios.Tables(0))
+            enlazaLista(Me.ListaHab, dsHabitaciones.Tables(0))
             ' Styles are added only once per form. The grid matches a style to its table by
             ' mapping name, so a repeat style for the same name is not added.
             If listaConfigurada = False Then
                 ' A table added with no name gets the default name, and ToString returns that
                 ' name, which the style must map to.
-                cfgLista(dsUsuarios.Tables(0).ToString)
+                cfgLista(dsHabitaciones.Tables(0).ToString)
                 listaConfigurada = True
             End If
-            dsUsuarios.Dispose()
-            dsUsuarios = Nothing
+            dsHabitaciones.Dispose()
+            dsHabitaciones = Nothing
             ' After each reload the editor shows the first room in the grid.
             Me.RellenaHab(ListaHab.Item(0, 0))
         Else
@@ -192,13 +192,13 @@ Public Class frmRoom
     End Sub
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
-        Dim bu As New frmListaTipo
+        Dim frmLista As New frmListaTipo
         tipoLista = 3
         ' Cleared first so that closing the list without a choice leaves it empty and nothing is
         ' loaded.
         DatoBusqueda = ""
-        bu.ShowDialog()
-        bu.Dispose()
+        frmLista.ShowDialog()
+        frmLista.Dispose()
 
         If Len(DatoBusqueda) > 0 Then
             criterio = "Select * from Habitacion where numero='" & Replace(DatoBusqueda, "'", "''") & "'"
