@@ -124,7 +124,7 @@ Partial Public Class frmTipoCli
         borraFicha(Me)
         ' txtNumero is disabled: a new type takes the next id and goes last in the list.
         txtNumero.Text = CStr(buscaUltimo("TipoCli", "id"))
-        txtDto.Text = CStr(0)
+        txtDto.Text = "0"
         txtDes.Focus()
     End Sub
 
