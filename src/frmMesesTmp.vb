@@ -73,37 +73,37 @@ Partial Public Class frmMesesTmp
         End If
     End Sub
     Public Sub cfgLista(ByVal tabla As String)
-        Dim cfgFecha As DataGridTextBoxColumn
+        Dim columna As DataGridTextBoxColumn
         Dim mStyle As New DataGridTableStyle
         mStyle.MappingName = tabla
         mStyle.ColumnHeadersVisible = False
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "Mes"
             .HeaderText = lanDs.Tables(0).Rows(286).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 25
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        mStyle.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "Nombre"
             .HeaderText = lanDs.Tables(0).Rows(286).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 70
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        mStyle.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "Temporada"
             .HeaderText = lanDs.Tables(0).Rows(15).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 75
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
+        mStyle.GridColumnStyles.Add(columna)
         ListaHab.TableStyles.Add(mStyle)
     End Sub
     Public Sub RellenaMes(ByVal mes As String)

@@ -53,37 +53,37 @@ Partial Public Class frmTipoCli
         End If
     End Sub
     Public Sub cfgLista(ByVal tabla As String)
-        Dim cfgFecha As DataGridTextBoxColumn
+        Dim columna As DataGridTextBoxColumn
         Dim mStyle As New DataGridTableStyle
         mStyle.MappingName = tabla
         mStyle.ColumnHeadersVisible = False
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "id"
             .HeaderText = lanDs.Tables(0).Rows(41).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 30
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        mStyle.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "Descripcion"
             .HeaderText = lanDs.Tables(0).Rows(34).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 100
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        mStyle.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "Descuento"
             .HeaderText = lanDs.Tables(0).Rows(65).Item(idioma)
             .Alignment = HorizontalAlignment.Center
             .Width = 40
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
+        mStyle.GridColumnStyles.Add(columna)
         ListaHab.TableStyles.Add(mStyle)
     End Sub
     Public Sub RellenaTipo(ByVal IdTipo As String)

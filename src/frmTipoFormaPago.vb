@@ -48,28 +48,28 @@ Partial Public Class frmTipoFormaPago
         End If
     End Sub
     Public Sub cfgLista(ByVal tabla As String)
-        Dim cfgFecha As DataGridTextBoxColumn
+        Dim columna As DataGridTextBoxColumn
         Dim mStyle As New DataGridTableStyle
         mStyle.MappingName = tabla
         mStyle.ColumnHeadersVisible = False
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "codigo"
             .HeaderText = lanDs.Tables(0).Rows(33).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 30
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
-        cfgFecha = New DataGridTextBoxColumn
-        With cfgFecha
+        mStyle.GridColumnStyles.Add(columna)
+        columna = New DataGridTextBoxColumn
+        With columna
             .MappingName = "Descripcion"
             .HeaderText = lanDs.Tables(0).Rows(34).Item(idioma)
             .Alignment = HorizontalAlignment.Left
             .Width = 140
             .ReadOnly = True
         End With
-        mStyle.GridColumnStyles.Add(cfgFecha)
+        mStyle.GridColumnStyles.Add(columna)
         ListaHab.TableStyles.Add(mStyle)
     End Sub
     Public Sub RellenaForma(ByVal codigo As String)
