@@ -4,20 +4,20 @@ Module GestHotel
     Public cfgLector As Int16
 
     Public Function ExisteGH() As Boolean
-        Dim existe, hayBtv As Boolean
-        hayBtv = False        'creo que hay 2 instalaciones
-        Dim rd As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
-        Dim ra As String = rd & "\BTV\GESTHOTEL\"
-        Dim rb As String = rd & "\Omnitec\Gesthotel\"
-        Dim rf As String = Nothing
+        Dim existe, hayGH As Boolean
+        hayGH = False        'creo que hay 2 instalaciones
+        Dim rutaProgramas As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
+        Dim rutaBtv As String = rutaProgramas & "\BTV\GESTHOTEL\"
+        Dim rutaOmnitec As String = rutaProgramas & "\Omnitec\Gesthotel\"
+        Dim rutaGH As String = Nothing
         ' The BTV folder is checked first, so it wins when both installs exist.
-        If IO.Directory.Exists(ra) Then
-            hayBtv = True : rf = ra
-        ElseIf IO.Directory.Exists(rb) Then
-            hayBtv = True : rf = rb
+        If IO.Directory.Exists(rutaBtv) Then
+            hayGH = True : rutaGH = rutaBtv
+        ElseIf IO.Directory.Exists(rutaOmnitec) Then
+            hayGH = True : rutaGH = rutaOmnitec
         End If
-        If hayBtv Then        'cojo ruta BD de GH
-            Dim rcfg As String = rf & "cfg.txt"
+        If hayGH Then        'cojo ruta BD de GH
+            Dim rcfg As String = rutaGH & "cfg.txt"
             If IO.File.Exists(rcfg) Then        'cojo ruta BD de GH
                 FileOpen(1, rcfg, OpenMode.Input)
                 ' cfg.txt must list path, port and reader in this order; values stay in the module
