@@ -20,7 +20,7 @@ Public Class frmAddLinea
         Me.Close()
     End Sub
 
-    Private Sub frmOriginal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAddLinea_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RellenaIdioma()
         CargaDatos()
     End Sub

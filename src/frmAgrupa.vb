@@ -23,7 +23,7 @@ Public Class frmAgrupa
     Dim txtHabita As String
     Dim txtDNI As String
     Dim txtAgrupar As String
-    Private Sub frmOriginal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAgrupa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = lanDs.Tables(0).Rows(180).Item(idioma)
         cargadatos()
     End Sub

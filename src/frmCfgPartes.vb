@@ -7,7 +7,7 @@ Public Class frmCfgPartes
         Me.Close()
     End Sub
 
-    Private Sub frmProducts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCfgPartes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If compruebaPermisos(5) = False Then
             MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))

@@ -10,7 +10,7 @@ Public Class frmParte
         Me.Close()
     End Sub
 
-    Private Sub frmOriginal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmParte_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RellenaIdioma()
         cargaDatos()
     End Sub

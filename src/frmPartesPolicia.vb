@@ -22,7 +22,7 @@ Partial Public Class frmPartesPolicia
     ''' <summary>
     ''' Clears the form, sets the language and then loads the pending guests, in that order.
     ''' </summary>
-    Private Sub frmOriginal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPartesPolicia_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         borraFicha(Me)
         rellenaIdioma()
         cargaDatos()

@@ -17,7 +17,7 @@ Public Class frmcambio
         Me.Close()
     End Sub
 
-    Private Sub frmOriginal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmcambio_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rellenaIdioma()
         CargaDatos()
     End Sub

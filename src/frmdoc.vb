@@ -18,7 +18,7 @@ Public Class frmdoc
     ''' The form is cleared first and its captions set before the data is loaded, so a document that
     ''' is not found leaves empty boxes.
     ''' </summary>
-    Private Sub frmOriginal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmdoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         borraFicha(Me)
         rellenaidioma()
         rellenaDatos()
