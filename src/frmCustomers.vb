@@ -22,7 +22,7 @@ Public Class frmCustomers
 
         ' Without the permission the form shows the message and closes before any data is loaded.
         If compruebaPermisos(6) = False Then
-            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
             Me.Close()
             Me.Hide()
         Else

@@ -16,7 +16,7 @@ Partial Public Class frmIVA
 Private Sub frmIVA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If compruebaPermisos(1) = False Then
-            Dim mens As String = lanDS.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDS.Tables(0).Rows(214).Item(idioma)
+            Dim mens As String = lanDS.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDS.Tables(0).Rows(214).Item(idioma)
             MessageBox.Show(mens, lanDS.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
             Me.Close()
             Me.Hide()

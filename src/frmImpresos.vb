@@ -17,7 +17,7 @@ Partial Public Class frmImpresos
     Private Sub frmImpresos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '// Miramos si el usuario tiene permisos para acceder a esta pantalla.
         If Not compruebaPermisos(4) Then
-            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
             Me.Close()
             Me.Hide()
         Else

@@ -10,7 +10,7 @@ Partial Public Class frmPantalla
 
     Private Sub frmPantalla_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If compruebaPermisos(1) = False Then
-            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma), MessageBoxButtons.OK)
             Me.Close()
             Me.Hide()
         Else

@@ -24,8 +24,8 @@ Public Class frmProducts
 
         If Not compruebaPermisos(1) Then
 
-            ' Chr(10) and Chr(13) split the two messages onto separate lines.
-            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
+            ' vbLf and vbCr split the two messages onto separate lines.
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
             Me.Close()
             Me.Hide()
 

@@ -19,7 +19,7 @@ Public Class frmmsg
 
     Private Sub frmmsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If compruebaPermisos(6) = False Then
-            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & Chr(10) & Chr(13) & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
+            MessageBox.Show(lanDs.Tables(0).Rows(213).Item(idioma) & vbLf & vbCr & lanDs.Tables(0).Rows(214).Item(idioma), lanDs.Tables(0).Rows(98).Item(idioma))
             Me.Close()
             Me.Hide()
         Else

@@ -68,7 +68,7 @@ Public Class ArranqueTests
         ' Settings (flag 1) are refused; daily work (flag 6) opens.
         principal.btnCfg.PerformClick()
         principal.btnHotel.PerformClick()
-        Assert.Equal(Texto(213) & Chr(10) & Chr(13) & Texto(214), Mensajes(1))
+        Assert.Equal(Texto(213) & vbLf & vbCr & Texto(214), Mensajes(1))
         Dim abierta As Boolean
         AlAbrir(Sub(f)
                     abierta = True
