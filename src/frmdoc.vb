@@ -287,12 +287,12 @@ Public Class frmdoc
     ''' second field is the CIF used for the search.
     ''' </summary>
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
-        Dim busca As frmListaTipo
+        Dim frmLista As frmListaTipo
         Dim arrayDatos() As String
-        busca = New frmListaTipo
+        frmLista = New frmListaTipo
         tipoLista = 4
         DatoBusqueda = ""
-        busca.ShowDialog()
+        frmLista.ShowDialog()
         If Len(DatoBusqueda) > 0 Then
             arrayDatos = Split(DatoBusqueda, ";")
             Me.ClienteEncontrado = buscocliente(arrayDatos(1), 2)
@@ -445,11 +445,11 @@ Public Class frmdoc
     Private cabModificada As Boolean = False
     Dim ClienteEncontrado As Boolean = False
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim busca As frmListaTipo
-        busca = New frmListaTipo
+        Dim frmLista As frmListaTipo
+        frmLista = New frmListaTipo
         tipoLista = 5  'listado de cargos
         DatoBusqueda = ""
-        busca.ShowDialog()
+        frmLista.ShowDialog()
         If Len(DatoBusqueda) > 0 Then
             If buscoProducto(DatoBusqueda, 1) Then
 
